@@ -1,0 +1,50 @@
+Partial Class frmPaymentBatchWork
+    Inherits DevComponents.DotNetBar.OfficeForm
+
+    Friend WithEvents LabelX14 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX13 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX12 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents txtVAT As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents txtSupplyKumak As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents cmbMagamgu As DevComponents.DotNetBar.Controls.ComboBoxEx
+    Friend WithEvents cmbSunapgu As DevComponents.DotNetBar.Controls.ComboBoxEx
+    Friend WithEvents DiscountReasonCombo As DevComponents.DotNetBar.Controls.ComboBoxEx
+    Friend WithEvents txtSDcKumak As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents LabelX11 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents SuperTabItem3 As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents stabiCare As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents LabelX32 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents chkChange As DevComponents.DotNetBar.Controls.CheckBoxX
+    Friend WithEvents txtCheckNO As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents optCardGubun1 As System.Windows.Forms.RadioButton
+    Friend WithEvents optCardGubun0 As System.Windows.Forms.RadioButton
+    Friend WithEvents optCashGubun1 As System.Windows.Forms.RadioButton
+    Friend WithEvents optCashGubun0 As System.Windows.Forms.RadioButton
+    Friend WithEvents LabelX30 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX31 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX27 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents txtEtcKumak3 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents LabelX39 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents txtEtcKumak0 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents txtEtcKumak1 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents txtEtcKumak2 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents LabelX40 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX41 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX42 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents txtDaiperKumak3 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents LabelX35 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents txtDaiperKumak0 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents txtDaiperKumak1 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents txtDaiperKumak2 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents LabelX36 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX37 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX38 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents txtCareKumak3 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents LabelX34 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents txtCareKumak0 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents txtCareKumak1 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents txtCareKumak2 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents LabelX33 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX29 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX28 As DevComponents.DotNetBar.LabelX
+End Class
