@@ -1,15 +1,15 @@
 Imports MySql.Data.MySqlClient
 Imports ThoughtWorks.QRCode.Codec
-Imports cspModCommon.modCommon
-Imports cspModComSpread
+Imports pelnodexModCommon.modCommon
+Imports pelnodexModComSpread
 
 
 Public Class frmAccRefund
-    Friend NewSunapRecord As cspCalculateStructure.clsCalculateStructure.snRecord
-    Friend SunapRecord As cspCalculateStructure.clsCalculateStructure.snRecord
+    Friend NewSunapRecord As pelnodexCalculateStructure.clsCalculateStructure.snRecord
+    Friend SunapRecord As pelnodexCalculateStructure.clsCalculateStructure.snRecord
     Dim kumakChange As Boolean
     Friend billR As New modBill.billRecord
-    Dim wjR As cspCalculateStructure.clsCalculateStructure.wjtRecord
+    Dim wjR As pelnodexCalculateStructure.clsCalculateStructure.wjtRecord
 
     Public Function firstSetting() As Boolean
         ' Auto 0 means there is no source payment. The caller gets False.
@@ -69,7 +69,7 @@ Public Class frmAccRefund
     End Sub
 
     Private Sub cmdRefund_Click(sender As Object, e As EventArgs) Handles cmdRefund.Click
-        Dim nsdR As New cspCalculateStructure.clsCalculateStructure.snRecord
+        Dim nsdR As New pelnodexCalculateStructure.clsCalculateStructure.snRecord
         Dim rsCard As Double
         Dim rfKumak As Double
         Dim Temp As Double

@@ -58,7 +58,7 @@ Partial Public Class frmPaymentBatchBase
     ''' Public field of the shared user record type, so code outside the form can assign it; this
     ''' file never assigns it, so it stays at the type's default until another part does.
     ''' </summary>
-    Public pUsrR As cspVarSetup.clsVarSetup.userRecord
+    Public pUsrR As pelnodexVarSetup.clsVarSetup.userRecord
 
     ''' <summary>
     ''' A Boolean field starts as False, so code reading it before the form sets it sees False.

@@ -1,6 +1,6 @@
 Imports FarPoint.Win.Spread
 Imports System.Drawing
-Imports cspModCommon
+Imports pelnodexModCommon
 
 Partial Public Class frmPaymentBatchCalculate
     Inherits DevComponents.DotNetBar.OfficeForm

@@ -1,12 +1,12 @@
 Imports priveVik.modPaymentBatchWork
-Imports cspCalculateStructure
-Imports cspCalculateStructure.clsCalculateStructure
-Imports cspModCommon.modCommon
+Imports pelnodexCalculateStructure
+Imports pelnodexCalculateStructure.clsCalculateStructure
+Imports pelnodexModCommon.modCommon
 
 Partial Public Class frmPaymentBatchCalculate
     Inherits DevComponents.DotNetBar.OfficeForm
 
-    Friend Shared Sub yongsuGaesan(ByVal snbR As snbRecord, ByVal cUsrR As cspVarSetup.clsVarSetup.userRecord)
+    Friend Shared Sub yongsuGaesan(ByVal snbR As snbRecord, ByVal cUsrR As pelnodexVarSetup.clsVarSetup.userRecord)
         Dim snbLine As String = ""
         Dim stbLine As String = ""
         Dim slbLine As String = ""
@@ -28,7 +28,7 @@ Partial Public Class frmPaymentBatchCalculate
         slbLineToType(snbR.Auto, slbLine, snbR.Kind)
     End Sub
 
-    Private Shared Function snbLineToType(ByRef snbR As snbRecord, snbLine As String, ByVal cUsrR As cspVarSetup.clsVarSetup.userRecord) As Boolean
+    Private Shared Function snbLineToType(ByRef snbR As snbRecord, snbLine As String, ByVal cUsrR As pelnodexVarSetup.clsVarSetup.userRecord) As Boolean
         Dim sArr() As String
         ' An empty line, or one with fewer than 22 tab-separated fields, returns False so the
         ' caller skips the rest of this visit.

@@ -1,9 +1,9 @@
 Imports FarPoint.Win.Spread.CellType
 Imports priveVik.modPaymentBatchWork
-Imports cspCalculateStructure
-Imports cspModCommon
-Imports cspModComSpread
-Imports cspVarSetup
+Imports pelnodexCalculateStructure
+Imports pelnodexModCommon
+Imports pelnodexModComSpread
+Imports pelnodexVarSetup
 
 Partial Public Class frmPaymentBatchCalculate
     Inherits DevComponents.DotNetBar.OfficeForm

@@ -1,7 +1,7 @@
 Imports Newtonsoft.Json
 Imports DevComponents.DotNetBar
-Imports cspModCommon
-Imports cspModComSpread
+Imports pelnodexModCommon
+Imports pelnodexModComSpread
 Public Class frmPaymentBatchCareList
     ''' <summary>
     ''' One category's amounts. snKumak, the deposit fields and restKumak are filled only in totalR.

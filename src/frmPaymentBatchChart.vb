@@ -67,5 +67,5 @@ Partial Public Class frmPaymentBatchChart
     Friend WithEvents 영수증 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents 진료비세부내역서 As System.Windows.Forms.ToolStripMenuItem
 
-    Public pUsrR As cspVarSetup.clsVarSetup.userRecord
+    Public pUsrR As pelnodexVarSetup.clsVarSetup.userRecord
 End Class

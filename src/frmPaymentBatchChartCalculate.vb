@@ -1,8 +1,8 @@
 Option Strict Off
 Option Explicit On
 
-Imports cspModCommon.modCommon
-Imports cspModComSpread
+Imports pelnodexModCommon.modCommon
+Imports pelnodexModComSpread
 Imports priveVik.modPaymentBatchWork
 
 Partial Public Class frmPaymentBatchChartCalculate

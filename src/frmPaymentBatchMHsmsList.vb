@@ -1,7 +1,7 @@
 Imports System.IO
 Imports System.Net
-Imports cspModCommon
-Imports cspModComSpread
+Imports pelnodexModCommon
+Imports pelnodexModComSpread
 Imports FarPoint.Win.Spread
 Imports MySql.Data.MySqlClient
 Imports Newtonsoft.Json.Linq
@@ -434,7 +434,7 @@ Public Class frmPaymentBatchMHsmsList
             ' Auto is 0 only in the gaps left by ReDim Preserve for rows that were not checked.
             ' Every checked row carries the snb_auto key read from the "auto" column.
             If MidSunap(i).Auto > 0 Then
-                modCommon.Ref.CspEMRJupsu.MHMiddleSunapSMS("MHMidSunapSMSsend", MidSunap(i).Chart, MidSunap(i).SuName, MidSunap(i).YoyangNo, MidSunap(i).LinkArgs, MidSunap(i).SunapGubun, MidSunap(i).DeptCode, MidSunap(i).DrName, MidSunap(i).MisuGigan, MidSunap(i).SunapKumak, MidSunap(i).QRurl, MidSunap(i).HPnums, MidSunap(i).Auto)
+                modCommon.Ref.PelnodexEMRJupsu.MHMiddleSunapSMS("MHMidSunapSMSsend", MidSunap(i).Chart, MidSunap(i).SuName, MidSunap(i).YoyangNo, MidSunap(i).LinkArgs, MidSunap(i).SunapGubun, MidSunap(i).DeptCode, MidSunap(i).DrName, MidSunap(i).MisuGigan, MidSunap(i).SunapKumak, MidSunap(i).QRurl, MidSunap(i).HPnums, MidSunap(i).Auto)
             End If
         Next
     End Sub

@@ -7,18 +7,18 @@ Imports FarPoint.Win.Spread
 Imports FarPoint.Win.Spread.CellType
 Imports FarPoint.Win
 
-Imports cspCalculateStructure.modCalculateStructure
+Imports pelnodexCalculateStructure.modCalculateStructure
 
 
-Imports cspModCommon
-Imports cspModCommon.modCommon
+Imports pelnodexModCommon
+Imports pelnodexModCommon.modCommon
 
-Imports cspModComSpread
-Imports cspModComSpread.modComSpread
+Imports pelnodexModComSpread
+Imports pelnodexModComSpread.modComSpread
 
 
-Imports cspRefInterface
-Imports cspDrawPrint.modDrawPrint
+Imports pelnodexRefInterface
+Imports pelnodexDrawPrint.modDrawPrint
 Imports DevComponents.DotNetBar
 Imports DevComponents.DotNetBar.Controls
 Imports csKioskPrint.modKioskPrint

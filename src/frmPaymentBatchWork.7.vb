@@ -1,7 +1,7 @@
-Imports cspCalculateStructure
-Imports cspVarSetup
-Imports cspModCommon
-Imports cspModCommon.modCommon
+Imports pelnodexCalculateStructure
+Imports pelnodexVarSetup
+Imports pelnodexModCommon
+Imports pelnodexModCommon.modCommon
 Imports MySql.Data.MySqlClient
 
 
@@ -13,7 +13,7 @@ Partial Public Class frmPaymentBatchWork
     ''' lowered by the deposit used here, so later rows draw on what remains.
     ''' </summary>
     Private Sub spreadToSnbl(Row As Integer, ByRef osnblR As modPaymentBatchWork.snblRecord,
-                             snR As cspCalculateStructure.clsCalculateStructure.snRecord,
+                             snR As pelnodexCalculateStructure.clsCalculateStructure.snRecord,
                              snbAuto As Double, Optional ByRef advanceRest As Double = 0,
                              Optional depositMinusTrue As Boolean = False)
 
@@ -378,7 +378,7 @@ Partial Public Class frmPaymentBatchWork
     ''' Records the full amount paid as a new deposit row with nothing used yet. Kind is "1" only
     ''' for sunapGu "7".
     ''' </summary>
-    Private Shared Sub snbmInAdd(snR As cspCalculateStructure.clsCalculateStructure.snRecord, snAuto As Double, pUsrR As clsVarSetup.userRecord)
+    Private Shared Sub snbmInAdd(snR As pelnodexCalculateStructure.clsCalculateStructure.snRecord, snAuto As Double, pUsrR As clsVarSetup.userRecord)
         Dim snbmR As New modPaymentBatchWork.snbmRecord(True)
         ' Auto 0 in the REPLACE lets MySQL assign the key when the column is AUTO_INCREMENT and
         ' the server runs in its default mode.

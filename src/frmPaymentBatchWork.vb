@@ -2,7 +2,7 @@ Option Explicit On
 Option Strict On
 
 Imports FarPoint.Win.Spread
-Imports cspCalculateStructure.csCalculRecords
+Imports pelnodexCalculateStructure.csCalculRecords
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class frmPaymentBatchWork
@@ -45,7 +45,7 @@ Partial Public Class frmPaymentBatchWork
     ''' A field declared with Dim at class level is Private. These four fields are reachable only
     ''' from code in the parts of this partial class.
     ''' </summary>
-    Dim _currentUser As cspVarSetup.clsVarSetup.userRecord
+    Dim _currentUser As pelnodexVarSetup.clsVarSetup.userRecord
     Dim _chartInfo As snChartInfoRecord
 
     ''' <summary>

@@ -1,4 +1,4 @@
-Imports cspModCommon
+Imports pelnodexModCommon
 
 Public Class frmReceipInjuk
 
@@ -53,7 +53,7 @@ Public Class frmReceipInjuk
 
     Public Function firstSetting(Ymd As String, sWeibgu As String) As Boolean
 
-        Call cspModComSpread.modComSpread.SpreadSetCursor(Me)
+        Call pelnodexModComSpread.modComSpread.SpreadSetCursor(Me)
 
         ' Ymd is expected as yyyyMMdd. For example, "20170615" becomes "2017-06-15".
         Me.dtpYmd.Value = Format(myVal(Ymd), "0000-00-00")

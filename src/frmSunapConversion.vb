@@ -64,7 +64,7 @@ Public Class frmSunapConversion
     ''' </summary>
     Public Function firstSetting() As Boolean
 
-        Call cspModComSpread.modComSpread.SpreadSetCursor(Me)
+        Call pelnodexModComSpread.modComSpread.SpreadSetCursor(Me)
         Me.dtpSymd.Value = Format(Now(), "yyyy-MM-dd")
         Me.dtpEymd.Value = Format(Now(), "yyyy-MM-dd")
 
@@ -170,7 +170,7 @@ Public Class frmSunapConversion
             strSql = strSql & " AND sn_kumak1 = 0 "
             strSql = strSql & " GROUP BY sn_auto "
             strSql = strSql & " ORDER BY sn_ymd ASC, sn_chart ASC, sn_weibgu ASC, sn_yuhyung ASC "
-            Tablers = cspModCommon.modCommon.My_SELECT(cspModCommon.modCommon.myCon, strSql, cspModCommon.modCommon.WSREC.DBDir)
+            Tablers = pelnodexModCommon.modCommon.My_SELECT(pelnodexModCommon.modCommon.myCon, strSql, pelnodexModCommon.modCommon.WSREC.DBDir)
             If Tablers.Rows.Count() < 1 Then
                 Tablers.Dispose()
                 Tablers = Nothing
@@ -207,7 +207,7 @@ Public Class frmSunapConversion
                     strUpdateSql = " UPDATE " & strTable & " SET "
                     strUpdateSql = strUpdateSql & " sn_kumak1 = " & d_notPayKumak & " "
                     strUpdateSql = strUpdateSql & " WHERE sn_auto = " & d_Auto & " "
-                    cspModCommon.modCommon.My_EXECUTE(cspModCommon.modCommon.myCon, strUpdateSql, cspModCommon.modCommon.WSREC.DBDir)
+                    pelnodexModCommon.modCommon.My_EXECUTE(pelnodexModCommon.modCommon.myCon, strUpdateSql, pelnodexModCommon.modCommon.WSREC.DBDir)
                 End If
 
                 ' For example, 3 of 12 rows processed shows 25.
@@ -286,7 +286,7 @@ Public Class frmSunapConversion
             strSql = strSql & " AND sn_sunapgu < '5' "
 
             strSql = strSql & " ORDER BY sn_ymd ASC, sn_chart ASC "
-            Tablers = cspModCommon.modCommon.My_SELECT(cspModCommon.modCommon.myCon, strSql, cspModCommon.modCommon.WSREC.DBDir)
+            Tablers = pelnodexModCommon.modCommon.My_SELECT(pelnodexModCommon.modCommon.myCon, strSql, pelnodexModCommon.modCommon.WSREC.DBDir)
 
             If Tablers.Rows.Count() < 1 Then
                 Tablers.Dispose()
@@ -339,7 +339,7 @@ Public Class frmSunapConversion
                     strUpdateSql = strUpdateSql & " sn_all100 = " & seR.stkR.allKumak & ", "
                     strUpdateSql = strUpdateSql & " sn_bigupkumak = " & seR.stkR.bigupKumak & " "
                     strUpdateSql = strUpdateSql & " WHERE sn_auto = " & seR.Auto & " "
-                    cspModCommon.modCommon.My_EXECUTE(cspModCommon.modCommon.myCon, strUpdateSql, cspModCommon.modCommon.WSREC.DBDir)
+                    pelnodexModCommon.modCommon.My_EXECUTE(pelnodexModCommon.modCommon.myCon, strUpdateSql, pelnodexModCommon.modCommon.WSREC.DBDir)
                 End If
 
                 pbarStatus.Value = (processRow / rowCount) * 100

@@ -1,10 +1,10 @@
 Imports FarPoint.Win
 Imports FarPoint.Win.Spread
 Imports FarPoint.Win.Spread.CellType
-Imports cspModCommon
-Imports cspModCommon.clsSpread
-Imports cspModComSpread
-Imports cspVarSetup
+Imports pelnodexModCommon
+Imports pelnodexModCommon.clsSpread
+Imports pelnodexModComSpread
+Imports pelnodexVarSetup
 Imports System.Windows.Forms
 Imports priveVik.modBill
 

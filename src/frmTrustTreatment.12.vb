@@ -1,4 +1,4 @@
-Imports cspModCommon
+Imports pelnodexModCommon
 Imports MySql.Data.MySqlClient
 
 Partial Public Class frmTrustTreatment
@@ -334,13 +334,13 @@ Partial Public Class frmTrustTreatment
         Dim spGubun As String = "04"
         ' A referring institution must be chosen before anything is copied, even diagnoses or
         ' memos. Column 0 of the combo holds its code and column 1 its name.
-        Dim dpCode As String = cspModCommon.csCombo.SelectedValue(cmbDpCode, 0)
+        Dim dpCode As String = pelnodexModCommon.csCombo.SelectedValue(cmbDpCode, 0)
         If Trim(dpCode) = "" Then
             Msg("위탁진료 의뢰기관을 선택하세요.!!", MessageBoxButtons.OK, 1, "")
             Exit Sub
         End If
 
-        Dim dpName As String = cspModCommon.csCombo.SelectedValue(cmbDpCode, 1)
+        Dim dpName As String = pelnodexModCommon.csCombo.SelectedValue(cmbDpCode, 1)
         With sprHistory.ActiveSheet
             ' Columns are looked up by key rather than position, so the keys used below must match
             ' the sheet's column setup.

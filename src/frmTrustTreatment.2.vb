@@ -1,8 +1,8 @@
 Imports DevComponents.DotNetBar
 Imports FarPoint.Win.Spread
-Imports cspModCommon.modCommon
-Imports cspModCommon.csCombo
-Imports cspModComSpread.modComSpread
+Imports pelnodexModCommon.modCommon
+Imports pelnodexModCommon.csCombo
+Imports pelnodexModComSpread.modComSpread
 
 Partial Public Class frmTrustTreatment
     Inherits DevComponents.DotNetBar.OfficeForm
@@ -40,7 +40,7 @@ Partial Public Class frmTrustTreatment
             .Symd = Symd
         End With
 
-        sprEvent = New cspModCommon.Event_SpreadCodeSearch
+        sprEvent = New pelnodexModCommon.Event_SpreadCodeSearch
 
         If Trim(ttlR.Chart) <> "" Then
             trustChartDateLoad(ttlR)

@@ -1,4 +1,4 @@
-Imports cspModCommon.ModCommon
+Imports pelnodexModCommon.ModCommon
 Imports FarPoint.Win.Spread
 Imports Newtonsoft
 Imports ConvenientLib

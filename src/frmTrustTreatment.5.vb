@@ -1,5 +1,5 @@
-Imports cspModCommon.modCommon
-Imports cspModComSpread.modComSpread
+Imports pelnodexModCommon.modCommon
+Imports pelnodexModComSpread.modComSpread
 
 Partial Public Class frmTrustTreatment
     Inherits DevComponents.DotNetBar.OfficeForm

@@ -4,14 +4,14 @@ Imports FarPoint.Win.Spread
 Imports FarPoint.Win.Spread.CellType
 Imports FarPoint.CalcEngine
 Imports DevComponents.DotNetBar
-Imports cspModCommon
-Imports cspModCommon.modCommon
+Imports pelnodexModCommon
+Imports pelnodexModCommon.modCommon
 
 Partial Public Class frmTrustTreatment
     Inherits OfficeForm
 
-    Private Function jrStructureSetting(otlR As trustListRecord, Optional Kwamok As String = "", Optional skCode As String = "", Optional skKwamok As String = "") As cspCalculateStructure.clsCalculateStructure.jrRecord
-        Dim tjrR As New cspCalculateStructure.clsCalculateStructure.jrRecord
+    Private Function jrStructureSetting(otlR As trustListRecord, Optional Kwamok As String = "", Optional skCode As String = "", Optional skKwamok As String = "") As pelnodexCalculateStructure.clsCalculateStructure.jrRecord
+        Dim tjrR As New pelnodexCalculateStructure.clsCalculateStructure.jrRecord
         tjrR.Initialize()
         '------------------------------------------------------------------------------------------------------------------------
         '화면에서 읽어온 진료접수정보 (화면에서 읽어옮)
@@ -73,7 +73,7 @@ Partial Public Class frmTrustTreatment
         iDt.Dispose()
         iDt = Nothing
     End Function
-    Public Sub jrTableInsert(dbName As String, ojrR As cspCalculateStructure.clsCalculateStructure.jrRecord, jrTbl As String)
+    Public Sub jrTableInsert(dbName As String, ojrR As pelnodexCalculateStructure.clsCalculateStructure.jrRecord, jrTbl As String)
         Dim iSql As String = "REPLACE INTO " & jrTbl & "( "
         iSql &= " jr_auto, jr_saup, jr_weibgu, jr_chart, jr_yuhyung, jr_jinchal, jr_dd, jr_ymd, jr_chojae, jr_yewe, jr_time, jr_jy, jr_gongje, jr_gongsang, jr_toyak, "
         iSql &= " jr_chong, jr_bon, jr_chung, jr_bigupyeo, jr_gyobu, jr_chongto, jr_gigan, jr_chktime, jr_username, jr_suname, jr_jumin, jr_sex, jr_age, jr_saupkiho, "
@@ -94,7 +94,7 @@ Partial Public Class frmTrustTreatment
         iSql &= " '" & ojrR.Pulv & "', '" & ojrR.Etc21 & "', '" & ojrR.Etc22 & "', '" & ojrR.Etc23 & "', '" & ojrR.Etc24 & "', '" & ojrR.Etc25 & "' ) "
         Call My_EXECUTE(myCon, iSql, dbName)
     End Sub
-    Public Sub jrTableUpdate(ByVal dbName As String, ByVal ojrR As cspCalculateStructure.clsCalculateStructure.jrRecord, ByVal jrTbl As String)
+    Public Sub jrTableUpdate(ByVal dbName As String, ByVal ojrR As pelnodexCalculateStructure.clsCalculateStructure.jrRecord, ByVal jrTbl As String)
         Dim uSql As String = " UPDATE " & jrTbl & " SET "
         uSql &= " jr_skcode = '" & ojrR.skCode & "', "
         uSql &= " jr_skkwamok = '" & ojrR.skKwamok & "', "
@@ -122,7 +122,7 @@ Partial Public Class frmTrustTreatment
         uSql &= " WHERE jr_auto = " & ojrR.Auto & " "
         Call My_EXECUTE(myCon, uSql, dbName)
     End Sub
-    Private Sub jrTableSave(ByVal jrR As cspCalculateStructure.clsCalculateStructure.jrRecord)
+    Private Sub jrTableSave(ByVal jrR As pelnodexCalculateStructure.clsCalculateStructure.jrRecord)
         Dim cjrDir As String
         Dim cjrTbl As String
         Dim cjrDb As String
@@ -160,8 +160,8 @@ Partial Public Class frmTrustTreatment
     Private Function trustSave(otlR As trustListRecord) As Boolean
         Dim lc As Integer = 0
         Dim Kwamok As String = ""
-        Dim jrR As cspCalculateStructure.clsCalculateStructure.jrRecord
-        jrR = New cspCalculateStructure.clsCalculateStructure.jrRecord
+        Dim jrR As pelnodexCalculateStructure.clsCalculateStructure.jrRecord
+        jrR = New pelnodexCalculateStructure.clsCalculateStructure.jrRecord
         Dim jinchal As String = ""
         Dim skCode As String = ""
         Dim skKwamok As String = ""

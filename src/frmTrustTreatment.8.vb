@@ -1,8 +1,8 @@
 Imports FarPoint.Win.Spread
 Imports System.Runtime.InteropServices
-Imports cspControls
-Imports cspModComSpread
-Imports cspModCommon
+Imports pelnodexControls
+Imports pelnodexModComSpread
+Imports pelnodexModCommon
 Imports GrapeCity.Win.Spread.InputMan
 Imports GrapeCity.Win.Spread.InputMan.CellType
 
@@ -354,7 +354,7 @@ Partial Public Class frmTrustTreatment
         Dim clsS As Object
         Dim SeekGubun As String
 
-        clsS = DllReflection("cspSeek.dll", "clsSeek")
+        clsS = DllReflection("pelnodexSeek.dll", "clsSeek")
 
         SeekGubun = ""
         clsS.YsSearch(WSREC, myCon, "전산코드", yCode, SeekGubun, , True)

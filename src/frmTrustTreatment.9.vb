@@ -1,10 +1,10 @@
 Imports FarPoint.Win.Spread
 Imports FarPoint.Win.Spread.CellType
-Imports cspModCommon
-Imports cspModCommon.modCommon
-Imports cspModComSpread.modComSpread
+Imports pelnodexModCommon
+Imports pelnodexModCommon.modCommon
+Imports pelnodexModComSpread.modComSpread
 Imports priveVik.modBill
-Imports cspControls.UserYsSearch
+Imports pelnodexControls.UserYsSearch
 
 Partial Public Class frmTrustTreatment
     Inherits DevComponents.DotNetBar.OfficeForm

@@ -1,8 +1,8 @@
 Imports priveVik.modBill
-Imports cspCalculateStructure
-Imports cspCalculateStructure.clsCalculateStructure
-Imports cspModCommon
-Imports cspModCommon.modCommon
+Imports pelnodexCalculateStructure
+Imports pelnodexCalculateStructure.clsCalculateStructure
+Imports pelnodexModCommon
+Imports pelnodexModCommon.modCommon
 
 Partial Public Class frmYongsu
     Inherits DevComponents.DotNetBar.OfficeForm

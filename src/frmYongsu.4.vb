@@ -1,9 +1,9 @@
-Imports cspCalculateStructure.clsCalculateStructure
-Imports cspModCommon
-Imports cspModCommon.modCommon
+Imports pelnodexCalculateStructure.clsCalculateStructure
+Imports pelnodexModCommon
+Imports pelnodexModCommon.modCommon
 Imports FarPoint.Win.Spread.CellType
 Imports FarPoint.Win.Spread
-Imports cspControls.clsControls
+Imports pelnodexControls.clsControls
 
 Partial Public Class frmYongsu
     Inherits DevComponents.DotNetBar.OfficeForm

@@ -1,8 +1,8 @@
 Option Strict Off
 Option Explicit On
 Imports VB = Microsoft.VisualBasic
-Imports cspModCommon
-Imports cspModComSpread
+Imports pelnodexModCommon
+Imports pelnodexModComSpread
 Partial Public Class frmYongsu
 	Inherits DevComponents.DotNetBar.OfficeForm
 	
@@ -11,7 +11,7 @@ Partial Public Class frmYongsu
     ''' line whose key matches an existing entry adds its Chongto to that entry; otherwise it is
     ''' appended.
     ''' </summary>
-    Private Sub slRecordInsert(ByRef slR() As cspCalculateStructure.clsCalculateStructure.slRecord, ByRef oslR As cspCalculateStructure.clsCalculateStructure.slRecord, Optional ByVal notLimitCheck As Boolean = False)
+    Private Sub slRecordInsert(ByRef slR() As pelnodexCalculateStructure.clsCalculateStructure.slRecord, ByRef oslR As pelnodexCalculateStructure.clsCalculateStructure.slRecord, Optional ByVal notLimitCheck As Boolean = False)
         Dim Index As Integer
         Dim chkData, Lup As String
         Dim Llup As String
@@ -57,7 +57,7 @@ Partial Public Class frmYongsu
     ''' Feeds every source line from index 1 through slRecordInsert, so lines already in dslR absorb
     ''' matching source lines instead of duplicating them.
     ''' </summary>
-    Private Sub slRecordJoin(ByRef dslR() As cspCalculateStructure.clsCalculateStructure.slRecord, ByRef sslR() As cspCalculateStructure.clsCalculateStructure.slRecord)
+    Private Sub slRecordJoin(ByRef dslR() As pelnodexCalculateStructure.clsCalculateStructure.slRecord, ByRef sslR() As pelnodexCalculateStructure.clsCalculateStructure.slRecord)
         Dim Lup, Lu As Long
         Lu = UBound(sslR)
         For Lup = 1 To Lu
@@ -69,8 +69,8 @@ Partial Public Class frmYongsu
     ''' Exchange sort over indexes 1 to UBound. Index 0 stays in place. An array with fewer than two
     ''' real entries is left unchanged.
     ''' </summary>
-    Private Sub slSort(ByRef slR() As cspCalculateStructure.clsCalculateStructure.slRecord)
-        Dim tslR As cspCalculateStructure.clsCalculateStructure.slRecord
+    Private Sub slSort(ByRef slR() As pelnodexCalculateStructure.clsCalculateStructure.slRecord)
+        Dim tslR As pelnodexCalculateStructure.clsCalculateStructure.slRecord
         Dim Lu As Long
         Dim Lup As Long
         Dim Lup1 As Long
@@ -98,7 +98,7 @@ Partial Public Class frmYongsu
     ''' Adds one snTotalRecord into an stRecord. Most amounts accumulate, but bonIndex, gasanYul,
     ''' Gongsang and vCode are overwritten, so the last call wins for those.
     ''' </summary>
-    Private Sub stRecordAdd(ByRef ostR As cspCalculateStructure.clsCalculateStructure.stRecord, ByRef osntR As cspCalculateStructure.clsCalculateStructure.snTotalRecord, ByRef Ilsu As Integer)
+    Private Sub stRecordAdd(ByRef ostR As pelnodexCalculateStructure.clsCalculateStructure.stRecord, ByRef osntR As pelnodexCalculateStructure.clsCalculateStructure.snTotalRecord, ByRef Ilsu As Integer)
 
         stSubRecordAdd(ostR.jinR, osntR.Jin)
         stSubRecordAdd(ostR.ib1R, osntR.Ib1)
@@ -179,7 +179,7 @@ Partial Public Class frmYongsu
     ''' Field names differ between the two sub-record types: bonKumak goes to Bon, chungKumak to
     ''' Chung, bigupKumak to Bigup, and allKumak to All100.
     ''' </summary>
-    Private Sub stSubRecordAdd(ByRef hkR As cspCalculateStructure.clsCalculateStructure.stSubRecord, ByRef subR As cspCalculateStructure.clsCalculateStructure.snTotalSubRecord)
+    Private Sub stSubRecordAdd(ByRef hkR As pelnodexCalculateStructure.clsCalculateStructure.stSubRecord, ByRef subR As pelnodexCalculateStructure.clsCalculateStructure.snTotalSubRecord)
         hkR.Bon = hkR.Bon + subR.bonKumak
         hkR.Chung = hkR.Chung + subR.chungKumak
         hkR.Bigup = hkR.Bigup + subR.bigupKumak
@@ -187,7 +187,7 @@ Partial Public Class frmYongsu
         hkR.selectKumak = hkR.selectKumak + subR.selectKumak
     End Sub
 
-    Private Sub snRecordJoin(ByRef dsnR As cspCalculateStructure.clsCalculateStructure.snRecord, ByRef ssnR As cspCalculateStructure.clsCalculateStructure.snRecord)
+    Private Sub snRecordJoin(ByRef dsnR As pelnodexCalculateStructure.clsCalculateStructure.snRecord, ByRef ssnR As pelnodexCalculateStructure.clsCalculateStructure.snRecord)
         ' A blank Saup marks an empty destination. Only the first joined record supplies the
         ' identifying fields. Later records only add to the amounts below.
         If Trim(dsnR.Saup) = "" Then
@@ -276,7 +276,7 @@ Partial Public Class frmYongsu
     ''' Same rule as stRecordAdd: gasanYul, Gongsang and vCode take the source value, and everything
     ''' else is summed.
     ''' </summary>
-    Private Sub stRecordJoin(ByRef dstR As cspCalculateStructure.clsCalculateStructure.stRecord, ByRef sstR As cspCalculateStructure.clsCalculateStructure.stRecord)
+    Private Sub stRecordJoin(ByRef dstR As pelnodexCalculateStructure.clsCalculateStructure.stRecord, ByRef sstR As pelnodexCalculateStructure.clsCalculateStructure.stRecord)
         stSubRecordJoin(dstR.jinR, sstR.jinR)
         stSubRecordJoin(dstR.ib1R, sstR.ib1R)
         stSubRecordJoin(dstR.ib2R, sstR.ib2R)
@@ -348,7 +348,7 @@ Partial Public Class frmYongsu
         dstR.pBChungKumak = dstR.pBChungKumak + sstR.pBChungKumak
     End Sub
 
-    Private Sub stSubRecordJoin(ByRef hkR As cspCalculateStructure.clsCalculateStructure.stSubRecord, ByRef subR As cspCalculateStructure.clsCalculateStructure.stSubRecord)
+    Private Sub stSubRecordJoin(ByRef hkR As pelnodexCalculateStructure.clsCalculateStructure.stSubRecord, ByRef subR As pelnodexCalculateStructure.clsCalculateStructure.stSubRecord)
         hkR.Bon = hkR.Bon + subR.Bon
         hkR.Chung = hkR.Chung + subR.Chung
         hkR.Bigup = hkR.Bigup + subR.Bigup
@@ -495,7 +495,7 @@ Partial Public Class frmYongsu
     End Sub
     Public Function yongsuSave(ByVal tyongsuType As Integer, ByVal tbtnGubun As Integer, ByVal logIndex As String) As Boolean
 
-        Dim stR As cspCalculateStructure.clsCalculateStructure.stRecord
+        Dim stR As pelnodexCalculateStructure.clsCalculateStructure.stRecord
         Dim Lup As Integer
 
         If saveReady(tyongsuType, tbtnGubun) = False Then

@@ -5,9 +5,9 @@ Imports System.Drawing.Printing
 Imports FarPoint.Win
 Imports ThoughtWorks.QRCode
 Imports System.Windows.Forms
-Imports cspCalculateStructure
-Imports cspModCommon
-Imports cspModComSpread
+Imports pelnodexCalculateStructure
+Imports pelnodexModCommon
+Imports pelnodexModComSpread
 
 
 
@@ -218,7 +218,7 @@ Partial Public Class frmYongsu
                 If osnR.Cash > 0 Then
                     ' For outpatient records with Setup3 "Y", all cash is approved as a cash
                     ' receipt with cashAuth 3, without asking.
-                    If Trim(osnR.Weibgu) = "2" And UCase(cspModCommon.modCommon.WSREC.Setup3) = "Y" Then    '영수증 출력옵션=>외래수납인경우 국세청대표번호로 승인?
+                    If Trim(osnR.Weibgu) = "2" And UCase(pelnodexModCommon.modCommon.WSREC.Setup3) = "Y" Then    '영수증 출력옵션=>외래수납인경우 국세청대표번호로 승인?
                         osnR.CashYongKumak = osnR.CashYongKumak + osnR.Cash
                         osnR.Cash = 0
                         osnR.cashAuth = 3

@@ -2,8 +2,8 @@ Option Strict Off
 Option Explicit On
 
 Imports System.Windows.Forms
-Imports cspCalculateStructure.clsCalculateStructure
-Imports cspModCommon
+Imports pelnodexCalculateStructure.clsCalculateStructure
+Imports pelnodexModCommon
 Imports ConvenientLib.ComUtil
 
 Partial Module modBill
@@ -74,7 +74,7 @@ Partial Module modBill
         End If
 
         '------------------------------------------------------------------------------------------------------------------------
-        With DllReflection("cspCashAuth.dll", "clsCashAuth")
+        With DllReflection("pelnodexCashAuth.dll", "clsCashAuth")
             Select Case Trim(snR.cashR.vanGu)
                 Case "1", "3", "4"  '20220404 추가  '20230308 수정
                     cancelAuth = .KOCESCashAuthCancel("2", osnR.Saup, snR.cashR.Jumin, snR.cashR.Kumak, snR.cashR.Vat, snR.cashR.svcKumak _
@@ -89,7 +89,7 @@ Partial Module modBill
                 Case "5"
                     Dim srcApp As String = "4"
                     Dim responseData As String = "" '20221205 추가(NEW진료실 만 해당됨)
-                    cancelAuth = Ref.CspCashAuth.NPCashAuthCancel(osnR.Saup, srcApp, osnR.cashR.Kumak, osnR.cashR.Vat, 0, osnR.sinbunNum, osnR.cashR.cashYongGubun, osnR.cashR.AuthNum, osnR.cashR.Okymd, osnR.cashR.authErrorMsg, responseData, snR.cashR.prevAuthNum)    '20220926 추가
+                    cancelAuth = Ref.PelnodexCashAuth.NPCashAuthCancel(osnR.Saup, srcApp, osnR.cashR.Kumak, osnR.cashR.Vat, 0, osnR.sinbunNum, osnR.cashR.cashYongGubun, osnR.cashR.AuthNum, osnR.cashR.Okymd, osnR.cashR.authErrorMsg, responseData, snR.cashR.prevAuthNum)    '20220926 추가
                     If cancelAuth = True Then
                         Dim datas() As String
                         datas = Split(responseData, "|")

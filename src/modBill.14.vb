@@ -1,16 +1,16 @@
 Imports ConvenientLib
 Imports csKioskPrint
-Imports cspCalculateStructure.clsCalculateStructure
-Imports cspControls
-Imports cspModCommon
-Imports cspModCommon.modCommon
-Imports cspVarSetup.clsVarSetup
+Imports pelnodexCalculateStructure.clsCalculateStructure
+Imports pelnodexControls
+Imports pelnodexModCommon
+Imports pelnodexModCommon.modCommon
+Imports pelnodexVarSetup.clsVarSetup
 Imports FarPoint.Win.Spread
 Imports GrapeCity.Spreadsheet
 
 Partial Module modBill
 
-    Public Function stLineToType(ByRef osnR As cspCalculateStructure.clsCalculateStructure.snRecord, stLine As String) As Boolean
+    Public Function stLineToType(ByRef osnR As pelnodexCalculateStructure.clsCalculateStructure.snRecord, stLine As String) As Boolean
         Dim cLine() As String
         Dim stLineTab() As String
 
@@ -136,7 +136,7 @@ Partial Module modBill
         End With
     End Function
 
-    Private Function stLineSubToType(ByRef hkR As cspCalculateStructure.clsCalculateStructure.stSubRecord, stLineSub As String) As Boolean
+    Private Function stLineSubToType(ByRef hkR As pelnodexCalculateStructure.clsCalculateStructure.stSubRecord, stLineSub As String) As Boolean
         Dim sb As String()
 
         sb = Split(stLineSub, vbTab)
@@ -163,8 +163,8 @@ Partial Module modBill
     ''' Appends line items parsed from stored text after any entries already in osnR.slR. Each row
     ''' needs at least 34 tab fields, and a shorter row throws.
     ''' </summary>
-    Public Sub slLineToType(ByRef osnR As cspCalculateStructure.clsCalculateStructure.snRecord, slLine As String, Optional notLimitCheck As Boolean = False)
-        Dim olsR As New cspCalculateStructure.clsCalculateStructure.slRecord
+    Public Sub slLineToType(ByRef osnR As pelnodexCalculateStructure.clsCalculateStructure.snRecord, slLine As String, Optional notLimitCheck As Boolean = False)
+        Dim olsR As New pelnodexCalculateStructure.clsCalculateStructure.slRecord
         Dim cLine() As String
         Dim slTab() As String
         Dim I As Integer
@@ -271,7 +271,7 @@ Partial Module modBill
     ''' mediRequest skips all of those checks and cancellations.
     ''' </summary>
     Public Function snDelete(snAuto As Double, snYmd As String, Optional mediRequest As Boolean = False) As Boolean
-        Dim osnR As New cspCalculateStructure.clsCalculateStructure.snRecord
+        Dim osnR As New pelnodexCalculateStructure.clsCalculateStructure.snRecord
         Dim T_Sunap As String = "", T_sTrans As String = "", T_SlipLst As String = ""
         Dim SN_Log As String, M_Sql2 As String
 
@@ -409,9 +409,9 @@ Partial Module modBill
     ''' Removes the unpaid-balance rows this payment created and restores the rest of each chain. It
     ''' returns False when there are none.
     ''' </summary>
-    Private Function misuSunapDelete(ByRef osnR As cspCalculateStructure.clsCalculateStructure.snRecord, Optional nonMessage As Boolean = False) As Boolean
+    Private Function misuSunapDelete(ByRef osnR As pelnodexCalculateStructure.clsCalculateStructure.snRecord, Optional nonMessage As Boolean = False) As Boolean
         Dim M_Rs As DataTable, M_SQL As String
-        Dim omisuR As New cspCalculateStructure.clsCalculateStructure.misuRecord
+        Dim omisuR As New pelnodexCalculateStructure.clsCalculateStructure.misuRecord
         Dim misuKumak As Double
         Dim M_Kd As String
         Dim M_Row As DataRow
@@ -453,9 +453,9 @@ Partial Module modBill
         misuSunapDelete = True
     End Function
 
-    Private Sub misuDeletedUpdate(ByRef omisuR As cspCalculateStructure.clsCalculateStructure.misuRecord, misuKumak As Double)
+    Private Sub misuDeletedUpdate(ByRef omisuR As pelnodexCalculateStructure.clsCalculateStructure.misuRecord, misuKumak As Double)
         Dim M_SQL As String, M_Rs As DataTable
-        Dim ogMisuR As New cspCalculateStructure.clsCalculateStructure.misuRecord
+        Dim ogMisuR As New pelnodexCalculateStructure.clsCalculateStructure.misuRecord
         Dim I As Integer, M_Kd As String
         Dim M_Row As DataRow
 
@@ -567,7 +567,7 @@ Partial Module modBill
          Optional submitChecked As Boolean = False, Optional mhYoungsuPrt As Boolean = False, Optional PrinterName As String = "",
          Optional notRePrint As Boolean = False) As Boolean
 
-        Dim osnR As New cspCalculateStructure.clsCalculateStructure.snRecord
+        Dim osnR As New pelnodexCalculateStructure.clsCalculateStructure.snRecord
         Dim T_Sunap As String = "", T_sTrans As String = "", T_SlipLst As String = ""
         Dim M_Auto As Double = snAuto, M_Ymd As String = snYmd
 

@@ -2,8 +2,8 @@ Option Strict Off
 Option Explicit On
 
 Imports MySql.Data.MySqlClient
-Imports cspCalculateStructure.clsCalculateStructure
-Imports cspModCommon.modCommon
+Imports pelnodexCalculateStructure.clsCalculateStructure
+Imports pelnodexModCommon.modCommon
 
 Partial Module modBill
 

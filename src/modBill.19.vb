@@ -3,10 +3,10 @@ Imports System.Math
 Imports System.Data
 Imports FarPoint.Win.Spread
 Imports FarPoint.Win.Spread.CellType
-Imports cspModCommon
-Imports cspModCommon.modCommon
+Imports pelnodexModCommon
+Imports pelnodexModCommon.modCommon
 Imports ThoughtWorks.QRCode.Codec
-Imports cspModComSpread.modComSpread
+Imports pelnodexModComSpread.modComSpread
 Imports Newtonsoft.Json
 Imports MySql.Data.MySqlClient
 
@@ -26,7 +26,7 @@ Partial Module modBill
     ''' it shows a message, leaves careR unchanged and returns False, so callers must check the
     ''' result before using careR.
     ''' </summary>
-    Private Function Message4InRead(ByRef careR As cspCalculateStructure.clsCalculateStructure.message4InRecord) As Boolean
+    Private Function Message4InRead(ByRef careR As pelnodexCalculateStructure.clsCalculateStructure.message4InRecord) As Boolean
 
         Dim szSql As String = ""
         Dim rsTable As DataTable
@@ -127,7 +127,7 @@ Partial Module modBill
     ''' Inserts the record if no row matches the lookup key, else updates the first match. careR is
     ''' ByRef, so the caller also sees the pregRest computed here.
     ''' </summary>
-    Public Sub nMessage4InSave(ByRef careR As cspCalculateStructure.clsCalculateStructure.message4InRecord)
+    Public Sub nMessage4InSave(ByRef careR As pelnodexCalculateStructure.clsCalculateStructure.message4InRecord)
 
         Dim szSql As String = ""
         Dim rsTable As DataTable

@@ -2,17 +2,17 @@ Option Strict Off
 Option Explicit On
 
 Imports MySql.Data.MySqlClient
-Imports cspCalculateStructure.hjStructure
-Imports cspCalculateStructure
+Imports pelnodexCalculateStructure.hjStructure
+Imports pelnodexCalculateStructure
 Imports cspClass
 Imports ThoughtWorks.QRCode.Codec
 Imports System.Drawing.Imaging
-Imports cspVarSetup.modVarSetup
-Imports cspModCommon.hjCommonEnum
-Imports cspModCommon.modCommon
-Imports cspModCommon.modDbFunction
-Imports clsVarSetUp = cspVarSetup.clsVarSetup
-Imports clsVarSetupForAgent = cspVarSetup.clsAgentSetup
+Imports pelnodexVarSetup.modVarSetup
+Imports pelnodexModCommon.hjCommonEnum
+Imports pelnodexModCommon.modCommon
+Imports pelnodexModCommon.modDbFunction
+Imports clsVarSetUp = pelnodexVarSetup.clsVarSetup
+Imports clsVarSetupForAgent = pelnodexVarSetup.clsAgentSetup
 Imports FarPoint.Win.Spread
 Imports FarPoint.Win.Spread.CellType
 Imports FarPoint.CalcEngine

@@ -4,13 +4,13 @@ Option Explicit On
 Imports System.Security
 Imports System.Runtime.InteropServices
 Imports System.Math
-Imports cspModCommon
-Imports cspCalculateStructure.clsCalculateStructure
-Imports cspCalculateStructure.clsCalculateStructure.stRecord
-Imports cspCalculateStructure.clsCalculateStructure.otRecord
-Imports cspCalculateStructure.clsCalculateStructure.slRecord
-Imports cspCalculateStructure.clsCalculateStructure.ctRecord
-Imports cspCalculateStructure.clsCalculateStructure.insRecord
+Imports pelnodexModCommon
+Imports pelnodexCalculateStructure.clsCalculateStructure
+Imports pelnodexCalculateStructure.clsCalculateStructure.stRecord
+Imports pelnodexCalculateStructure.clsCalculateStructure.otRecord
+Imports pelnodexCalculateStructure.clsCalculateStructure.slRecord
+Imports pelnodexCalculateStructure.clsCalculateStructure.ctRecord
+Imports pelnodexCalculateStructure.clsCalculateStructure.insRecord
 
 Partial Module modBill
 

@@ -1,11 +1,11 @@
-Imports cspModCommon.modCommon
+Imports pelnodexModCommon.modCommon
 
 Partial Module modBill
     ' 유수직접입력 여부 : When Normal Bill Use 0, When Direct yusu insert, when 1
     '----------------------------------------------------------------------------------------
     ' SN 테이블 insert, parameter : osnR - snRecord structure variable
     '                             : snTbl - SN table name, snLogTbl - SN1Log
-    Private Sub snTableInsert(ByRef osnR As cspCalculateStructure.clsCalculateStructure.snRecord,
+    Private Sub snTableInsert(ByRef osnR As pelnodexCalculateStructure.clsCalculateStructure.snRecord,
                               ByVal snTbl As String, ByVal snLogTbl As String, ByVal logIndex As String)
         '-----
         osnR.etcKumak1 = osnR.notPayKumak '20210204 미불금
@@ -56,7 +56,7 @@ Partial Module modBill
     End Sub
 
     '-----
-    Private Function snDuplicateUpdate(ByVal osnR As cspCalculateStructure.clsCalculateStructure.snRecord, ByVal snTbl As String) As Boolean
+    Private Function snDuplicateUpdate(ByVal osnR As pelnodexCalculateStructure.clsCalculateStructure.snRecord, ByVal snTbl As String) As Boolean
         'sn_etc6 에 값이 1이면 duplicate 취소건이다 (취소건 처리후 2002, 4014에서 삭제하면 빼야된다)
         Dim strSql = ""
         strSql &= " UPDATE " & snTbl & " SET "

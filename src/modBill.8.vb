@@ -1,7 +1,7 @@
-Imports cspModCommon.modCommon
-Imports cspVarSetup.modVar
-Imports cspCalculateStructure.clsCalculateStructure
-Imports cspModComSpread.modComSpread
+Imports pelnodexModCommon.modCommon
+Imports pelnodexVarSetup.modVar
+Imports pelnodexCalculateStructure.clsCalculateStructure
+Imports pelnodexModComSpread.modComSpread
 Imports MySql.Data.MySqlClient
 
 Partial Module modBill

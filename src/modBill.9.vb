@@ -1,13 +1,13 @@
 Option Strict Off
 Option Explicit On
 
-Imports cspCalculateStructure
-Imports cspCalculateStructure.clsCalculateStructure
-Imports cspControls
-Imports cspDrawPrint
-Imports cspModCommon
-Imports cspModCommon.modCommon
-Imports cspVarSetup.modVarSetup
+Imports pelnodexCalculateStructure
+Imports pelnodexCalculateStructure.clsCalculateStructure
+Imports pelnodexControls
+Imports pelnodexDrawPrint
+Imports pelnodexModCommon
+Imports pelnodexModCommon.modCommon
+Imports pelnodexVarSetup.modVarSetup
 Imports DevComponents.DotNetBar
 Imports FarPoint.Win.Spread.CellType
 Imports Newtonsoft.Json
@@ -241,9 +241,9 @@ Partial Module modBill
     Public Function cashAuthSend(ByRef osnR As clsCalculateStructure.snRecord, Optional NotMsg As Boolean = False) As Boolean
         Dim cashOn As Object
         Dim res As Boolean = False
-        ' The late-bound object is used only by codes 1 to 4; code 5 calls Ref.CspCashAuth
+        ' The late-bound object is used only by codes 1 to 4; code 5 calls Ref.PelnodexCashAuth
         ' instead.
-        cashOn = modCommon.DllReflection("cspCashAuth.dll", "clsCashAuth")
+        cashOn = modCommon.DllReflection("pelnodexCashAuth.dll", "clsCashAuth")
 
 
         Select Case Trim(WSREC.Setup95)
@@ -256,7 +256,7 @@ Partial Module modBill
                 ' The first argument is fixed at "3" for this service.
                 Dim myYongGubun As String = "3"
                 Dim myOutStr As String = ""
-                res = Ref.CspCashAuth.NPCashAuthCancel(osnR.Saup, myYongGubun, osnR.cashR.Kumak, osnR.cashR.Vat, 0,
+                res = Ref.PelnodexCashAuth.NPCashAuthCancel(osnR.Saup, myYongGubun, osnR.cashR.Kumak, osnR.cashR.Vat, 0,
                                                                                      osnR.sinbunNum, osnR.cashR.cashYongGubun,
                                                                                      osnR.cashR.AuthNum, osnR.cashR.Okymd, osnR.cashR.authErrorMsg, myOutStr, "")
                 If res Then

@@ -2,7 +2,7 @@ Imports System.IO
 Imports MySql.Data.MySqlClient
 Imports FarPoint.Win.Spread
 Imports System.Runtime.CompilerServices
-Imports cspModCommon
+Imports pelnodexModCommon
 
 ''' <summary>
 ''' Wraps the external 2D barcode encoder and maps program codes to barcode codes. Errors are

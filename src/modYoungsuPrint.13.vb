@@ -1,5 +1,5 @@
-Imports cspModCommon.modCommon
-Imports cspModCommon
+Imports pelnodexModCommon.modCommon
+Imports pelnodexModCommon
 
 Partial Module modYoungsuPrint
 

@@ -1,8 +1,8 @@
 Option Strict Off
 Option Explicit On
 
-Imports cspDrawPrint.clsDrawPrint
-Imports cspModCommon.modCommon
+Imports pelnodexDrawPrint.clsDrawPrint
+Imports pelnodexModCommon.modCommon
 Imports udt = priveVik.modYoungsuPrint
 
 Partial Module modYoungsuPrint
@@ -12,7 +12,7 @@ Partial Module modYoungsuPrint
     ''' Draws the variable data of one receipt onto the form. Every field is placed in layout units
     ''' offset by X and Y. The barcode block is the exception: it uses fixed rows and ignores Y.
     ''' </summary>
-    Private Sub hprintDataType3(ByVal FormPrinter As cspDrawPrint.clsDrawPrint, ByVal X As Int32, ByVal Y As Int32)
+    Private Sub hprintDataType3(ByVal FormPrinter As pelnodexDrawPrint.clsDrawPrint, ByVal X As Int32, ByVal Y As Int32)
         If _printRecord.imgBarcode IsNot Nothing Then
             ' With a CIcorpName set, the barcode sits slightly further right and lower, and the
             ' serial-number and issue-time line is not printed.

@@ -1,8 +1,8 @@
 Option Strict Off
 Option Explicit On
 
-Imports cspModCommon.modCommon
-Imports cspCalculateStructure.clsCalculateStructure
+Imports pelnodexModCommon.modCommon
+Imports pelnodexCalculateStructure.clsCalculateStructure
 Imports priveVik.modUBCare2DBarcode
 
 Partial Module modYoungsuPrint

@@ -1,7 +1,7 @@
 Imports System.Drawing.Printing
-Imports cspDrawPrint
-Imports cspModCommon
-Imports cspModComSpread
+Imports pelnodexDrawPrint
+Imports pelnodexModCommon
+Imports pelnodexModComSpread
 
 
 Partial Module modYoungsuPrint

@@ -2,10 +2,10 @@ Option Strict Off
 Option Explicit On
 
 Imports System.Drawing.Printing
-Imports cspCalculateStructure.clsCalStruct
-Imports cspDrawPrint
-Imports cspDrawPrint.clsDrawPrint
-Imports cspModCommon.modCommon
+Imports pelnodexCalculateStructure.clsCalStruct
+Imports pelnodexDrawPrint
+Imports pelnodexDrawPrint.clsDrawPrint
+Imports pelnodexModCommon.modCommon
 Imports GrapeCity.Win.PluginInputMan
 Imports GrapeCity.Spreadsheet
 

@@ -8,7 +8,7 @@ Partial Module modYoungsuPrint
     ''' imgLogo, napbuChecked and rePrint. Every position is an offset from X and Y. The form spans
     ''' X+2 to X+99 and Y+1 to Y+130, so with X = 10 the frame runs from 12 to 109.
     ''' </summary>
-    Private Sub hprintHeadingType4(ByVal dPrt As cspDrawPrint.clsDrawPrint, ByVal X As Integer, ByVal Y As Integer)
+    Private Sub hprintHeadingType4(ByVal dPrt As pelnodexDrawPrint.clsDrawPrint, ByVal X As Integer, ByVal Y As Integer)
 
         If _printRecord.logoExist Then
             ' The image box X+92..99, Y+85..92 covers the "(인)" cell at X+94..99, Y+88..90.

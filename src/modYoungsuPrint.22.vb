@@ -1,5 +1,5 @@
-Imports cspDrawPrint
-Imports cspModCommon.modCommon
+Imports pelnodexDrawPrint
+Imports pelnodexModCommon.modCommon
 
 Partial Module modYoungsuPrint
 

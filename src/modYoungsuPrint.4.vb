@@ -5,7 +5,7 @@ Imports priveVik.modYoungsuPrint.depositRecord
 Imports priveVik.modYoungsuPrint.gyulRecord
 Imports priveVik.modYoungsuPrint.gongdanSubRecords
 Imports Newtonsoft.Json.Linq
-Imports cspModCommon
+Imports pelnodexModCommon
 
 Partial Module modYoungsuPrint
 
@@ -14,7 +14,7 @@ Partial Module modYoungsuPrint
     ''' Draws one bill layout from _printRecord onto a preprinted form. Positions are offsets from X
     ''' and Y, except the barcode header, whose rows are fixed and ignore Y.
     ''' </summary>
-    Private Sub printDataTypeJ(ByVal dPrt As cspDrawPrint.clsDrawPrint, ByVal X As Integer, ByVal Y As Integer)
+    Private Sub printDataTypeJ(ByVal dPrt As pelnodexDrawPrint.clsDrawPrint, ByVal X As Integer, ByVal Y As Integer)
         Dim i As Integer, iY As Integer
         With _printRecord
             If .imgBarcode IsNot Nothing Then

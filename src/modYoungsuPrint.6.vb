@@ -3,7 +3,7 @@ Imports FarPoint.Win.Spread
 Imports FarPoint.Win.Spread.Model
 
 Imports DevComponents.DotNetBar
-Imports cspModCommon
+Imports pelnodexModCommon
 
 Partial Module modYoungsuPrint
 

@@ -1,12 +1,12 @@
 Option Strict Off
 Option Explicit On
 
-Imports cspCalculateStructure.clsInsuTypeStructure
-Imports cspCalculateStructure.clsCalculateView
+Imports pelnodexCalculateStructure.clsInsuTypeStructure
+Imports pelnodexCalculateStructure.clsCalculateView
 Imports System.Drawing.Printing
 Imports System.Data.SqlClient
 Imports System.IO.File
-Imports cspModCommon.modCommon
+Imports pelnodexModCommon.modCommon
 
 Imports System.Drawing
 

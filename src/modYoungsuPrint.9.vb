@@ -1,6 +1,6 @@
 Option Strict Off
 Option Explicit On
-Imports cspDrawPrint
+Imports pelnodexDrawPrint
 Partial Module modYoungsuPrint
 
 

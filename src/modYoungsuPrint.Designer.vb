@@ -1,8 +1,8 @@
 Imports System.Drawing.Drawing2D
-Imports cspModCommon
+Imports pelnodexModCommon
 
 Partial Module modYoungsuPrint
-    Private Sub printHeadingTypeL(dPrt As cspDrawPrint.clsDrawPrint, ByVal X As Integer, ByVal Y As Integer)
+    Private Sub printHeadingTypeL(dPrt As pelnodexDrawPrint.clsDrawPrint, ByVal X As Integer, ByVal Y As Integer)
         Dim examTitle As String = If(_printRecord.examTitle, "건강검진 영수증", "진료비 계산서·영수증")
         If _printRecord.logoExist Then
             Call dPrt.myDrawPic(_printRecord.imgLogo, X + 92, Y + 94, X + 99, Y + 101, 0, 0, 0, 0)

@@ -1,5 +1,5 @@
-Imports cspCalculateStructure
-Imports cspModCommon
+Imports pelnodexCalculateStructure
+Imports pelnodexModCommon
 
 Partial Friend Module modYoungsuPrint
     Public Const vbMillimeters As Short = 0
@@ -7,7 +7,7 @@ Partial Friend Module modYoungsuPrint
     ''' <summary>
     ''' These fields are module-level, so they are shared by every receipt printed from this module.
     ''' </summary>
-    Private _drawPrinter As New cspDrawPrint.clsDrawPrint()
+    Private _drawPrinter As New pelnodexDrawPrint.clsDrawPrint()
     Private pPage As Integer
     Private _printRecord As yongsuPrintRecord
     ''' <summary>
@@ -31,8 +31,8 @@ Partial Friend Module modYoungsuPrint
         bohumR = Format(ostR.Bon + ostR.Chung + ostR2.Bon + ostR2.Chung, "#,###")
         bigupR = Format(ostR.All100 + ostR.Bigup + ostR2.All100 + ostR2.Bigup, "#,###")
     End Sub
-    Private Sub ypRecordSetting(ByRef osnR As cspCalculateStructure.clsCalculateStructure.snRecord, ByRef ypR As yongsuPrintRecord, Optional ByVal yForm As String = "0", Optional ByVal yMaesu As Integer = 0, Optional ByVal yPrtDev As String = "", Optional ByVal examTitle As Boolean = False)
-        Dim ostR2 As cspCalculateStructure.clsCalculateStructure.stSubRecord = New cspCalculateStructure.clsCalculateStructure.stSubRecord
+    Private Sub ypRecordSetting(ByRef osnR As pelnodexCalculateStructure.clsCalculateStructure.snRecord, ByRef ypR As yongsuPrintRecord, Optional ByVal yForm As String = "0", Optional ByVal yMaesu As Integer = 0, Optional ByVal yPrtDev As String = "", Optional ByVal examTitle As Boolean = False)
+        Dim ostR2 As pelnodexCalculateStructure.clsCalculateStructure.stSubRecord = New pelnodexCalculateStructure.clsCalculateStructure.stSubRecord
         ostR2.Initialize()
         ypR.yForm = yForm
         ypR.yPages = yMaesu

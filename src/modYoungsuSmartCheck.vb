@@ -1,4 +1,4 @@
-Imports cspModCommon.modCommon
+Imports pelnodexModCommon.modCommon
 
 Module modYoungsuSmartCheck
     Public Structure smartCheckJinryoRecord
