@@ -21,7 +21,7 @@ CREATE TABLE IF NOT EXISTS sn (
   sn_time VARCHAR(100) DEFAULT '', sn_chongkumak DOUBLE DEFAULT 0, sn_chungkumak DOUBLE DEFAULT 0,
   sn_boninkumak DOUBLE DEFAULT 0, sn_bigupkumak DOUBLE DEFAULT 0, sn_memoment TEXT DEFAULT '',
   sn_username VARCHAR(100) DEFAULT '', sn_cashyongkumak DOUBLE DEFAULT 0, sn_cashyonggubun VARCHAR(100) DEFAULT '',
-  sn_sinbunnum VARCHAR(255) DEFAULT '', sn_cashyongnum VARCHAR(100) DEFAULT '', sn_jangkumak DOUBLE DEFAULT 0,
+  sn_sinbunnum VARCHAR(512) DEFAULT '', sn_cashyongnum VARCHAR(100) DEFAULT '', sn_jangkumak DOUBLE DEFAULT 0,
   sn_daebulkumak DOUBLE DEFAULT 0, sn_sanghankumak DOUBLE DEFAULT 0, sn_all100 DOUBLE DEFAULT 0,
   sn_chong DOUBLE DEFAULT 0, sn_bchung DOUBLE DEFAULT 0, sn_achong DOUBLE DEFAULT 0, sn_bchong DOUBLE DEFAULT 0,
   sn_auto INT AUTO_INCREMENT, sn_jymd VARCHAR(100) DEFAULT '', sn_jauto INT DEFAULT 0, sn_chamgo TEXT DEFAULT '',
@@ -58,7 +58,7 @@ CREATE TABLE IF NOT EXISTS snlog (
   sn_time VARCHAR(100) DEFAULT '', sn_chongkumak DOUBLE DEFAULT 0, sn_chungkumak DOUBLE DEFAULT 0,
   sn_boninkumak DOUBLE DEFAULT 0, sn_bigupkumak DOUBLE DEFAULT 0, sn_memoment TEXT DEFAULT '',
   sn_username VARCHAR(100) DEFAULT '', sn_cashyongkumak DOUBLE DEFAULT 0, sn_cashyonggubun VARCHAR(100) DEFAULT '',
-  sn_sinbunnum VARCHAR(255) DEFAULT '', sn_cashyongnum VARCHAR(100) DEFAULT '', sn_jangkumak DOUBLE DEFAULT 0,
+  sn_sinbunnum VARCHAR(512) DEFAULT '', sn_cashyongnum VARCHAR(100) DEFAULT '', sn_jangkumak DOUBLE DEFAULT 0,
   sn_daebulkumak DOUBLE DEFAULT 0, sn_sanghankumak DOUBLE DEFAULT 0, sn_all100 DOUBLE DEFAULT 0,
   sn_chong DOUBLE DEFAULT 0, sn_bchung DOUBLE DEFAULT 0, sn_achong DOUBLE DEFAULT 0, sn_bchong DOUBLE DEFAULT 0,
   sn_auto INT DEFAULT 0, sn_jymd VARCHAR(100) DEFAULT '', sn_jauto INT DEFAULT 0, sn_chamgo TEXT DEFAULT '',
@@ -171,7 +171,7 @@ CREATE TABLE IF NOT EXISTS jr (
   jr_gongje VARCHAR(100) DEFAULT '', jr_gongsang VARCHAR(100) DEFAULT '', jr_toyak DOUBLE DEFAULT 0,
   jr_chong DOUBLE DEFAULT 0, jr_bon DOUBLE DEFAULT 0, jr_chung DOUBLE DEFAULT 0, jr_bigupyeo DOUBLE DEFAULT 0,
   jr_gyobu DOUBLE DEFAULT 0, jr_chongto DOUBLE DEFAULT 0, jr_gigan DOUBLE DEFAULT 0, jr_chktime VARCHAR(100) DEFAULT '',
-  jr_username VARCHAR(100) DEFAULT '', jr_suname VARCHAR(100) DEFAULT '', jr_jumin VARCHAR(255) DEFAULT '',
+  jr_username VARCHAR(100) DEFAULT '', jr_suname VARCHAR(100) DEFAULT '', jr_jumin VARCHAR(512) DEFAULT '',
   jr_sex VARCHAR(100) DEFAULT '', jr_age DOUBLE DEFAULT 0, jr_saupkiho VARCHAR(100) DEFAULT '',
   jr_jungno VARCHAR(100) DEFAULT '', jr_piboname VARCHAR(100) DEFAULT '', jr_jongbl VARCHAR(100) DEFAULT '',
   jr_kwamok VARCHAR(100) DEFAULT '', jr_sisulkiho VARCHAR(100) DEFAULT '', jr_sjhuhyu VARCHAR(100) DEFAULT '',
@@ -200,10 +200,10 @@ CREATE TABLE IF NOT EXISTS cash (
   ca_gubun VARCHAR(100) DEFAULT '', ca_ymd VARCHAR(100) DEFAULT '', ca_number DOUBLE DEFAULT 0,
   ca_cancel VARCHAR(100) DEFAULT '', ca_sunapgu VARCHAR(100) DEFAULT '', ca_saup VARCHAR(100) DEFAULT '',
   ca_weibgu VARCHAR(100) DEFAULT '', ca_chart VARCHAR(100) DEFAULT '', ca_yuhyung VARCHAR(100) DEFAULT '',
-  ca_jinchal VARCHAR(100) DEFAULT '', ca_suname VARCHAR(100) DEFAULT '', ca_jumin VARCHAR(255) DEFAULT '',
+  ca_jinchal VARCHAR(100) DEFAULT '', ca_suname VARCHAR(100) DEFAULT '', ca_jumin VARCHAR(512) DEFAULT '',
   ca_cash DOUBLE DEFAULT 0, ca_okymd VARCHAR(100) DEFAULT '', ca_authnum VARCHAR(100) DEFAULT '',
-  ca_kumak DOUBLE DEFAULT 0, ca_vat DOUBLE DEFAULT 0, ca_svckumak DOUBLE DEFAULT 0, ca_cardno VARCHAR(255) DEFAULT '',
-  ca_endterm VARCHAR(255) DEFAULT '', ca_allot VARCHAR(100) DEFAULT '', ca_cardpass VARCHAR(100) DEFAULT '',
+  ca_kumak DOUBLE DEFAULT 0, ca_vat DOUBLE DEFAULT 0, ca_svckumak DOUBLE DEFAULT 0, ca_cardno VARCHAR(512) DEFAULT '',
+  ca_endterm VARCHAR(512) DEFAULT '', ca_allot VARCHAR(100) DEFAULT '', ca_cardpass VARCHAR(100) DEFAULT '',
   ca_prevauthnum VARCHAR(100) DEFAULT '', ca_prevokymd VARCHAR(100) DEFAULT '', ca_ptcardcd VARCHAR(100) DEFAULT '',
   ca_ptcardno VARCHAR(100) DEFAULT '', ca_username VARCHAR(100) DEFAULT '', ca_etc1 VARCHAR(100) DEFAULT '',
   ca_etc2 VARCHAR(100) DEFAULT '', ca_etc3 VARCHAR(100) DEFAULT '', ca_etc4 VARCHAR(100) DEFAULT '',
@@ -217,9 +217,9 @@ CREATE TABLE IF NOT EXISTS cashlog (
   ca_number DOUBLE DEFAULT 0, ca_cancel VARCHAR(100) DEFAULT '', ca_sunapgu VARCHAR(100) DEFAULT '',
   ca_saup VARCHAR(100) DEFAULT '', ca_weibgu VARCHAR(100) DEFAULT '', ca_chart VARCHAR(100) DEFAULT '',
   ca_yuhyung VARCHAR(100) DEFAULT '', ca_jinchal VARCHAR(100) DEFAULT '', ca_suname VARCHAR(100) DEFAULT '',
-  ca_jumin VARCHAR(255) DEFAULT '', ca_cash DOUBLE DEFAULT 0, ca_okymd VARCHAR(100) DEFAULT '',
+  ca_jumin VARCHAR(512) DEFAULT '', ca_cash DOUBLE DEFAULT 0, ca_okymd VARCHAR(100) DEFAULT '',
   ca_authnum VARCHAR(100) DEFAULT '', ca_kumak DOUBLE DEFAULT 0, ca_vat DOUBLE DEFAULT 0, ca_svckumak DOUBLE DEFAULT 0,
-  ca_cardno VARCHAR(255) DEFAULT '', ca_endterm VARCHAR(255) DEFAULT '', ca_allot VARCHAR(100) DEFAULT '',
+  ca_cardno VARCHAR(512) DEFAULT '', ca_endterm VARCHAR(512) DEFAULT '', ca_allot VARCHAR(100) DEFAULT '',
   ca_cardpass VARCHAR(100) DEFAULT '', ca_prevauthnum VARCHAR(100) DEFAULT '', ca_prevokymd VARCHAR(100) DEFAULT '',
   ca_ptcardcd VARCHAR(100) DEFAULT '', ca_ptcardno VARCHAR(100) DEFAULT '', ca_username VARCHAR(100) DEFAULT '',
   ca_etc1 VARCHAR(100) DEFAULT '', ca_etc2 VARCHAR(100) DEFAULT '', ca_etc3 VARCHAR(100) DEFAULT '',
@@ -232,7 +232,7 @@ CREATE TABLE IF NOT EXISTS card (
   ca_chart VARCHAR(100) DEFAULT '', ca_yuhyung VARCHAR(100) DEFAULT '', ca_jinchal VARCHAR(100) DEFAULT '',
   ca_suname VARCHAR(100) DEFAULT '', ca_amount DOUBLE DEFAULT 0, ca_authdate VARCHAR(100) DEFAULT '',
   ca_authnum VARCHAR(100) DEFAULT '', ca_vat DOUBLE DEFAULT 0, ca_svckumak DOUBLE DEFAULT 0,
-  ca_cardno VARCHAR(255) DEFAULT '', ca_endterm VARCHAR(255) DEFAULT '', ca_halbu VARCHAR(100) DEFAULT '',
+  ca_cardno VARCHAR(512) DEFAULT '', ca_endterm VARCHAR(512) DEFAULT '', ca_halbu VARCHAR(100) DEFAULT '',
   ca_membernum VARCHAR(100) DEFAULT '', ca_ddcflag VARCHAR(100) DEFAULT '', ca_ddcnumber VARCHAR(100) DEFAULT '',
   ca_resmsg TEXT DEFAULT '', ca_cardnm VARCHAR(100) DEFAULT '', ca_balgub VARCHAR(100) DEFAULT '',
   ca_balgubmyung VARCHAR(100) DEFAULT '', ca_meaib VARCHAR(100) DEFAULT '', ca_meaibmyung VARCHAR(100) DEFAULT '',
@@ -243,7 +243,7 @@ CREATE TABLE IF NOT EXISTS card (
   ca_smcode VARCHAR(100) DEFAULT '', ca_custid VARCHAR(100) DEFAULT '', ca_draft VARCHAR(100) DEFAULT '',
   ca_tax VARCHAR(100) DEFAULT '', ca_servfee VARCHAR(100) DEFAULT '', ca_track21 VARCHAR(100) DEFAULT '',
   ca_track22 VARCHAR(100) DEFAULT '', ca_cardinfo VARCHAR(100) DEFAULT '', ca_msg1 TEXT DEFAULT '',
-  ca_customname VARCHAR(100) DEFAULT '', ca_msg2 TEXT DEFAULT '', ca_trackdata VARCHAR(255) DEFAULT '',
+  ca_customname VARCHAR(100) DEFAULT '', ca_msg2 TEXT DEFAULT '', ca_trackdata VARCHAR(512) DEFAULT '',
   ca_gift VARCHAR(100) DEFAULT '', ca_junmun TEXT DEFAULT '', ca_sugi VARCHAR(100) DEFAULT '',
   ca_enctype VARCHAR(100) DEFAULT '', PRIMARY KEY (ca_ymd, ca_number, ca_cancel, ca_authnum)
 );
@@ -253,7 +253,7 @@ CREATE TABLE IF NOT EXISTS cardlog (
   ca_weibgu VARCHAR(100) DEFAULT '', ca_chart VARCHAR(100) DEFAULT '', ca_yuhyung VARCHAR(100) DEFAULT '',
   ca_jinchal VARCHAR(100) DEFAULT '', ca_suname VARCHAR(100) DEFAULT '', ca_amount DOUBLE DEFAULT 0,
   ca_authdate VARCHAR(100) DEFAULT '', ca_authnum VARCHAR(100) DEFAULT '', ca_vat DOUBLE DEFAULT 0,
-  ca_svckumak DOUBLE DEFAULT 0, ca_cardno VARCHAR(255) DEFAULT '', ca_endterm VARCHAR(255) DEFAULT '',
+  ca_svckumak DOUBLE DEFAULT 0, ca_cardno VARCHAR(512) DEFAULT '', ca_endterm VARCHAR(512) DEFAULT '',
   ca_halbu VARCHAR(100) DEFAULT '', ca_membernum VARCHAR(100) DEFAULT '', ca_ddcflag VARCHAR(100) DEFAULT '',
   ca_ddcnumber VARCHAR(100) DEFAULT '', ca_resmsg TEXT DEFAULT '', ca_cardnm VARCHAR(100) DEFAULT '',
   ca_balgub VARCHAR(100) DEFAULT '', ca_balgubmyung VARCHAR(100) DEFAULT '', ca_meaib VARCHAR(100) DEFAULT '',
@@ -265,7 +265,7 @@ CREATE TABLE IF NOT EXISTS cardlog (
   ca_draft VARCHAR(100) DEFAULT '', ca_tax VARCHAR(100) DEFAULT '', ca_servfee VARCHAR(100) DEFAULT '',
   ca_track21 VARCHAR(100) DEFAULT '', ca_track22 VARCHAR(100) DEFAULT '', ca_cardinfo VARCHAR(100) DEFAULT '',
   ca_msg1 TEXT DEFAULT '', ca_customname VARCHAR(100) DEFAULT '', ca_msg2 TEXT DEFAULT '', ca_junmun TEXT DEFAULT '',
-  ca_trackdata VARCHAR(255) DEFAULT '', ca_gift VARCHAR(100) DEFAULT '', ca_sysdate VARCHAR(100) DEFAULT '',
+  ca_trackdata VARCHAR(512) DEFAULT '', ca_gift VARCHAR(100) DEFAULT '', ca_sysdate VARCHAR(100) DEFAULT '',
   ca_comname VARCHAR(100) DEFAULT '', ca_enctype VARCHAR(100) DEFAULT '', KEY (ca_ymd, ca_number)
 );
 CREATE TABLE IF NOT EXISTS misu (
@@ -301,7 +301,7 @@ CREATE TABLE IF NOT EXISTS jsd (
   jsd_gubun VARCHAR(100) DEFAULT '', jsd_ymd VARCHAR(100) DEFAULT '', KEY (jsd_chart, jsd_ymd)
 );
 CREATE TABLE IF NOT EXISTS piinformation (
-  pi_chk2 VARCHAR(100) DEFAULT '', pi_jumin VARCHAR(255) DEFAULT '', pi_yoyangkiho VARCHAR(100) DEFAULT '',
+  pi_chk2 VARCHAR(100) DEFAULT '', pi_jumin VARCHAR(512) DEFAULT '', pi_yoyangkiho VARCHAR(100) DEFAULT '',
   KEY (pi_yoyangkiho)
 );
 CREATE TABLE IF NOT EXISTS gb (
@@ -647,11 +647,6 @@ CREATE TABLE IF NOT EXISTS trustmemo LIKE pvtemplate.trustmemo;
 CREATE TABLE IF NOT EXISTS wj (
   wj_auto INT AUTO_INCREMENT, wj_birthday VARCHAR(100) DEFAULT '', wj_black VARCHAR(100) DEFAULT '',
   wj_bunji VARCHAR(100) DEFAULT '', wj_chamgo TEXT DEFAULT '', wj_chart VARCHAR(100) DEFAULT '',
-  wj_ect1 VARCHAR(100) DEFAULT '', wj_ect10 VARCHAR(100) DEFAULT '', wj_ect11 VARCHAR(100) DEFAULT '',
-  wj_ect12 VARCHAR(100) DEFAULT '', wj_ect13 VARCHAR(100) DEFAULT '', wj_ect14 VARCHAR(100) DEFAULT '',
-  wj_ect15 VARCHAR(100) DEFAULT '', wj_ect2 VARCHAR(100) DEFAULT '', wj_ect3 VARCHAR(100) DEFAULT '',
-  wj_ect4 VARCHAR(100) DEFAULT '', wj_ect5 VARCHAR(100) DEFAULT '', wj_ect6 VARCHAR(100) DEFAULT '',
-  wj_ect7 VARCHAR(100) DEFAULT '', wj_ect8 VARCHAR(100) DEFAULT '', wj_ect9 VARCHAR(100) DEFAULT '',
   wj_email VARCHAR(100) DEFAULT '', wj_enctype VARCHAR(100) DEFAULT '', wj_etc1 VARCHAR(100) DEFAULT '',
   wj_etc10 VARCHAR(100) DEFAULT '', wj_etc11 VARCHAR(100) DEFAULT '', wj_etc12 VARCHAR(100) DEFAULT '',
   wj_etc13 VARCHAR(100) DEFAULT '', wj_etc14 VARCHAR(100) DEFAULT '', wj_etc15 VARCHAR(100) DEFAULT '',
@@ -659,7 +654,7 @@ CREATE TABLE IF NOT EXISTS wj (
   wj_etc5 VARCHAR(100) DEFAULT '', wj_etc6 VARCHAR(100) DEFAULT '', wj_etc7 VARCHAR(100) DEFAULT '',
   wj_etc8 VARCHAR(100) DEFAULT '', wj_etc9 VARCHAR(100) DEFAULT '', wj_fymd VARCHAR(100) DEFAULT '',
   wj_gongje VARCHAR(100) DEFAULT '', wj_hanbang VARCHAR(100) DEFAULT '', wj_hptel VARCHAR(100) DEFAULT '',
-  wj_ibdc VARCHAR(100) DEFAULT '', wj_jinchal VARCHAR(100) DEFAULT '', wj_jumin VARCHAR(255) DEFAULT '',
+  wj_ibdc VARCHAR(100) DEFAULT '', wj_jinchal VARCHAR(100) DEFAULT '', wj_jumin VARCHAR(512) DEFAULT '',
   wj_juso VARCHAR(100) DEFAULT '', wj_kwamok VARCHAR(100) DEFAULT '', wj_lymd VARCHAR(100) DEFAULT '',
   wj_mansung VARCHAR(100) DEFAULT '', wj_memo TEXT DEFAULT '', wj_post VARCHAR(100) DEFAULT '', wj_ptseq INT DEFAULT 0,
   wj_sex VARCHAR(100) DEFAULT '', wj_suname VARCHAR(100) DEFAULT '', wj_tel VARCHAR(100) DEFAULT '',
@@ -668,7 +663,7 @@ CREATE TABLE IF NOT EXISTS wj (
 );
 CREATE TABLE IF NOT EXISTS wjlog (
   wj_logauto INT AUTO_INCREMENT, wj_logtime VARCHAR(100) DEFAULT '', wj_auto INT DEFAULT 0, wj_chk INT DEFAULT 0,
-  wj_chart VARCHAR(100) DEFAULT '', wj_suname VARCHAR(100) DEFAULT '', wj_jumin VARCHAR(255) DEFAULT '',
+  wj_chart VARCHAR(100) DEFAULT '', wj_suname VARCHAR(100) DEFAULT '', wj_jumin VARCHAR(512) DEFAULT '',
   wj_tel VARCHAR(100) DEFAULT '', wj_post VARCHAR(100) DEFAULT '', wj_bunji VARCHAR(100) DEFAULT '',
   wj_gongje VARCHAR(100) DEFAULT '', wj_fymd VARCHAR(100) DEFAULT '', wj_lymd VARCHAR(100) DEFAULT '',
   wj_chamgo TEXT DEFAULT '', wj_kwamok VARCHAR(100) DEFAULT '', wj_jinchal VARCHAR(100) DEFAULT '',
@@ -688,7 +683,7 @@ CREATE TABLE IF NOT EXISTS it (
   it_chamgo TEXT DEFAULT '', it_chart VARCHAR(100) DEFAULT '', it_dc VARCHAR(100) DEFAULT '',
   it_enctype VARCHAR(100) DEFAULT '', it_fymd VARCHAR(100) DEFAULT '', it_gongsang VARCHAR(100) DEFAULT '',
   it_gubun VARCHAR(100) DEFAULT '', it_ibymd VARCHAR(100) DEFAULT '', it_jinchal VARCHAR(100) DEFAULT '',
-  it_jumin VARCHAR(255) DEFAULT '', it_sex VARCHAR(100) DEFAULT '', it_suname VARCHAR(100) DEFAULT '',
+  it_jumin VARCHAR(512) DEFAULT '', it_sex VARCHAR(100) DEFAULT '', it_suname VARCHAR(100) DEFAULT '',
   it_tetime VARCHAR(100) DEFAULT '', it_teymd VARCHAR(100) DEFAULT '', PRIMARY KEY (it_auto), KEY (it_chart, it_ibymd)
 );
 CREATE TABLE IF NOT EXISTS ich (
@@ -711,7 +706,7 @@ CREATE TABLE IF NOT EXISTS nmessage4in (
   msg4_auto INT AUTO_INCREMENT, msg4_saup VARCHAR(100) DEFAULT '', msg4_weibgu VARCHAR(100) DEFAULT '',
   msg4_chart VARCHAR(100) DEFAULT '', msg4_yuhyung VARCHAR(100) DEFAULT '', msg4_ibymd VARCHAR(100) DEFAULT '',
   msg4_chymd VARCHAR(100) DEFAULT '', msg4_teymd VARCHAR(100) DEFAULT '', msg4_jabo VARCHAR(100) DEFAULT '',
-  msg4_kwamok VARCHAR(100) DEFAULT '', msg4_gubun VARCHAR(100) DEFAULT '', msg4_jumin VARCHAR(255) DEFAULT '',
+  msg4_kwamok VARCHAR(100) DEFAULT '', msg4_gubun VARCHAR(100) DEFAULT '', msg4_jumin VARCHAR(512) DEFAULT '',
   msg4_suname VARCHAR(100) DEFAULT '', msg4_jongbl VARCHAR(100) DEFAULT '', msg4_ilsu DOUBLE DEFAULT 0,
   msg4_toyakilsu DOUBLE DEFAULT 0, msg4_bonkumak DOUBLE DEFAULT 0, msg4_dmdkumak DOUBLE DEFAULT 0,
   msg4_chungkumak DOUBLE DEFAULT 0, msg4_dmdrest DOUBLE DEFAULT 0, msg4_skcode VARCHAR(100) DEFAULT '',
