@@ -295,6 +295,7 @@ CREATE TABLE IF NOT EXISTS medisunap (
   mh_halbu VARCHAR(100) DEFAULT '', mh_payid VARCHAR(100) DEFAULT '', mh_retcd VARCHAR(100) DEFAULT '',
   mh_snauto INT DEFAULT 0, PRIMARY KEY (mh_auto), KEY (mh_snauto)
 );
+-- modBill.6 checks it as MediSunap, the SQL names medisunap: with lower_case_table_names=1 this is a no-op.
 CREATE TABLE IF NOT EXISTS MediSunap LIKE medisunap;
 CREATE TABLE IF NOT EXISTS jsd (
   jsd_chart VARCHAR(100) DEFAULT '', jsd_chk VARCHAR(100) DEFAULT '', jsd_etc1 VARCHAR(100) DEFAULT '',
@@ -322,7 +323,7 @@ CREATE TABLE IF NOT EXISTS brsmslist (
 );
 CREATE TABLE IF NOT EXISTS snbaseinfo (
   sinfo_itauto INT DEFAULT 0, sinfo_chart VARCHAR(100) DEFAULT '', sinfo_ibymd VARCHAR(100) DEFAULT '',
-  sinfo_ymd VARCHAR(100) DEFAULT '', sinfo_lastymd VARCHAR(100) DEFAULT '', sinfo_kind VARCHAR(100) DEFAULT '',
+  sinfo_ymd VARCHAR(100) DEFAULT '', sinfo_lastymd VARCHAR(100) DEFAULT '99991231', sinfo_kind VARCHAR(100) DEFAULT '',
   sinfo_engagekumak DOUBLE DEFAULT 0, sinfo_engagedaykumak DOUBLE DEFAULT 0, sinfo_calmethod VARCHAR(100) DEFAULT '',
   sinfo_calday VARCHAR(100) DEFAULT '', sinfo_snday VARCHAR(100) DEFAULT '', sinfo_notcalculate VARCHAR(100) DEFAULT '',
   sinfo_addbigup VARCHAR(100) DEFAULT '', sinfo_carekumak DOUBLE DEFAULT 0, sinfo_caredaykumak DOUBLE DEFAULT 0,
@@ -872,4 +873,5 @@ CREATE TABLE IF NOT EXISTS snbatchmoneylog LIKE pvtemplate.snbatchmoneylog;
 USE consultdb;
 CREATE TABLE IF NOT EXISTS snb_stat LIKE pvtemplate.snb_stat;
 
--- jinryo1 / hjinryo1 (WSREC.JinryoDir/MisDir & Saup) hold only month tables jr/cjr/kb<yyyyMM>, made at run time from pvtemplate.
+-- jinryo1 / hjinryo1 (WSREC.JinryoDir/MisDir & Saup) hold only month tables: jr/cjr<yyyyMM> made by TableCreate,
+-- kb<yyyyMM> only read by modBill.20 (its template is pvtemplate.kb).
