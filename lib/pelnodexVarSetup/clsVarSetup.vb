@@ -37,21 +37,21 @@ Namespace pelnodexVarSetup
 
         ''' <summary>Loads WSREC, WKSREC and BaseListR from the settings tables of con's database.</summary>
         Public Shared Sub SetupRead(con As MySqlConnection)
-            Dim ws As Object = New wsRecord
+            Dim ws As ValueType = New wsRecord
             FieldBlank(ws)
             For Each r As DataRow In My_SELECT(con, "SELECT ws_key, ws_value FROM wsrec", "").Rows
                 FieldSet(ws, r("ws_key") & "", r("ws_value") & "")
             Next
             WSREC = ws
             For i As Integer = 0 To UBound(WKSREC)
-                Dim b As Object = WKSREC(i) : FieldBlank(b) : WKSREC(i) = b
+                Dim b As ValueType = WKSREC(i) : FieldBlank(b) : WKSREC(i) = b
             Next
             Dim dt As DataTable = My_SELECT(con, "SELECT wk_saup, wk_key, wk_value FROM wksrec ORDER BY wk_saup", "")
             For Each r As DataRow In dt.Rows
                 Dim s As Integer = CInt(Val(r("wk_saup") & ""))
                 If s > UBound(WKSREC) Then ReDim Preserve WKSREC(s)
-                Dim wk As Object = WKSREC(s)
-                If wk.Yoyangno Is Nothing Then FieldBlank(wk)
+                Dim wk As ValueType = WKSREC(s)
+                If WKSREC(s).Yoyangno Is Nothing Then FieldBlank(wk)
                 FieldSet(wk, r("wk_key") & "", r("wk_value") & "")
                 WKSREC(s) = wk
             Next
@@ -75,14 +75,14 @@ Namespace pelnodexVarSetup
         End Function
 
         ' Sets every String field of a boxed record to "".
-        Friend Shared Sub FieldBlank(rec As Object)
+        Friend Shared Sub FieldBlank(rec As ValueType)
             For Each f In rec.GetType().GetFields()
                 If f.FieldType Is GetType(String) Then f.SetValue(rec, "")
             Next
         End Sub
 
         ' Sets the field named key of a boxed record from its text value.
-        Friend Shared Sub FieldSet(rec As Object, key As String, value As String)
+        Friend Shared Sub FieldSet(rec As ValueType, key As String, value As String)
             Dim f = rec.GetType().GetField(Trim(key), Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
             If f Is Nothing Then Exit Sub
             If f.FieldType Is GetType(Boolean) Then
