@@ -34,7 +34,7 @@ Namespace pelnodexModCommon
         End Function
 
         ''' <summary>Runs a statement in database db; lastId gets the AUTO_INCREMENT value it made.</summary>
-        Public Sub My_EXECUTE(con As MySqlConnection, sql As String, db As String, Optional ByRef lastId As Double = 0)
+        Public Sub My_EXECUTE(con As MySqlConnection, sql As String, Optional db As String = "", Optional ByRef lastId As Double = 0)
             UseDb(con, db)
             Using cmd As New MySqlCommand(sql, con)
                 cmd.ExecuteNonQuery()
@@ -177,6 +177,20 @@ Namespace pelnodexModCommon
                                         CType(s, Control).Text = Format(v, "#,##0.##").TrimEnd("."c)
                                     End Sub
             Next
+        End Sub
+
+        ''' <summary>Asks for a text and moves to the first row of sheet sheetIndex whose column col holds it.</summary>
+        Public Sub SprSearchShow(spr As Object, sheetIndex As Integer, col As Integer, caption As Object)
+            Dim find As String = Trim(InputBox(Trim(caption & "") & " 검색", "검색"))
+            If find = "" Then Exit Sub
+            Dim sh = spr.Sheets(sheetIndex)
+            For r As Integer = 0 To sh.RowCount - 1
+                If InStr(sh.Cells(r, col).Text & "", find, CompareMethod.Text) > 0 Then
+                    sh.SetActiveCell(r, col)
+                    Exit Sub
+                End If
+            Next
+            Msg("[" & find & "] 을(를) 찾을 수 없습니다.", MessageBoxButtons.OK, 1, "")
         End Sub
 
         ''' <summary>The boxes select their whole text on entering.</summary>
@@ -354,13 +368,13 @@ Namespace pelnodexModCommon
         ' Age and sex
         '----------------------------------------------------------------------------------------
 
-        ''' <summary>The full age on ymd of one born on birthday (yyyyMMdd), as "45세".</summary>
+        ''' <summary>The full age on ymd of one born on birthday (yyyyMMdd), as " 45세" (the first three characters are the number).</summary>
         Public Function AgeCalculate(ymd As String, birthday As String) As String
             Dim y As String = Replace(Trim(ymd & ""), "-", ""), b As String = Replace(Trim(birthday & ""), "-", "")
             If y.Length < 8 OrElse b.Length < 8 Then Return ""
             Dim age As Integer = CInt(Val(y.Substring(0, 4))) - CInt(Val(b.Substring(0, 4)))
             If y.Substring(4, 4) < b.Substring(4, 4) Then age -= 1
-            Return age & "세"
+            Return CStr(age).PadLeft(3) & "세"
         End Function
 
         ''' <summary>The full age on ymd of the holder of an ID number (yyMMdd-Gnnnnnn).</summary>
