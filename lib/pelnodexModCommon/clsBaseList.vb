@@ -16,7 +16,7 @@ Namespace pelnodexModCommon
             Public 서면수취 As Boolean
         End Class
         Public Class 실손보험청구Record
-            Public CIUse As Boolean
+            Public CIUse As String = ""
             Public CIcorpName As String = ""
             Public CIport As String = ""
             Public CIsms As String = ""
