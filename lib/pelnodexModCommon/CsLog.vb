@@ -15,7 +15,7 @@ Namespace pelnodexModCommon
 
     ''' <summary>
     ''' Audit copies: the rows of db.table matched by a WHERE tail ("AND ...") are copied into
-    ''' cs2002log.&lt;table&gt;log, whose columns are the table's own plus log_kind, log_user and log_time.
+    ''' cs2002log.&lt;table&gt;log, whose columns are the table's own plus log_kind, log_user and log_date (yyyyMMddHHmmss).
     ''' </summary>
     Public Class CsLog
 
@@ -23,8 +23,8 @@ Namespace pelnodexModCommon
             Dim cols = DpQuery(Of String)(myCon, "SELECT column_name FROM information_schema.columns WHERE table_schema = @db AND table_name = @table ORDER BY ordinal_position",
                                           New With {db, table}, "").ToList()
             Dim list As String = String.Join(", ", cols.Select(Function(c) "`" & c & "`"))
-            Dim sql As String = "INSERT INTO cs2002log.`" & table & "log` (" & list & ", log_kind, log_user, log_time) "
-            sql &= " SELECT " & list & ", @kind, @userId, NOW() FROM `" & db & "`.`" & table & "` WHERE 1=1 " & whereClause
+            Dim sql As String = "INSERT INTO cs2002log.`" & table & "log` (" & list & ", log_kind, log_user, log_date) "
+            sql &= " SELECT " & list & ", @kind, @userId, DATE_FORMAT(NOW(), '%Y%m%d%H%i%S') FROM `" & db & "`.`" & table & "` WHERE 1=1 " & whereClause
             DpExecute(myCon, sql, New With {.kind = kind.ToString(), userId}, db)
         End Sub
 

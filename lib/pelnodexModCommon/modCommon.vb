@@ -347,13 +347,13 @@ Namespace pelnodexModCommon
             Return DecryptValue(Trim(dt.Rows(0)("wjjumin") & ""), Trim(dt.Rows(0)("wj_enctype") & ""))
         End Function
 
-        ''' <summary>The doctor of an admission as of ymd (its row in force then); bscode gets the room.</summary>
+        ''' <summary>The doctor of an admission as of ymd, from its room/doctor history bsh; bscode gets the room.</summary>
         Public Function bshJinchalSeek(con As MySqlConnection, chart As String, ibymd As String, ymd As String, Optional ByRef bscode As String = "") As String
-            Dim dt = DpTable(con, "SELECT it_jinchal, it_bscode FROM it WHERE it_chart = @chart AND it_ibymd = @ibymd AND it_fymd <= @ymd ORDER BY it_fymd DESC, it_auto DESC LIMIT 1",
+            Dim dt = DpTable(con, "SELECT bsh_jinchal, bsh_bscode FROM bsh WHERE bsh_chart = @chart AND bsh_ibymd = @ibymd AND bsh_ymd <= @ymd ORDER BY bsh_ymd DESC LIMIT 1",
                              New With {chart, ibymd, ymd}, WSREC.DBDir)
             If dt.Rows.Count = 0 Then Return ""
-            bscode = Trim(dt.Rows(0)("it_bscode") & "")
-            Return Trim(dt.Rows(0)("it_jinchal") & "")
+            bscode = Trim(dt.Rows(0)("bsh_bscode") & "")
+            Return Trim(dt.Rows(0)("bsh_jinchal") & "")
         End Function
 
         ''' <summary>The institution number of a trust institution (table dp); myung gets its name.</summary>
