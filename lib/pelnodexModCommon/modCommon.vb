@@ -402,8 +402,8 @@ Namespace pelnodexModCommon
 
         ''' <summary>Logs the user's entry into program; returns the log row's number.</summary>
         Public Function LoginLogInsert(user As clsVarSetup.userRecord, program As String) As Double
-            UseDb(myCon, "cs2002log")
-            Using cmd As New MySqlCommand("INSERT INTO loginlog (ll_id, ll_name, ll_program, ll_comname, ll_intime) VALUES (@id, @name, @program, @comname, NOW())", myCon)
+            UseDb(myCon, "")
+            Using cmd As New MySqlCommand("INSERT INTO cs2002log.loginlog (ll_id, ll_name, ll_program, ll_comname, ll_intime) VALUES (@id, @name, @program, @comname, NOW())", myCon)
                 cmd.Parameters.AddWithValue("@id", user.ID & "")
                 cmd.Parameters.AddWithValue("@name", user.Name & "")
                 cmd.Parameters.AddWithValue("@program", program & "")
@@ -415,7 +415,7 @@ Namespace pelnodexModCommon
 
         ''' <summary>Stamps the leaving time on log row auto.</summary>
         Public Sub LoginLogInsert_Out(auto As Double)
-            DpExecute(myCon, "UPDATE loginlog SET ll_outtime = NOW() WHERE ll_auto = @auto", New With {auto}, "cs2002log")
+            DpExecute(myCon, "UPDATE cs2002log.loginlog SET ll_outtime = NOW() WHERE ll_auto = @auto", New With {auto}, "")
         End Sub
 
         ''' <summary>Fills a closing-period combo: 1 심야2, 2 정상, 3 심야1 (the code is the first character).</summary>
