@@ -171,7 +171,7 @@ Namespace pelnodexModCommon
                                            If Not (Char.IsDigit(e.KeyChar) OrElse Char.IsControl(e.KeyChar) OrElse e.KeyChar = "."c OrElse (e.KeyChar = "-"c AndAlso min < 0)) Then e.Handled = True
                                        End Sub
                 AddHandler b.Leave, Sub(s, e)
-                                        Dim v As Double = tVal(CType(s, Control).Text)
+                                        Dim v As Double = myVal(CType(s, Control).Text)
                                         If v < min Then v = min
                                         If v > max Then v = max
                                         CType(s, Control).Text = Format(v, "#,##0.##").TrimEnd("."c)
@@ -200,14 +200,9 @@ Namespace pelnodexModCommon
             Next
         End Sub
 
-        ''' <summary>The number in a text, commas allowed.</summary>
-        Public Function tVal(text As Object) As Double
-            Return Val(Replace(Trim(text & ""), ",", ""))
-        End Function
-
         ''' <summary>Val that takes any value (Nothing, DBNull, text with commas).</summary>
         Public Function myVal(value As Object) As Double
-            Return tVal(value)
+            Return Val(Replace(Trim(value & ""), ",", ""))
         End Function
 
         ''' <summary>
