@@ -12,7 +12,8 @@ Namespace pelnodexModCommon
         Public myCon As MySqlConnection
         Public WSREC As clsVarSetup.wsRecord
         Public WKSREC(9) As clsVarSetup.wksRecord
-        Public BaseListR As New clsBaseList.BaseListRecord
+        Public BaseListR As New BaseListRecord
+        Public clsBaseList As New BaseListStore
         Public USERNAME As String = ""
         Public COMNAME As String = Environment.MachineName
         Public BasePath As String = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("\"c, "/"c)

@@ -55,7 +55,7 @@ Namespace pelnodexVarSetup
                 FieldSet(wk, r("wk_key") & "", r("wk_value") & "")
                 WKSREC(s) = wk
             Next
-            BaseListR = pelnodexModCommon.clsBaseList.BaseListRead(con, WSREC.DBDir)
+            BaseListR = pelnodexModCommon.BaseListRecord.Read(con, WSREC.DBDir)
         End Sub
 
         ''' <summary>Reads the user row of id into usr; False when the id is empty or unknown.</summary>
