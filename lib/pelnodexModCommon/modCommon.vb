@@ -336,6 +336,14 @@ Namespace pelnodexModCommon
             Return CodeMyungSeek("유형", yuhyung)
         End Function
 
+        ''' <summary>A patient's coverage shown in one cell: the 유형 name, then the 종별 and 공상 names when the row has them.</summary>
+        Public Function yuhyungCategorySeek(yuhyung As String, jongbl As String, gongsang As String, Optional ymd As String = "", Optional mode As Integer = 0) As String
+            Dim r As String = yuhyungNameSeek(yuhyung)
+            If Trim(jongbl & "") <> "" Then r = Trim(r & " " & CodeMyungSeek("종별", jongbl))
+            If Trim(gongsang & "") <> "" Then r = Trim(r & " " & CodeMyungSeek("공상", gongsang))
+            Return r
+        End Function
+
         ''' <summary>The patient's ID number, decrypted.</summary>
         Public Function wjJuminSeek(chart As String, Optional encType As String = "") As String
             Dim dt = DpTable(myCon, "SELECT " & Decryptsql("wj_jumin", "wjjumin") & ", wj_enctype FROM wj WHERE wj_chart = @chart", New With {chart}, WSREC.DBDir)
