@@ -77,7 +77,7 @@ Friend Module modDetailPrint
                            For i As Integer = 0 To head.Length - 1
                                g.DrawString(head(i), f, Brushes.Black, 40, 70 + i * 16)
                            Next
-                           Dim x() As Integer = {40, 110, 190, 400, 460, 500, 540, 580, 640, 700, 760, 820}
+                           Dim x() As Integer = {30, 95, 160, 360, 420, 460, 500, 540, 600, 660, 720, 780}
                            Dim y As Integer = 130
                            For c As Integer = 0 To dt.Columns.Count - 1
                                g.DrawString(dt.Columns(c).ColumnName, f, Brushes.Black, x(c), y)
