@@ -754,7 +754,7 @@ L0:
         Dim ftpDelReq As FtpWebRequest
         Dim ftpDirReq As FtpWebRequest
 
-        ftpDirUri = "ftp://203.0.113.11/cs2002/EMR/image/" & String.Format("{0}", WKSREC(1).Yoyangno)
+        ftpDirUri = "ftp://" & modCommon.clientSetupRead("메디홈", "FTP") & "/cs2002/EMR/image/" & String.Format("{0}", WKSREC(1).Yoyangno)
 
         ftpDirReq = DirectCast(WebRequest.Create(ftpDirUri), FtpWebRequest)
 
@@ -873,7 +873,7 @@ L0:
         Dim ftpDelReq As FtpWebRequest
         Dim ftpDirReq As FtpWebRequest
 
-        ftpDirUri = "ftp://203.0.113.11/cs2002/EMR/image/" & String.Format("{0}", WKSREC(1).Yoyangno)
+        ftpDirUri = "ftp://" & modCommon.clientSetupRead("메디홈", "FTP") & "/cs2002/EMR/image/" & String.Format("{0}", WKSREC(1).Yoyangno)
 
         ftpDirReq = DirectCast(WebRequest.Create(ftpDirUri), FtpWebRequest)
 

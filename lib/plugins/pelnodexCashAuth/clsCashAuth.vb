@@ -6,8 +6,8 @@ Imports Terminal
 Public Class clsCashAuth
 
     ''' <summary> KOCES 현금영수증: mode "1" 승인, "2" 취소 </summary>
-    Public Function KOCESCashAuthCancel(ByVal mode As String, ByVal Saup As String, ByVal Jumin As String, ByVal Kumak As Double,
-                                        ByVal Vat As Double, ByVal svcKumak As Double, ByRef AuthNum As String, ByRef Okymd As String,
+    Public Function KOCESCashAuthCancel(ByVal mode As String, ByVal Saup As String, ByVal Jumin As String, ByVal Kumak As Object,
+                                        ByVal Vat As Object, ByVal svcKumak As Object, ByRef AuthNum As String, ByRef Okymd As String,
                                         ByRef ResCode As String, ByVal cashYongGubun As String, ByVal spinYn As String,
                                         Optional ByVal NotMsg As Boolean = False, Optional ByVal prevAuthNum As String = "",
                                         Optional ByVal prevOkymd As String = "", Optional ByVal cancelReason As String = "",
@@ -16,8 +16,8 @@ Public Class clsCashAuth
     End Function
 
     ''' <summary> 이티인티 현금영수증 취소 </summary>
-    Public Function ITInTCashCancel(ByVal Saup As String, ByVal Number As String, ByVal Jumin As String, ByVal Kumak As Double,
-                                    ByVal Cancel As Double, ByVal Vat As Double, ByVal svcKumak As Double, ByRef AuthNum As String,
+    Public Function ITInTCashCancel(ByVal Saup As String, ByVal Number As String, ByVal Jumin As String, ByVal Kumak As Object,
+                                    ByVal Cancel As Object, ByVal Vat As Object, ByVal svcKumak As Object, ByRef AuthNum As String,
                                     ByRef Okymd As String, ByRef ResCode As String, ByVal cashYongGubun As String, ByVal spinYn As String,
                                     ByVal prevAuthNum As String, ByVal prevOkymd As String, ByVal NotMsg As Boolean,
                                     ByVal cancelReason As String, ByRef errMsg As String) As Boolean
@@ -25,8 +25,8 @@ Public Class clsCashAuth
     End Function
 
     ''' <summary> NP 현금영수증: code "3" 승인, "4" 취소. outData = "결과|승인번호|승인일자" </summary>
-    Public Function NPCashAuthCancel(ByVal Saup As String, ByVal code As String, ByVal Kumak As Double, ByVal Vat As Double,
-                                     ByVal svcKumak As Double, ByVal sinbunNum As String, ByVal cashYongGubun As String,
+    Public Function NPCashAuthCancel(ByVal Saup As String, ByVal code As String, ByVal Kumak As Object, ByVal Vat As Object,
+                                     ByVal svcKumak As Object, ByVal sinbunNum As String, ByVal cashYongGubun As String,
                                      ByRef AuthNum As String, ByRef Okymd As String, ByRef errMsg As String,
                                      ByRef outData As String, ByVal prevAuthNum As String) As Boolean
         Dim resCode As String = ""
@@ -35,10 +35,10 @@ Public Class clsCashAuth
         Return True
     End Function
 
-    Private Function cashRequest(approve As Boolean, Kumak As Double, prevAuthNum As String, ByRef AuthNum As String,
+    Private Function cashRequest(approve As Boolean, Kumak As Object, prevAuthNum As String, ByRef AuthNum As String,
                                  ByRef Okymd As String, ByRef ResCode As String, ByRef errMsg As String) As Boolean
         Dim authTime As String = ""
-        If Not VanTerminal.Request(approve, Kumak, prevAuthNum, AuthNum, authTime, errMsg) Then
+        If Not VanTerminal.Request(approve, Val(Kumak), prevAuthNum, AuthNum, authTime, errMsg) Then
             ResCode = "9999"
             Return False
         End If

@@ -2,7 +2,7 @@
 Public Class clsChPrint
 
     Public Sub chPrint(ByVal con As Object, ByVal wsRec As Object, ByVal wksRec As Object, ByVal snR As Object, ByVal usrR As Object,
-                       ByVal rePrint As Boolean, ByVal Gyobu As Integer, ByVal magamGu As Integer,
+                       ByVal rePrint As Boolean, ByVal Gyobu As Object, ByVal magamGu As Object,
                        Optional ByVal o1 As Object = Nothing, Optional ByVal o2 As Object = Nothing, Optional ByVal o3 As Object = Nothing,
                        Optional ByVal o4 As Object = Nothing, Optional ByVal o5 As Object = Nothing, Optional ByVal o6 As Object = Nothing,
                        Optional ByVal o7 As Object = Nothing, Optional ByVal prtDialog As Boolean = True,
@@ -10,7 +10,7 @@ Public Class clsChPrint
         Dim hos As Object = wksRec(CInt(Val(snR.Saup)))
         Dim lines As New List(Of String)
         lines.Add(hos.SangHo & "  (요양기관기호 " & hos.Yoyangno & ")  " & hos.TelNo)
-        lines.Add("교부번호: " & snR.Ymd & "-" & Format(Gyobu, "00000"))
+        lines.Add("교부번호: " & snR.Ymd & "-" & Format(Val(Gyobu), "00000"))
         lines.Add("환자: " & snR.Chart & " " & snR.Suname)
         lines.Add("")
         If snR.slR IsNot Nothing Then

@@ -27,8 +27,8 @@ Public Class clsEMRJupsu
     ''' <summary> 중간수납 / 퇴원수납 결제 안내 SMS: 결제 링크 인자(JSON), 금액, QR 주소를 받는 사람 번호로 보낸다. </summary>
     Public Sub MHMiddleSunapSMS(ByVal cmd As String, ByVal Chart As String, ByVal Suname As String, ByVal Yoyangno As String,
                                 ByVal LinkArgs As String, ByVal SunapGubun As String, ByVal DeptCode As String, ByVal DrName As String,
-                                ByVal MisuGigan As String, ByVal SunapKumak As Double, ByVal QRurl As String, ByVal HPnums As String,
-                                ByVal snbAuto As Double)
+                                ByVal MisuGigan As String, ByVal SunapKumak As Object, ByVal QRurl As String, ByVal HPnums As String,
+                                ByVal snbAuto As Object)
         MediHomeGateway.Send(cmd, Yoyangno, Chart, HPnums,
                              String.Join("|", Suname, SunapGubun, DeptCode, DrName, MisuGigan, SunapKumak, QRurl, snbAuto, LinkArgs))
     End Sub
