@@ -32,9 +32,12 @@ Public Class clsAccountDetail
                                 "기간: " & Format(Val(Symd), "0000-00-00") & " ~ " & Format(Val(Eymd), "0000-00-00")}
 
         Dim frm As New Form With {.Text = "진료비내역서", .Size = New Size(1000, 600), .StartPosition = FormStartPosition.CenterScreen}
-        Dim lbl As New Label With {.Dock = DockStyle.Top, .Height = 24, .Text = String.Join("   ", head)}
+        Dim sum = Function(col As String) Format(dt.Rows.Cast(Of DataRow)().Sum(Function(r) Val(r(col) & "")), "#,##0")
+        Dim lbl As New Label With {.Dock = DockStyle.Top, .Height = 24, .Text = String.Join("   ", head) & "   합계 " & sum("금액") &
+                                   " (본인부담 " & sum("본인부담") & ", 공단부담 " & sum("공단부담") & ", 전액본인 " & sum("전액본인") & ", 비급여 " & sum("비급여") & ")"}
         Dim grd As New DataGridView With {.Name = "grdDetail", .Dock = DockStyle.Fill, .ReadOnly = True, .AllowUserToAddRows = False,
-                                          .RowHeadersVisible = False, .DataSource = dt}
+                                          .RowHeadersVisible = False, .DataSource = dt,
+                                          .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill}
         Dim btnPrint As New Button With {.Text = "인쇄(&P)", .Dock = DockStyle.Bottom}
         AddHandler btnPrint.Click, Sub() detailPrint(head, dt, False, "", "")
         frm.Controls.AddRange(New Control() {grd, lbl, btnPrint})
