@@ -12,7 +12,8 @@ Namespace pelnodexModCommon
         Public myCon As MySqlConnection
         Public WSREC As clsVarSetup.wsRecord
         Public WKSREC(9) As clsVarSetup.wksRecord
-        Public BaseListR As New clsBaseList.BaseListRecord
+        Public BaseListR As New BaseListRecord
+        Public clsBaseList As New BaseListStore
         Public USERNAME As String = ""
         Public COMNAME As String = Environment.MachineName
         Public BasePath As String = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("\"c, "/"c)
@@ -171,7 +172,7 @@ Namespace pelnodexModCommon
                                            If Not (Char.IsDigit(e.KeyChar) OrElse Char.IsControl(e.KeyChar) OrElse e.KeyChar = "."c OrElse (e.KeyChar = "-"c AndAlso min < 0)) Then e.Handled = True
                                        End Sub
                 AddHandler b.Leave, Sub(s, e)
-                                        Dim v As Double = tVal(CType(s, Control).Text)
+                                        Dim v As Double = myVal(CType(s, Control).Text)
                                         If v < min Then v = min
                                         If v > max Then v = max
                                         CType(s, Control).Text = Format(v, "#,##0.##").TrimEnd("."c)
@@ -200,14 +201,9 @@ Namespace pelnodexModCommon
             Next
         End Sub
 
-        ''' <summary>The number in a text, commas allowed.</summary>
-        Public Function tVal(text As Object) As Double
-            Return Val(Replace(Trim(text & ""), ",", ""))
-        End Function
-
         ''' <summary>Val that takes any value (Nothing, DBNull, text with commas).</summary>
         Public Function myVal(value As Object) As Double
-            Return tVal(value)
+            Return Val(Replace(Trim(value & ""), ",", ""))
         End Function
 
         ''' <summary>
@@ -338,6 +334,14 @@ Namespace pelnodexModCommon
         ''' <summary>The name of a coverage type (유형).</summary>
         Public Function yuhyungNameSeek(yuhyung As String) As String
             Return CodeMyungSeek("유형", yuhyung)
+        End Function
+
+        ''' <summary>A patient's coverage shown in one cell: the 유형 name, then the 종별 and 공상 names when the row has them.</summary>
+        Public Function yuhyungCategorySeek(yuhyung As String, jongbl As String, gongsang As String, Optional ymd As String = "", Optional mode As Integer = 0) As String
+            Dim r As String = yuhyungNameSeek(yuhyung)
+            If Trim(jongbl & "") <> "" Then r = Trim(r & " " & CodeMyungSeek("종별", jongbl))
+            If Trim(gongsang & "") <> "" Then r = Trim(r & " " & CodeMyungSeek("공상", gongsang))
+            Return r
         End Function
 
         ''' <summary>The patient's ID number, decrypted.</summary>
