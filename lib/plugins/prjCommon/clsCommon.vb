@@ -1,3 +1,5 @@
+' Stand-in for the COM class prjCommon.clsCommon that modShareModule.HanOn makes with CreateObject.
+' Mono has no COM: its CreateObject finds this class by its ProgId in the DLLs beside the exe.
 Imports System.Runtime.InteropServices
 
 ''' <summary> 공용 (CreateObject("prjCommon.clsCommon")) </summary>
