@@ -29,6 +29,8 @@ Module modStart
         myCon = New MySql.Data.MySqlClient.MySqlConnection(ConnectionString())
         myCon.Open()
         SetupRead(myCon)
+        Messaging.MediHomeGateway.Connection = myCon
+        Messaging.MediHomeGateway.Database = WSREC.DBDir
         COMNAME = Environment.MachineName
         BasePath = Application.StartupPath
     End Sub
