@@ -8,6 +8,8 @@ Namespace DevComponents.DotNetBar
 
     Public Class OfficeForm
         Inherits Form
+
+        Public Property EnableGlass As Boolean = True
     End Class
 
     Public Class ButtonX
@@ -271,6 +273,16 @@ Namespace DevComponents.DotNetBar
                     Next
                 End If
                 MyBase.OnCheckedChanged(e)
+            End Sub
+
+            Protected Overrides Sub OnPaint(e As PaintEventArgs)
+                MyBase.OnPaint(e)
+                If _chkStyle <> eCheckBoxStyle.RadioButton Then Return
+                Dim r As New Rectangle(0, (Height - 13) \ 2, 13, 13)
+                Using b As New SolidBrush(BackColor)
+                    e.Graphics.FillRectangle(b, r)
+                End Using
+                ControlPaint.DrawRadioButton(e.Graphics, r, If(Checked, ButtonState.Checked, ButtonState.Normal))
             End Sub
 
             Protected Overrides Sub OnCheckStateChanged(e As EventArgs)

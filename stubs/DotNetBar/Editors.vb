@@ -80,6 +80,7 @@ Namespace DevComponents.Editors
 
         Public Class DateTimeInput
             Inherits DateTimePicker
+            Implements System.ComponentModel.ISupportInitialize
 
             Public ReadOnly Property BackgroundStyle As New ElementStyle
             Public ReadOnly Property ButtonDropDown As New InputButtonSettings
@@ -92,6 +93,27 @@ Namespace DevComponents.Editors
 
             Public Sub New()
                 Format = DateTimePickerFormat.Short
+            End Sub
+
+            ' The value in the chosen format at any time (also before the control is shown); a set
+            ' text is parsed as a date.
+            Public Overrides Property Text As String
+                Get
+                    Dim f As Globalization.DateTimeFormatInfo = Globalization.DateTimeFormatInfo.CurrentInfo
+                    Return Value.ToString(If(Format = DateTimePickerFormat.Custom, CustomFormat,
+                                          If(Format = DateTimePickerFormat.Long, f.LongDatePattern,
+                                          If(Format = DateTimePickerFormat.Time, f.LongTimePattern, f.ShortDatePattern))))
+                End Get
+                Set(value As String)
+                    Dim d As Date
+                    If Date.TryParse(value, d) Then Me.Value = d
+                End Set
+            End Property
+
+                Public Sub BeginInit() Implements System.ComponentModel.ISupportInitialize.BeginInit
+            End Sub
+
+            Public Sub EndInit() Implements System.ComponentModel.ISupportInitialize.EndInit
             End Sub
         End Class
 

@@ -142,6 +142,7 @@ Namespace DevComponents.DotNetBar
     ' Invisible at run time; SetContextMenuEx makes a control show an item's sub items on a right click.
     Public Class ContextMenuBar
         Inherits Control
+        Implements ISupportInitialize
 
         Private ReadOnly _menus As New Dictionary(Of Control, ButtonItem)
 
@@ -154,6 +155,12 @@ Namespace DevComponents.DotNetBar
 
         Public Sub New()
             Visible = False
+        End Sub
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
         End Sub
 
         Public Sub SetContextMenuEx(ctl As Control, item As ButtonItem)

@@ -44,6 +44,7 @@ Namespace DevComponents.DotNetBar
 
     Public Class SuperTabStrip
         Inherits Control
+        Implements System.ComponentModel.ISupportInitialize
 
         Protected Const StripHeight As Integer = 26
         Private _selected As BaseItem
@@ -69,6 +70,12 @@ Namespace DevComponents.DotNetBar
         Public Sub New()
             Tabs.Owner = Me
             SetStyle(ControlStyles.ResizeRedraw Or ControlStyles.OptimizedDoubleBuffer Or ControlStyles.UserPaint Or ControlStyles.AllPaintingInWmPaint, True)
+        End Sub
+
+        Public Sub BeginInit() Implements System.ComponentModel.ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements System.ComponentModel.ISupportInitialize.EndInit
         End Sub
 
         Friend ReadOnly Property SelectedItem As BaseItem
