@@ -140,11 +140,10 @@ Namespace DevComponents.DotNetBar
         End Sub
     End Class
 
-    ' The settings of an editor's extra button; on a TextBoxX a visible one is a real button inside it.
+    ' The settings of an editor's extra button (on a TextBoxX a visible one shows and can be clicked).
     Public Class InputButtonSettings
-        Private ReadOnly _host As Control
-        Private ReadOnly _click As Action
-        Private _button As Button
+        Friend Changed As Action
+        Friend Clicked As Action
         Private _text As String = ""
         Private _visible As Boolean
 
@@ -152,18 +151,13 @@ Namespace DevComponents.DotNetBar
         Public Property SymbolSet As eSymbolSet
         Public Property Shortcut As eShortcut
 
-        Public Sub New(Optional host As Control = Nothing, Optional click As Action = Nothing)
-            _host = host
-            _click = click
-        End Sub
-
         Public Property Text As String
             Get
                 Return _text
             End Get
             Set(value As String)
                 _text = value
-                If _button IsNot Nothing Then _button.Text = value
+                Changed?.Invoke()
             End Set
         End Property
 
@@ -173,22 +167,19 @@ Namespace DevComponents.DotNetBar
             End Get
             Set(value As Boolean)
                 _visible = value
-                If _host Is Nothing Then Return
-                If value AndAlso _button Is Nothing Then
-                    _button = New Button With {.Text = If(_text = "", "…", _text), .Dock = DockStyle.Right, .Cursor = Cursors.Default,
-                                               .Width = Math.Max(20, TextRenderer.MeasureText(_text, _host.Font).Width + 8)}
-                    If _click IsNot Nothing Then AddHandler _button.Click, Sub() _click()
-                    _host.Controls.Add(_button)
-                End If
-                If _button IsNot Nothing Then _button.Visible = value
+                Changed?.Invoke()
             End Set
         End Property
     End Class
 
     Namespace Controls
 
+        ' Its visible custom buttons sit over its right end (as labels beside it in its parent, so
+        ' that they draw); a click on ButtonCustom raises ButtonCustomClick.
         Public Class TextBoxX
             Inherits TextBox
+
+            Private ReadOnly _buttons As New Dictionary(Of InputButtonSettings, Label)
 
             Public Event ButtonCustomClick As EventHandler
 
@@ -204,8 +195,51 @@ Namespace DevComponents.DotNetBar
             Public Property DisabledBackColor As Color
 
             Public Sub New()
-                ButtonCustom = New InputButtonSettings(Me, Sub() RaiseEvent ButtonCustomClick(Me, EventArgs.Empty))
-                ButtonCustom2 = New InputButtonSettings(Me)
+                ButtonCustom = New InputButtonSettings With {.Changed = AddressOf LayoutButtons,
+                                                            .Clicked = Sub() RaiseEvent ButtonCustomClick(Me, EventArgs.Empty)}
+                ButtonCustom2 = New InputButtonSettings With {.Changed = AddressOf LayoutButtons}
+            End Sub
+
+            Private Sub LayoutButtons()
+                Dim x As Integer = Right - 2
+                For Each s As InputButtonSettings In {ButtonCustom2, ButtonCustom}
+                    Dim b As Label = Nothing
+                    If Not _buttons.TryGetValue(s, b) Then
+                        If Not s.Visible Then Continue For
+                        Dim settings As InputButtonSettings = s
+                        b = New Label With {.BorderStyle = BorderStyle.FixedSingle, .BackColor = SystemColors.Control, .TextAlign = ContentAlignment.MiddleCenter}
+                        AddHandler b.Click, Sub() settings.Clicked?.Invoke()
+                        _buttons(s) = b
+                    End If
+                    b.Text = If(s.Text = "", "…", s.Text)
+                    b.Visible = s.Visible AndAlso Visible
+                    If Not b.Visible Then Continue For
+                    Dim w As Integer = Math.Max(20, TextRenderer.MeasureText(b.Text, Font).Width + 8)
+                    x -= w
+                    b.Bounds = New Rectangle(x, Top + 2, w, Height - 4)
+                    If Parent IsNot Nothing AndAlso b.Parent IsNot Parent Then Parent.Controls.Add(b)
+                    b.BringToFront()
+                Next
+            End Sub
+
+            Protected Overrides Sub OnParentChanged(e As EventArgs)
+                MyBase.OnParentChanged(e)
+                LayoutButtons()
+            End Sub
+
+            Protected Overrides Sub OnLocationChanged(e As EventArgs)
+                MyBase.OnLocationChanged(e)
+                LayoutButtons()
+            End Sub
+
+            Protected Overrides Sub OnSizeChanged(e As EventArgs)
+                MyBase.OnSizeChanged(e)
+                LayoutButtons()
+            End Sub
+
+            Protected Overrides Sub OnVisibleChanged(e As EventArgs)
+                MyBase.OnVisibleChanged(e)
+                LayoutButtons()
             End Sub
 
             Protected Overrides Sub OnKeyPress(e As KeyPressEventArgs)
