@@ -18,6 +18,8 @@ Namespace pelnodexDrawPrint
         Private curFont As Drawing.Font = New Drawing.Font(FontName("돋움체"), 9)
         Private curPen As Drawing.Pen = New Drawing.Pen(Color.Black, 1)
         Private _bmp As Bitmap
+        ' Mono's printer Graphics draws text 100/72 too large and too far from the origin; this undoes it.
+        Private textScale As Single = 1
 
         Public ReadOnly Property Bmp As Bitmap
             Get
@@ -29,6 +31,7 @@ Namespace pelnodexDrawPrint
         Public Sub Set_Position(e As PrintPageEventArgs, cols As Integer, rows As Integer, Optional leftOff As Single = 0, Optional topOff As Single = 0)
             Dim ps As PageSettings = e.PageSettings
             g = e.Graphics
+            textScale = If(Type.GetType("Mono.Runtime") Is Nothing, 1, 0.72F)
             Grid(e.PageBounds.Width - ps.HardMarginX * 2, e.PageBounds.Height - ps.HardMarginY * 2, cols, rows, leftOff, topOff)
         End Sub
 
@@ -37,6 +40,7 @@ Namespace pelnodexDrawPrint
             _bmp = If(landscape, New Bitmap(1169, 827), New Bitmap(827, 1169))
             _bmp.SetResolution(100, 100)
             g = Graphics.FromImage(_bmp)
+            textScale = 1
             g.Clear(Color.White)
             g.TextRenderingHint = Drawing.Text.TextRenderingHint.AntiAliasGridFit
             Grid(_bmp.Width, _bmp.Height, cols, rows, 0, 0)
@@ -123,6 +127,7 @@ Namespace pelnodexDrawPrint
             Dim y As Single = r.Top + (r.Height - sz.Height) * ratio
             Dim saved As GraphicsState = g.Save()
             If clip Then g.SetClip(r)
+            g.ScaleTransform(textScale, textScale)
             g.DrawString(text, f, If(brush, Brushes.Black), x, y)
             g.Restore(saved)
         End Sub
