@@ -12,7 +12,8 @@ Namespace pelnodexModCommon
         Public myCon As MySqlConnection
         Public WSREC As clsVarSetup.wsRecord
         Public WKSREC(9) As clsVarSetup.wksRecord
-        Public BaseListR As New clsBaseList.BaseListRecord
+        Public BaseListR As New BaseListRecord
+        Public clsBaseList As New BaseListStore
         Public USERNAME As String = ""
         Public COMNAME As String = Environment.MachineName
         Public BasePath As String = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("\"c, "/"c)
@@ -34,7 +35,7 @@ Namespace pelnodexModCommon
         End Function
 
         ''' <summary>Runs a statement in database db; lastId gets the AUTO_INCREMENT value it made.</summary>
-        Public Sub My_EXECUTE(con As MySqlConnection, sql As String, db As String, Optional ByRef lastId As Double = 0)
+        Public Sub My_EXECUTE(con As MySqlConnection, sql As String, Optional db As String = "", Optional ByRef lastId As Double = 0)
             UseDb(con, db)
             Using cmd As New MySqlCommand(sql, con)
                 cmd.ExecuteNonQuery()
@@ -171,12 +172,26 @@ Namespace pelnodexModCommon
                                            If Not (Char.IsDigit(e.KeyChar) OrElse Char.IsControl(e.KeyChar) OrElse e.KeyChar = "."c OrElse (e.KeyChar = "-"c AndAlso min < 0)) Then e.Handled = True
                                        End Sub
                 AddHandler b.Leave, Sub(s, e)
-                                        Dim v As Double = tVal(CType(s, Control).Text)
+                                        Dim v As Double = myVal(CType(s, Control).Text)
                                         If v < min Then v = min
                                         If v > max Then v = max
                                         CType(s, Control).Text = Format(v, "#,##0.##").TrimEnd("."c)
                                     End Sub
             Next
+        End Sub
+
+        ''' <summary>Asks for a text and moves to the first row of sheet sheetIndex whose column col holds it.</summary>
+        Public Sub SprSearchShow(spr As Object, sheetIndex As Integer, col As Integer, caption As Object)
+            Dim find As String = Trim(InputBox(Trim(caption & "") & " 검색", "검색"))
+            If find = "" Then Exit Sub
+            Dim sh = spr.Sheets(sheetIndex)
+            For r As Integer = 0 To sh.RowCount - 1
+                If InStr(sh.Cells(r, col).Text & "", find, CompareMethod.Text) > 0 Then
+                    sh.SetActiveCell(r, col)
+                    Exit Sub
+                End If
+            Next
+            Msg("[" & find & "] 을(를) 찾을 수 없습니다.", MessageBoxButtons.OK, 1, "")
         End Sub
 
         ''' <summary>The boxes select their whole text on entering.</summary>
@@ -186,14 +201,9 @@ Namespace pelnodexModCommon
             Next
         End Sub
 
-        ''' <summary>The number in a text, commas allowed.</summary>
-        Public Function tVal(text As Object) As Double
-            Return Val(Replace(Trim(text & ""), ",", ""))
-        End Function
-
         ''' <summary>Val that takes any value (Nothing, DBNull, text with commas).</summary>
         Public Function myVal(value As Object) As Double
-            Return tVal(value)
+            Return Val(Replace(Trim(value & ""), ",", ""))
         End Function
 
         ''' <summary>
@@ -326,6 +336,14 @@ Namespace pelnodexModCommon
             Return CodeMyungSeek("유형", yuhyung)
         End Function
 
+        ''' <summary>A patient's coverage shown in one cell: the 유형 name, then the 종별 and 공상 names when the row has them.</summary>
+        Public Function yuhyungCategorySeek(yuhyung As String, jongbl As String, gongsang As String, Optional ymd As String = "", Optional mode As Integer = 0) As String
+            Dim r As String = yuhyungNameSeek(yuhyung)
+            If Trim(jongbl & "") <> "" Then r = Trim(r & " " & CodeMyungSeek("종별", jongbl))
+            If Trim(gongsang & "") <> "" Then r = Trim(r & " " & CodeMyungSeek("공상", gongsang))
+            Return r
+        End Function
+
         ''' <summary>The patient's ID number, decrypted.</summary>
         Public Function wjJuminSeek(chart As String, Optional encType As String = "") As String
             Dim dt = DpTable(myCon, "SELECT " & Decryptsql("wj_jumin", "wjjumin") & ", wj_enctype FROM wj WHERE wj_chart = @chart", New With {chart}, WSREC.DBDir)
@@ -333,13 +351,13 @@ Namespace pelnodexModCommon
             Return DecryptValue(Trim(dt.Rows(0)("wjjumin") & ""), Trim(dt.Rows(0)("wj_enctype") & ""))
         End Function
 
-        ''' <summary>The doctor of an admission as of ymd (its row in force then); bscode gets the room.</summary>
+        ''' <summary>The doctor of an admission as of ymd, from its room/doctor history bsh; bscode gets the room.</summary>
         Public Function bshJinchalSeek(con As MySqlConnection, chart As String, ibymd As String, ymd As String, Optional ByRef bscode As String = "") As String
-            Dim dt = DpTable(con, "SELECT it_jinchal, it_bscode FROM it WHERE it_chart = @chart AND it_ibymd = @ibymd AND it_fymd <= @ymd ORDER BY it_fymd DESC, it_auto DESC LIMIT 1",
+            Dim dt = DpTable(con, "SELECT bsh_jinchal, bsh_bscode FROM bsh WHERE bsh_chart = @chart AND bsh_ibymd = @ibymd AND bsh_ymd <= @ymd ORDER BY bsh_ymd DESC LIMIT 1",
                              New With {chart, ibymd, ymd}, WSREC.DBDir)
             If dt.Rows.Count = 0 Then Return ""
-            bscode = Trim(dt.Rows(0)("it_bscode") & "")
-            Return Trim(dt.Rows(0)("it_jinchal") & "")
+            bscode = Trim(dt.Rows(0)("bsh_bscode") & "")
+            Return Trim(dt.Rows(0)("bsh_jinchal") & "")
         End Function
 
         ''' <summary>The institution number of a trust institution (table dp); myung gets its name.</summary>
@@ -354,13 +372,13 @@ Namespace pelnodexModCommon
         ' Age and sex
         '----------------------------------------------------------------------------------------
 
-        ''' <summary>The full age on ymd of one born on birthday (yyyyMMdd), as "45세".</summary>
+        ''' <summary>The full age on ymd of one born on birthday (yyyyMMdd), as " 45세" (the first three characters are the number).</summary>
         Public Function AgeCalculate(ymd As String, birthday As String) As String
             Dim y As String = Replace(Trim(ymd & ""), "-", ""), b As String = Replace(Trim(birthday & ""), "-", "")
             If y.Length < 8 OrElse b.Length < 8 Then Return ""
             Dim age As Integer = CInt(Val(y.Substring(0, 4))) - CInt(Val(b.Substring(0, 4)))
             If y.Substring(4, 4) < b.Substring(4, 4) Then age -= 1
-            Return age & "세"
+            Return CStr(age).PadLeft(3) & "세"
         End Function
 
         ''' <summary>The full age on ymd of the holder of an ID number (yyMMdd-Gnnnnnn).</summary>
@@ -388,8 +406,8 @@ Namespace pelnodexModCommon
 
         ''' <summary>Logs the user's entry into program; returns the log row's number.</summary>
         Public Function LoginLogInsert(user As clsVarSetup.userRecord, program As String) As Double
-            UseDb(myCon, "cs2002log")
-            Using cmd As New MySqlCommand("INSERT INTO loginlog (ll_id, ll_name, ll_program, ll_comname, ll_intime) VALUES (@id, @name, @program, @comname, NOW())", myCon)
+            UseDb(myCon, "")
+            Using cmd As New MySqlCommand("INSERT INTO cs2002log.loginlog (ll_id, ll_name, ll_program, ll_comname, ll_intime) VALUES (@id, @name, @program, @comname, NOW())", myCon)
                 cmd.Parameters.AddWithValue("@id", user.ID & "")
                 cmd.Parameters.AddWithValue("@name", user.Name & "")
                 cmd.Parameters.AddWithValue("@program", program & "")
@@ -401,7 +419,7 @@ Namespace pelnodexModCommon
 
         ''' <summary>Stamps the leaving time on log row auto.</summary>
         Public Sub LoginLogInsert_Out(auto As Double)
-            DpExecute(myCon, "UPDATE loginlog SET ll_outtime = NOW() WHERE ll_auto = @auto", New With {auto}, "cs2002log")
+            DpExecute(myCon, "UPDATE cs2002log.loginlog SET ll_outtime = NOW() WHERE ll_auto = @auto", New With {auto}, "")
         End Sub
 
         ''' <summary>Fills a closing-period combo: 1 심야2, 2 정상, 3 심야1 (the code is the first character).</summary>
