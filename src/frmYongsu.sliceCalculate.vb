@@ -65,7 +65,7 @@ Partial Public Class frmYongsu
     ''' the ceiling year before the admission (from Startymd to the day before Ibymd).
     ''' </summary>
     Private Function prevBonKumakSeek(Startymd As String, Ibymd As String) As Double
-        Dim yy As String = Left(Startymd, 4)
+        Dim yy As String = Mid(Startymd, 1, 4)
         If Not TableExist(myCon, "sunap", WSREC.DBDir, "sn" & yy) Or Not TableExist(myCon, "", WSREC.DBDir, "st" & yy) Then Return 0
         Dim sql As String = "SELECT IFNULL(SUM(st_boninkumak), 0) FROM sn" & yy & " JOIN st" & yy & " ON st_snauto = sn_auto" &
             " WHERE sn_chart = @Chart AND sn_yuhyung = '04' AND sn_fymd >= @Startymd AND sn_lymd < @Ibymd AND sn_sunapgu < '5' AND IFNULL(sn_etc6, '') <> '1'"

@@ -446,6 +446,82 @@ Namespace pelnodexCalculateStructure
                 jinryoIlsu = 0 : totR.Initialize() : apiR.Initialize() : ReDim tlR(0) : tlR(0).Initialize()
             End Sub
         End Structure
+
+        Public Structure jrRecord
+            Public Saup, Weibgu, Chart, Yuhyung, Jinchal, Dd, Ymd, Chojae, Yewe, Time, Username, Suname As String
+            Public Jumin, birthDay, SaupKiho, Jungno, Piboname, Jongbl, SisulKiho, Kwamok, Sex, Etc6, Etc7, Etc8 As String
+            Public Etc9, Etc10, Etc11, Etc13, Etc14, Etc15, Etc20, Etc21, Etc22, Etc23, Etc24, Etc25 As String
+            Public docJinchal, docKind, docMeonheo, encType, skCode, skKwamok, Gongje, Gongsang, ChkTime, sjHuhyu, sjGubun, Stat As String
+            Public Simsa, Gongdong, Jy, Caltext, Jr1, Jr2, Jr3, Jr4, Jr12, Jr13, jrEtc1, jrEtc2 As String
+            Public jrEtc7, jrEtc8, jrEtc9, Vcode, Np, disNumber, docDate, docUser, inCert, docCert, bohunGubun, Pulv As String
+            Public Auto, Age, Toyak, Chong, Bon, Chung, Bigub, Gyobu, Chongto, Gigan, teChongto As Double
+            Public Sub Initialize()
+                Saup = "" : Weibgu = "" : Chart = "" : Yuhyung = "" : Jinchal = "" : Dd = "" : Ymd = "" : Chojae = ""
+                Yewe = "" : Time = "" : Username = "" : Suname = "" : Jumin = "" : birthDay = "" : SaupKiho = "" : Jungno = ""
+                Piboname = "" : Jongbl = "" : SisulKiho = "" : Kwamok = "" : Sex = "" : Etc6 = "" : Etc7 = "" : Etc8 = ""
+                Etc9 = "" : Etc10 = "" : Etc11 = "" : Etc13 = "" : Etc14 = "" : Etc15 = "" : Etc20 = "" : Etc21 = "" : Etc22 = ""
+                Etc23 = "" : Etc24 = "" : Etc25 = "" : docJinchal = "" : docKind = "" : docMeonheo = "" : encType = ""
+                skCode = "" : skKwamok = "" : Gongje = "" : Gongsang = "" : ChkTime = "" : sjHuhyu = "" : sjGubun = ""
+                Stat = "" : Simsa = "" : Gongdong = "" : Jy = "" : Caltext = "" : Jr1 = "" : Jr2 = "" : Jr3 = "" : Jr4 = ""
+                Jr12 = "" : Jr13 = "" : jrEtc1 = "" : jrEtc2 = "" : jrEtc7 = "" : jrEtc8 = "" : jrEtc9 = "" : Vcode = ""
+                Np = "" : disNumber = "" : docDate = "" : docUser = "" : inCert = "" : docCert = "" : bohunGubun = ""
+                Pulv = "" : Auto = 0 : Age = 0 : Toyak = 0 : Chong = 0 : Bon = 0 : Chung = 0 : Bigub = 0 : Gyobu = 0 : Chongto = 0
+                Gigan = 0 : teChongto = 0
+            End Sub
+        End Structure
+
+        Public Structure detailCodeListRecord
+            Public Ymd, ysCode, yCode, ysMyung, Yakgu, hCode, mCode, Gasan, ysGu, Gu, Wecode, addCode As String
+            Public Fymd, Lymd, dpGubun, dpCode, dpYoyangkiho, ohCode, omCode, Saup, Hanbang As String
+            Public Ilto, Haesu, Chongto, hToyak, Danga, Kumak, mDanga, cDanga, drugMargin, bonKumak, chungKumak, allKumak As Double
+            Public selectKumak, bigupKumak As Double
+            Public Sub Initialize()
+                Ymd = "" : ysCode = "" : yCode = "" : ysMyung = "" : Yakgu = "" : hCode = "" : mCode = "" : Gasan = ""
+                ysGu = "" : Gu = "" : Wecode = "" : addCode = "" : Fymd = "" : Lymd = "" : dpGubun = "" : dpCode = ""
+                dpYoyangkiho = "" : ohCode = "" : omCode = "" : Saup = "" : Hanbang = "" : Ilto = 0 : Haesu = 0 : Chongto = 0
+                hToyak = 0 : Danga = 0 : Kumak = 0 : mDanga = 0 : cDanga = 0 : drugMargin = 0 : bonKumak = 0 : chungKumak = 0
+                allKumak = 0 : selectKumak = 0 : bigupKumak = 0
+            End Sub
+        End Structure
+
+        Public Structure detailPrintRecord
+            Public Saup, Weibgu, Chart, Yuhyung, Symd, Eymd, Suname, Sex, Jongbl, Gongsang, yuhyungMyung, hosName As String
+            Public hosTel, hosSaupNO, hosDaepyo, barcodeNumber, barcodeFile, guadianName, guadianRelation, Pymd, pGigan, bsCode As String
+            Public Pages As Integer
+            Public imgBarcode As Image
+            Public tstsR As snTotalSubRecord
+            Public dstsR As snTotalSubRecord
+            Public rstsR As snTotalSubRecord
+            Public dclR() As detailCodeListRecord
+            Public Sub Initialize()
+                Saup = "" : Weibgu = "" : Chart = "" : Yuhyung = "" : Symd = "" : Eymd = "" : Suname = "" : Sex = "" : Jongbl = ""
+                Gongsang = "" : yuhyungMyung = "" : hosName = "" : hosTel = "" : hosSaupNO = "" : hosDaepyo = "" : barcodeNumber = ""
+                barcodeFile = "" : guadianName = "" : guadianRelation = "" : Pymd = "" : pGigan = "" : bsCode = "" : Pages = 0
+                imgBarcode = Nothing : tstsR.Initialize() : dstsR.Initialize() : rstsR.Initialize() : ReDim dclR(0) : dclR(0).Initialize()
+            End Sub
+        End Structure
+
+        Public Structure wjRecord
+            Public Chart, Suname, Jumin, Tel, Post, Bunji, Juso, hpTel, Email, birthDay, ptSeq, Gongje As String
+            Public Fymd, Lymd, Chamgo, Kwamok, Jinchal, Xray, ibDC, weDC, Mansung, Hanbang, bigupChk, Marry As String
+            Public motherJumin, motherName, Pregnant, Etc4, Etc8, Etc9, Etc10, Etc11, Etc12, Etc13, Etc14, Etc15 As String
+            Public Um, Black, Memo, Wekuk As String
+            Public Auto As Double
+            Public Sub Initialize()
+                Chart = "" : Suname = "" : Jumin = "" : Tel = "" : Post = "" : Bunji = "" : Juso = "" : hpTel = "" : Email = ""
+                birthDay = "" : ptSeq = "" : Gongje = "" : Fymd = "" : Lymd = "" : Chamgo = "" : Kwamok = "" : Jinchal = ""
+                Xray = "" : ibDC = "" : weDC = "" : Mansung = "" : Hanbang = "" : bigupChk = "" : Marry = "" : motherJumin = ""
+                motherName = "" : Pregnant = "" : Etc4 = "" : Etc8 = "" : Etc9 = "" : Etc10 = "" : Etc11 = "" : Etc12 = ""
+                Etc13 = "" : Etc14 = "" : Etc15 = "" : Um = "" : Black = "" : Memo = "" : Wekuk = "" : Auto = 0
+            End Sub
+        End Structure
+
+        Public Structure reSnRecord
+            Public Saup, Weibgu, Chart, Yuhyung, Jinchal, Ymd, Dd As String
+            Public Sub Initialize()
+                Saup = "" : Weibgu = "" : Chart = "" : Yuhyung = "" : Jinchal = "" : Ymd = "" : Dd = ""
+            End Sub
+        End Structure
     End Class
 
 End Namespace
