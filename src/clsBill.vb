@@ -104,7 +104,7 @@ Public Class clsBill
                               notPrevSetting As Boolean, notSave As Boolean, notPrint As Boolean, logIndex As String) As Boolean
         Dim osnR As snRecord
         osnR.Initialize()
-        Dim box As Object = osnR
+        Dim box As ValueType = osnR
         Dim sArr() As String = Split(snLine, vbTab)
         For i As Integer = 0 To Math.Min(UBound(sArr), UBound(snNames))
             fieldSet(box, snNames(i), sArr(i))
@@ -164,13 +164,16 @@ Public Class clsBill
     End Function
 
     Private Shared Sub stSubSet(ByRef st As stRecord, i As Integer, h As stSubRecord)
-        Dim box As Object = st
+        Dim box As ValueType = st
         GetType(stRecord).GetField(stNames(i)).SetValue(box, h)
         st = CType(box, stRecord)
     End Sub
 
-    ''' <summary>Sets field name of a boxed record from its text: a number, True/"1" for a flag, or the text.</summary>
-    Private Shared Sub fieldSet(box As Object, name As String, text As String)
+    ''' <summary>
+    ''' Sets field name of a boxed record from its text: a number, True/"1" for a flag, or the text.
+    ''' The box is held As ValueType, as VB copies a boxed structure held As Object on each pass.
+    ''' </summary>
+    Private Shared Sub fieldSet(box As ValueType, name As String, text As String)
         Dim fi = box.GetType().GetField(name, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
         If fi Is Nothing Then Exit Sub
         If fi.FieldType Is GetType(String) Then

@@ -158,15 +158,16 @@ Namespace pelnodexCalculateStructure
         Public Structure treatmentRecord
             Public ysCode, yCode, ysMyung, Yakgu, hCode, mCode, Gasan, jkGu, Gu, Wecode, addCode, Fymd As String
             Public Lymd, Ymd, dpGubun, dpCode, dpYoyangkiho, ohCode, omCode, Saup, extendCode, Bohoon, notAdd, Chamgo As String
-            Public U100, bonIndex, Gyobu As String
+            Public U100, bonIndex As String
             Public Ilto, Haesu, Chongto, hToyak, Danga, Kumak, mDanga, cDanga, drugMargin, bonKumak, chungKumak, allKumak As Double
             Public selectKumak, bigupKumak As Double
+            Public Gyobu As Integer
             Public Sub Initialize()
                 ysCode = "" : yCode = "" : ysMyung = "" : Yakgu = "" : hCode = "" : mCode = "" : Gasan = "" : jkGu = ""
                 Gu = "" : Wecode = "" : addCode = "" : Fymd = "" : Lymd = "" : Ymd = "" : dpGubun = "" : dpCode = "" : dpYoyangkiho = ""
                 ohCode = "" : omCode = "" : Saup = "" : extendCode = "" : Bohoon = "" : notAdd = "" : Chamgo = "" : U100 = ""
-                bonIndex = "" : Gyobu = "" : Ilto = 0 : Haesu = 0 : Chongto = 0 : hToyak = 0 : Danga = 0 : Kumak = 0 : mDanga = 0
-                cDanga = 0 : drugMargin = 0 : bonKumak = 0 : chungKumak = 0 : allKumak = 0 : selectKumak = 0 : bigupKumak = 0
+                bonIndex = "" : Ilto = 0 : Haesu = 0 : Chongto = 0 : hToyak = 0 : Danga = 0 : Kumak = 0 : mDanga = 0 : cDanga = 0
+                drugMargin = 0 : bonKumak = 0 : chungKumak = 0 : allKumak = 0 : selectKumak = 0 : bigupKumak = 0 : Gyobu = 0
             End Sub
         End Structure
 
