@@ -7,6 +7,7 @@ Namespace pelnodexCalculateStructure
     ''' </summary>
     Public Class clsCalculateStructure
 
+        ''' <summary>One receipt category: patient share (Bon), insurer share (Chung), 100/100 (All100), non-covered (Bigup), selective doctor fee.</summary>
         Public Structure stSubRecord
             Public Bon, Chung, All100, Bigup, selectKumak As Double
             Public Sub Initialize()
@@ -14,6 +15,7 @@ Namespace pelnodexCalculateStructure
             End Sub
         End Structure
 
+        ''' <summary>The category totals of a receipt (table st&lt;yyyy&gt;): the 35 categories and the receipt's totals.</summary>
         Public Structure stRecord
             Public snAuto, Ymd, sunapGu, bonIndex, inCode, Etc4, Etc5, Gongsang, vCode As String
             Public drugMargin, Schong, ChongKumak, bonKumak, chungKumak, JangKumak, jiwonKumak, allKumak, bigupKumak, AllChongKumak, AChongKumak, BChongKumak As Double
@@ -21,43 +23,12 @@ Namespace pelnodexCalculateStructure
             Public b100, gSun, bSun, inKumak, gasanKumak, gasanKumakChung, gBon, bBon, gChung, BChung, Etc1, Etc2 As Double
             Public Etc3, addBigup As Double
             Public Ilsu As Integer
+            Public jinR, ib1R, ib2R, ibR, dietR, toyak1R, toyak2R, jusa1R, jusa2R, machiR As stSubRecord
+            Public susulR, labR, xrayR, xraychiryoR, jaeryoR, ihakR, jongR, bloodR, ctR, mriR As stSubRecord
+            Public petR, sonoR, boR, certR, kitaR, hsisulR, hmulriR, hchupyakR, ldrgR, belowR As stSubRecord
+            Public npR, ldrgchongR, wdrgR, drgR, totalR As stSubRecord
             Public gKumak() As Double
             Public bKumak() As Double
-            Public jinR As stSubRecord
-            Public ib1R As stSubRecord
-            Public ib2R As stSubRecord
-            Public ibR As stSubRecord
-            Public dietR As stSubRecord
-            Public toyak1R As stSubRecord
-            Public toyak2R As stSubRecord
-            Public jusa1R As stSubRecord
-            Public jusa2R As stSubRecord
-            Public machiR As stSubRecord
-            Public susulR As stSubRecord
-            Public labR As stSubRecord
-            Public xrayR As stSubRecord
-            Public xraychiryoR As stSubRecord
-            Public jaeryoR As stSubRecord
-            Public ihakR As stSubRecord
-            Public jongR As stSubRecord
-            Public bloodR As stSubRecord
-            Public ctR As stSubRecord
-            Public mriR As stSubRecord
-            Public petR As stSubRecord
-            Public sonoR As stSubRecord
-            Public boR As stSubRecord
-            Public certR As stSubRecord
-            Public kitaR As stSubRecord
-            Public hsisulR As stSubRecord
-            Public hmulriR As stSubRecord
-            Public hchupyakR As stSubRecord
-            Public ldrgR As stSubRecord
-            Public belowR As stSubRecord
-            Public npR As stSubRecord
-            Public ldrgchongR As stSubRecord
-            Public wdrgR As stSubRecord
-            Public drgR As stSubRecord
-            Public totalR As stSubRecord
             Public Sub Initialize()
                 snAuto = "" : Ymd = "" : sunapGu = "" : bonIndex = "" : inCode = "" : Etc4 = "" : Etc5 = "" : Gongsang = ""
                 vCode = "" : drugMargin = 0 : Schong = 0 : ChongKumak = 0 : bonKumak = 0 : chungKumak = 0 : JangKumak = 0
@@ -65,17 +36,18 @@ Namespace pelnodexCalculateStructure
                 bChungKumak = 0 : pregKumak = 0 : pregBigup = 0 : DaebulKumak = 0 : sangKumak = 0 : boBonKumak = 0 : pChongKumak = 0
                 pBonKumak = 0 : pChungKumak = 0 : pBChungKumak = 0 : gasanYul = 0 : g100 = 0 : b100 = 0 : gSun = 0 : bSun = 0
                 inKumak = 0 : gasanKumak = 0 : gasanKumakChung = 0 : gBon = 0 : bBon = 0 : gChung = 0 : BChung = 0 : Etc1 = 0
-                Etc2 = 0 : Etc3 = 0 : addBigup = 0 : Ilsu = 0 : ReDim gKumak(5) : ReDim bKumak(5) : jinR.Initialize()
-                ib1R.Initialize() : ib2R.Initialize() : ibR.Initialize() : dietR.Initialize() : toyak1R.Initialize() : toyak2R.Initialize()
-                jusa1R.Initialize() : jusa2R.Initialize() : machiR.Initialize() : susulR.Initialize() : labR.Initialize()
-                xrayR.Initialize() : xraychiryoR.Initialize() : jaeryoR.Initialize() : ihakR.Initialize() : jongR.Initialize()
-                bloodR.Initialize() : ctR.Initialize() : mriR.Initialize() : petR.Initialize() : sonoR.Initialize() : boR.Initialize()
-                certR.Initialize() : kitaR.Initialize() : hsisulR.Initialize() : hmulriR.Initialize() : hchupyakR.Initialize()
-                ldrgR.Initialize() : belowR.Initialize() : npR.Initialize() : ldrgchongR.Initialize() : wdrgR.Initialize()
-                drgR.Initialize() : totalR.Initialize()
+                Etc2 = 0 : Etc3 = 0 : addBigup = 0 : Ilsu = 0 : jinR.Initialize() : ib1R.Initialize() : ib2R.Initialize()
+                ibR.Initialize() : dietR.Initialize() : toyak1R.Initialize() : toyak2R.Initialize() : jusa1R.Initialize()
+                jusa2R.Initialize() : machiR.Initialize() : susulR.Initialize() : labR.Initialize() : xrayR.Initialize()
+                xraychiryoR.Initialize() : jaeryoR.Initialize() : ihakR.Initialize() : jongR.Initialize() : bloodR.Initialize()
+                ctR.Initialize() : mriR.Initialize() : petR.Initialize() : sonoR.Initialize() : boR.Initialize() : certR.Initialize()
+                kitaR.Initialize() : hsisulR.Initialize() : hmulriR.Initialize() : hchupyakR.Initialize() : ldrgR.Initialize()
+                belowR.Initialize() : npR.Initialize() : ldrgchongR.Initialize() : wdrgR.Initialize() : drgR.Initialize()
+                totalR.Initialize() : ReDim gKumak(5) : ReDim bKumak(5)
             End Sub
         End Structure
 
+        ''' <summary>One category as the calculation adds it up.</summary>
         Public Structure snTotalSubRecord
             Public bonKumak, chungKumak, bigupKumak, allKumak, selectKumak, chongKumak As Double
             Public Sub Initialize()
@@ -83,46 +55,15 @@ Namespace pelnodexCalculateStructure
             End Sub
         End Structure
 
+        ''' <summary>The calculation's category totals (frmYongsu.stRecordAdd adds them into an stRecord).</summary>
         Public Structure snTotalRecord
             Public bonIndex, Gongsang, vCode As String
             Public sChong, chongKumak, bonKumak, chungKumak, bigupKumak, JangKumak, jiwonKumak, allKumak, AllChongKumak, AChongKumak, BChongKumak, bChungKumak As Double
             Public pregKumak, pregBigup, DaebulKumak, sangKumak, drugMargin, boBonKumak, gasanYul, addBigup, pChongKumak, pChungKumak, pBonKumak, pBChungKumak As Double
-            Public Jin As snTotalSubRecord
-            Public Ib1 As snTotalSubRecord
-            Public Ib2 As snTotalSubRecord
-            Public Ib As snTotalSubRecord
-            Public Diet As snTotalSubRecord
-            Public Toyak1 As snTotalSubRecord
-            Public Toyak2 As snTotalSubRecord
-            Public Jusa1 As snTotalSubRecord
-            Public Jusa2 As snTotalSubRecord
-            Public Machi As snTotalSubRecord
-            Public Susul As snTotalSubRecord
-            Public Lab As snTotalSubRecord
-            Public Xray As snTotalSubRecord
-            Public XrayChiryo As snTotalSubRecord
-            Public Jaeryo As snTotalSubRecord
-            Public Ihak As snTotalSubRecord
-            Public Jong As snTotalSubRecord
-            Public Blood As snTotalSubRecord
-            Public CT As snTotalSubRecord
-            Public MRI As snTotalSubRecord
-            Public PET As snTotalSubRecord
-            Public Sono As snTotalSubRecord
-            Public Bo As snTotalSubRecord
-            Public certKumak As snTotalSubRecord
-            Public Kita As snTotalSubRecord
-            Public hSisul As snTotalSubRecord
-            Public hMulri As snTotalSubRecord
-            Public hChupyak As snTotalSubRecord
-            Public ldrgKumak As snTotalSubRecord
-            Public belowKumak As snTotalSubRecord
-            Public npKumak As snTotalSubRecord
-            Public ldrgChongKum As snTotalSubRecord
-            Public wdrgKumak As snTotalSubRecord
-            Public drgKumak As snTotalSubRecord
-            Public Total As snTotalSubRecord
-            Public gasanKumak As snTotalSubRecord
+            Public Jin, Ib1, Ib2, Ib, Diet, Toyak1, Toyak2, Jusa1, Jusa2, Machi As snTotalSubRecord
+            Public Susul, Lab, Xray, XrayChiryo, Jaeryo, Ihak, Jong, Blood, CT, MRI As snTotalSubRecord
+            Public PET, Sono, Bo, certKumak, Kita, hSisul, hMulri, hChupyak, ldrgKumak, belowKumak As snTotalSubRecord
+            Public npKumak, ldrgChongKum, wdrgKumak, drgKumak, Total, gasanKumak As snTotalSubRecord
             Public Sub Initialize()
                 bonIndex = "" : Gongsang = "" : vCode = "" : sChong = 0 : chongKumak = 0 : bonKumak = 0 : chungKumak = 0
                 bigupKumak = 0 : JangKumak = 0 : jiwonKumak = 0 : allKumak = 0 : AllChongKumak = 0 : AChongKumak = 0 : BChongKumak = 0
@@ -138,6 +79,7 @@ Namespace pelnodexCalculateStructure
             End Sub
         End Structure
 
+        ''' <summary>One item line of a receipt (table sl&lt;yyyy&gt;).</summary>
         Public Structure slRecord
             Public snAuto, ysCode, yCode, ysMyung, Yakgu, hCode, mCode, Gasan, ysGu, Gu, Wecode, addCode As String
             Public Fymd, Lymd, Symd, dpGubun, dpCode, dpYoyangkiho, ohCode, omCode, Saup, Hanbang, exCode, Bohoon As String
@@ -155,6 +97,7 @@ Namespace pelnodexCalculateStructure
             End Sub
         End Structure
 
+        ''' <summary>One charge line as the calculation read and split it.</summary>
         Public Structure treatmentRecord
             Public ysCode, yCode, ysMyung, Yakgu, hCode, mCode, Gasan, jkGu, Gu, Wecode, addCode, Fymd As String
             Public Lymd, Ymd, dpGubun, dpCode, dpYoyangkiho, ohCode, omCode, Saup, extendCode, Bohoon, notAdd, Chamgo As String
@@ -171,6 +114,7 @@ Namespace pelnodexCalculateStructure
             End Sub
         End Structure
 
+        ''' <summary>One diagnosis of a receipt.</summary>
         Public Structure skRecord
             Public skCode, skGubun, skMyung, Kwamok, Symd, Sanghae, SpecialCode, Result, Part, docType, docMeonheo As String
             Public Sub Initialize()
@@ -179,6 +123,7 @@ Namespace pelnodexCalculateStructure
             End Sub
         End Structure
 
+        ''' <summary>One diagnosis as the calculation read it.</summary>
         Public Structure diseaseRecord
             Public skCode, skGubun, skMyung, Kwamok, Symd, Sanghae, specialCode, Result, Part, docKind, docMeonheo As String
             Public Sub Initialize()
@@ -281,6 +226,7 @@ Namespace pelnodexCalculateStructure
             End Sub
         End Structure
 
+        ''' <summary>One slice of a bill's period: the ceiling period's first day (Startymd), Sang 0 no ceiling / 1 part of a ceiling period / 2 to its end, Exception for days before the bill.</summary>
         Public Structure termListRecord
             Public Startymd, Symd, Eymd As String
             Public Sang As Integer
@@ -305,6 +251,7 @@ Namespace pelnodexCalculateStructure
             End Sub
         End Structure
 
+        ''' <summary>A receipt (table sn&lt;yyyy&gt;) with its category totals (Str), lines (slR), diagnoses (skR) and payment records.</summary>
         Public Structure snRecord
             Public Saup, Weibgu, Ymd, Chart, Yuhyung, sunapGu, magamGu, Jinchal, Suname, Fymd, Lymd, Symd As String
             Public Eymd, TongJangNum, TongBank, TongAccount, TongAcctName, TongInymd, TongInname, ComputerName, AuthMsg, Jymd, Num1, Num2 As String
@@ -359,6 +306,7 @@ Namespace pelnodexCalculateStructure
             End Sub
         End Structure
 
+        ''' <summary>What to calculate: business unit, visit type (Weibgu 1 inpatient / 2 outpatient), chart, insurance type, period, ceiling period start and ceiling kind.</summary>
         Public Structure calcListRecord
             Public Saup, Weibgu, Chart, Yuhyung, Symd, Eymd, Startymd, sangGubun As String
             Public Sub Initialize()
@@ -366,6 +314,7 @@ Namespace pelnodexCalculateStructure
             End Sub
         End Structure
 
+        ''' <summary>The admission of an inpatient calculation.</summary>
         Public Structure calcIbwonRecord
             Public Jinchal, Ibymd, Chungymd, Teymd, Jaboyn, Kwamok, Gubun As String
             Public Sub Initialize()
@@ -373,6 +322,7 @@ Namespace pelnodexCalculateStructure
             End Sub
         End Structure
 
+        ''' <summary>The patient of a calculation.</summary>
         Public Structure calcPersonRecord
             Public Suname, Jumin, Jongbl As String
             Public Sub Initialize()
@@ -380,6 +330,7 @@ Namespace pelnodexCalculateStructure
             End Sub
         End Structure
 
+        ''' <summary>Base amounts by base code (the default of frmYongsu's baseDangaSeek calls).</summary>
         Public Structure calcBaseRecord
             Public KiYs() As Double
             Public Sub Initialize()
@@ -387,6 +338,7 @@ Namespace pelnodexCalculateStructure
             End Sub
         End Structure
 
+        ''' <summary>Calculation switches; Hanbang when the department is 한방 (code 80 and above).</summary>
         Public Structure calcSwitchRecord
             Public Sw3, Sw6 As String
             Public Hanbang As Boolean
@@ -395,6 +347,7 @@ Namespace pelnodexCalculateStructure
             End Sub
         End Structure
 
+        ''' <summary>The visit a calculation belongs to: insurance class, public-expense code, reception row (jr_auto) and its date.</summary>
         Public Structure calcApiRecord
             Public Jongbl, Gongsang, Ymd As String
             Public jrAuto As Double
@@ -403,6 +356,7 @@ Namespace pelnodexCalculateStructure
             End Sub
         End Structure
 
+        ''' <summary>The totals of a calculation: chongKumak covered (patient + insurer), bonKumak patient share, chungKumak insurer share, bigupKumak non-covered, Kumak3 100/100, allChongKumak everything, sangKumak over the ceiling.</summary>
         Public Structure calcTotalRecord
             Public drgCode, Duty, pregYn, Gonghyu, Night, vCode, yType As String
             Public chongKumak, bonKumak, chungKumak, jangKumak, bigupKumak, Kumak3, Kumak4, daebulKumak, sangKumak, aChongKumak, bChongKumak, bChungKumak As Double
@@ -418,6 +372,7 @@ Namespace pelnodexCalculateStructure
             End Sub
         End Structure
 
+        ''' <summary>One calculation (a slice of a bill): its inputs, lines, diagnoses, category totals and totals.</summary>
         Public Structure accountCalculateRecord
             Public Jinchal, Firstymd As String
             Public jinryoIlsu, toyakIlsu As Integer
@@ -438,6 +393,7 @@ Namespace pelnodexCalculateStructure
             End Sub
         End Structure
 
+        ''' <summary>A whole bill: its slices (tlR from 1) and the sum of their totals.</summary>
         Public Structure accountReceiptRecord
             Public jinryoIlsu As Integer
             Public totR As calcTotalRecord
@@ -490,9 +446,7 @@ Namespace pelnodexCalculateStructure
             Public hosTel, hosSaupNO, hosDaepyo, barcodeNumber, barcodeFile, guadianName, guadianRelation, Pymd, pGigan, bsCode As String
             Public Pages As Integer
             Public imgBarcode As Image
-            Public tstsR As snTotalSubRecord
-            Public dstsR As snTotalSubRecord
-            Public rstsR As snTotalSubRecord
+            Public tstsR, dstsR, rstsR As snTotalSubRecord
             Public dclR() As detailCodeListRecord
             Public Sub Initialize()
                 Saup = "" : Weibgu = "" : Chart = "" : Yuhyung = "" : Symd = "" : Eymd = "" : Suname = "" : Sex = "" : Jongbl = ""
