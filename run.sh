@@ -29,7 +29,7 @@ database() {   # $1 = fresh: drop and reload the databases
   fi
   mysql -e "SET GLOBAL sql_mode='ERROR_FOR_DIVISION_BY_ZERO,NO_ENGINE_SUBSTITUTION'"
   if [ "${1:-}" = fresh ] || ! mysql -e "USE cs2002" 2>/dev/null; then
-    for d in cs2002 cs2002log consultdb jinryo1 hjinryo1 pvtemplate; do mysql -e "DROP DATABASE IF EXISTS $d"; done
+    for d in cs2002 cs2002log consultdb jinryo01 hjinryo01 pvtemplate; do mysql -e "DROP DATABASE IF EXISTS $d"; done
     for f in db/*.sql; do mysql < "$f"; done
   fi
 }
