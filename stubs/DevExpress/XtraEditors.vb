@@ -15,7 +15,6 @@ Namespace DevExpress.Utils
 
     Public Class FormatInfo
         Public Property FormatType As FormatType
-        Public Property FormatString As String = ""
     End Class
 End Namespace
 
@@ -223,16 +222,6 @@ Namespace DevExpress.XtraEditors
         Public Sub New()
             Properties = New Repository.RepositoryItemComboBox(Me)
         End Sub
-
-        Public Property EditValue As Object
-            Get
-                Return If(SelectedItem, Text)
-            End Get
-            Set(value As Object)
-                Dim i As Integer = If(value Is Nothing, -1, Items.IndexOf(value))
-                If i >= 0 Then SelectedIndex = i Else Text = If(value Is Nothing, "", value.ToString())
-            End Set
-        End Property
     End Class
 
     Namespace Repository

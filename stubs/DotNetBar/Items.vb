@@ -9,7 +9,7 @@ Namespace DevComponents.DotNetBar
     Public Class SubItemsCollection
         Inherits Collection(Of BaseItem)
 
-        Friend Owner As Control
+        Friend Owner As SuperTabStrip
 
         Public Sub AddRange(items As BaseItem())
             For Each it As BaseItem In items
@@ -21,17 +21,16 @@ Namespace DevComponents.DotNetBar
             MyBase.InsertItem(index, item)
             If Owner Is Nothing Then Return
             item.Owner = Owner
-            If TypeOf Owner Is SuperTabStrip Then DirectCast(Owner, SuperTabStrip).ItemsChanged() Else Owner.Invalidate()
+            Owner.ItemsChanged()
         End Sub
     End Class
 
-    <ToolboxItem(False)>
     Public Class BaseItem
         Inherits Component
 
         Private _text As String = ""
         Private _visible As Boolean = True
-        Friend Owner As Control
+        Friend Owner As SuperTabStrip     ' the tab strip the item is a tab of
 
         Public Event Click As EventHandler
 
@@ -48,7 +47,7 @@ Namespace DevComponents.DotNetBar
             End Get
             Set(value As String)
                 _text = value
-                If Owner IsNot Nothing Then Owner.Invalidate()
+                Owner?.Invalidate()
             End Set
         End Property
 
@@ -58,7 +57,7 @@ Namespace DevComponents.DotNetBar
             End Get
             Set(value As Boolean)
                 _visible = value
-                If TypeOf Owner Is SuperTabStrip Then DirectCast(Owner, SuperTabStrip).ItemsChanged()
+                Owner?.ItemsChanged()
             End Set
         End Property
 
@@ -102,7 +101,7 @@ Namespace DevComponents.DotNetBar
             Set(value As Boolean)
                 If _checked = value Then Return
                 _checked = value
-                If Owner IsNot Nothing Then Owner.Invalidate()
+                Owner?.Invalidate()
                 RaiseEvent CheckedChanged(Me, New CheckBoxChangeEventArgs)
             End Set
         End Property

@@ -114,7 +114,6 @@ Namespace DevComponents.DotNetBar
         Public Property [Class] As String = ""
         Public Property CornerType As eCornerType
         Public Property CornerDiameter As Integer
-        Public Property BackColor As Color = Color.Empty
         Public Property BackColorSchemePart As eColorSchemePart
         Public Property BackColor2SchemePart As eColorSchemePart
         Public Property BackColorGradientAngle As Integer

@@ -30,7 +30,7 @@ Namespace DevComponents.DotNetBar
             End Get
             Set(value As Control)
                 _attached = value
-                If TypeOf Owner Is SuperTabStrip Then DirectCast(Owner, SuperTabStrip).ItemsChanged()
+                Owner?.ItemsChanged()
             End Set
         End Property
     End Class
@@ -240,7 +240,7 @@ Namespace DevComponents.DotNetBar
             End Get
             Set(value As Control)
                 _attached = value
-                If TypeOf Owner Is SuperTabStrip Then DirectCast(Owner, SuperTabStrip).ItemsChanged()
+                Owner?.ItemsChanged()
             End Set
         End Property
     End Class
