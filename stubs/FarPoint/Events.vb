@@ -78,7 +78,16 @@ Namespace FarPoint.Win.Spread
 
     Public Class DragDropBlockEventArgs
         Inherits EventArgs
+        Public ReadOnly Property Row As Integer
+        Public ReadOnly Property Column As Integer
+        Public ReadOnly Property RowCount As Integer
+        Public ReadOnly Property ColumnCount As Integer
+        Public ReadOnly Property ToRow As Integer
+        Public ReadOnly Property ToColumn As Integer
         Public Property Cancel As Boolean
+        Public Sub New(row As Integer, column As Integer, rowCount As Integer, columnCount As Integer, toRow As Integer, toColumn As Integer)
+            _Row = row : _Column = column : _RowCount = rowCount : _ColumnCount = columnCount : _ToRow = toRow : _ToColumn = toColumn
+        End Sub
     End Class
 
     Public Class TextTipFetchEventArgs

@@ -2,6 +2,7 @@
 ' and raises CellClick/LeaveCell/EnterCell, a text box edits a cell (EditModeOn, EditChange, EditModeOff,
 ' Change), check boxes tick and buttons press (ButtonClicked), a combo picks (ComboSelChange).
 Imports FarPoint.Win.Spread.CellType
+Imports FarPoint.Win.Spread.Model
 
 Namespace FarPoint.Win.Spread
     Partial Public Class FpSpread
@@ -74,6 +75,8 @@ Namespace FarPoint.Win.Spread
                     RaiseEvent CellClick(Me, args)
                     If args.Cancel OrElse e.Button <> MouseButtons.Left OrElse hit = HitArea.ColumnHeader Then Exit Sub
                     If hit = HitArea.RowHeader Then col = s.ActiveColumnIndex
+                    dragBlock = If(AllowDragDrop AndAlso hit = HitArea.Cell, s.Sel.FirstOrDefault(Function(x) x.Contains(row, col)), Nothing)
+                    dragStart = New Point(col, row)
                     If Not MoveActiveCell(row, col) Then Exit Sub
                     Dim rowSel = s.RowSelecting OrElse hit = HitArea.RowHeader
                     Dim ctrl = (ModifierKeys And Keys.Control) <> 0 AndAlso s.SelectionPolicy = Model.SelectionPolicy.MultiRange AndAlso s.OperationMode <> OperationMode.SingleSelect
@@ -100,6 +103,31 @@ Namespace FarPoint.Win.Spread
                         End If
                     End If
             End Select
+        End Sub
+
+        Private dragBlock As CellRange, dragStart As Point
+
+        ' Letting go of a dragged block on another cell raises DragDropBlock; unless cancelled, the values move.
+        Protected Overrides Sub OnMouseUp(e As MouseEventArgs)
+            MyBase.OnMouseUp(e)
+            Dim b = dragBlock, s = ActiveSheet
+            dragBlock = Nothing
+            If b Is Nothing OrElse e.Button <> MouseButtons.Left Then Exit Sub
+            Dim row, col As Integer
+            If HitTest(e.Location, row, col) <> HitArea.Cell OrElse (row = dragStart.Y AndAlso col = dragStart.X) Then Exit Sub
+            Dim r0 = Math.Max(b.Row, 0), c0 = Math.Max(b.Column, 0)
+            Dim rc = If(b.Row < 0, s.RowCount, b.RowCount), cc = If(b.Column < 0, s.ColumnCount, b.ColumnCount)
+            Dim args As New DragDropBlockEventArgs(r0, c0, rc, cc, Math.Max(0, r0 + row - dragStart.Y), If(b.Column < 0, 0, Math.Max(0, c0 + col - dragStart.X)))
+            RaiseEvent DragDropBlock(Me, args)
+            If args.Cancel Then Exit Sub
+            Dim vals = Enumerable.Range(0, rc).Select(Function(i) Enumerable.Range(0, cc).Select(Function(j) s.Cells(r0 + i, c0 + j).Value).ToArray()).ToArray()
+            s.ClearRange(r0, c0, rc, cc, True)
+            For i = 0 To rc - 1
+                For j = 0 To cc - 1
+                    s.Cells(args.ToRow + i, args.ToColumn + j).Value = vals(i)(j)
+                Next
+            Next
+            s.SetActiveCell(args.ToRow, args.ToColumn)
         End Sub
 
         Protected Overrides Sub OnMouseDoubleClick(e As MouseEventArgs)
@@ -266,6 +294,7 @@ Namespace FarPoint.Win.Spread
             End If
             AddHandler editor.KeyDown, AddressOf EditorKeyDown
             AddHandler editor.PreviewKeyDown, Sub(o, e) If e.KeyCode = Keys.Tab OrElse e.KeyCode = Keys.Enter OrElse e.KeyCode = Keys.Escape Then e.IsInputKey = True
+            editor.ImeMode = s.Cols(col).ImeMode
             editor.SetBounds(rect.X + 1, rect.Y + 1, rect.Width - 2, rect.Height - 2)
             Controls.Add(editor)
             editor.Focus()

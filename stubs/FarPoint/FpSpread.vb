@@ -123,7 +123,11 @@ Namespace FarPoint.Win.Spread
         Public Sub SetViewportLeftColumn(viewportIndex As Integer, column As Integer)
             ActiveSheet.LeftColumn = Math.Max(0, Math.Min(column, ActiveSheet.ColumnCount - 1)) : SheetChanged()
         End Sub
-        Public Sub SetActiveViewport(rowViewportIndex As Integer, columnViewportIndex As Integer)
+        Public Sub SetViewportLeftColumn(sheetIndex As Integer, viewportIndex As Integer, column As Integer)
+            Sheets(sheetIndex).LeftColumn = Math.Max(0, Math.Min(column, Sheets(sheetIndex).ColumnCount - 1)) : SheetChanged()
+        End Sub
+        ' One viewport per sheet here, so there is no other to make active.
+        Public Sub SetActiveViewport(sheetIndex As Integer, rowViewportIndex As Integer, columnViewportIndex As Integer)
         End Sub
 
         Friend Sub SheetChanged()

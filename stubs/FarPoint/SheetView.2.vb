@@ -2,8 +2,9 @@
 ' active cell, selections, spans, sorting and the look-ups the screens make on it.
 Imports System.ComponentModel
 Imports FarPoint.Win.Spread.CellType
+Imports FarPoint.Win.Spread.Model
 
-Namespace FarPoint.Win.Spread
+Namespace FarPoint.Win.Spread.Model
     ' A selected block; Row or Column is -1 when whole columns or rows are selected.
     Public Class CellRange
         Public ReadOnly Property Row As Integer
@@ -18,6 +19,9 @@ Namespace FarPoint.Win.Spread
         End Function
     End Class
 
+End Namespace
+
+Namespace FarPoint.Win.Spread
     Public Class FilterBar
         Public ReadOnly Property DefaultStyle As New NamedStyle
     End Class

@@ -77,6 +77,7 @@ Namespace FarPoint.Win.Spread
         Inherits StyleInfo
         Friend Owner As List(Of Column)
         Friend Def As Column
+        Public Property ImeMode As ImeMode
         Private w As Single?
         Public Property Width As Single
             Get
