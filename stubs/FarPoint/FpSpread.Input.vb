@@ -272,7 +272,7 @@ Namespace FarPoint.Win.Spread
                 box.SelectedIndex = Math.Min(cb.IndexOf(s.Cells(row, col).Value), box.Items.Count - 1)
                 If cb.Editable AndAlso box.SelectedIndex < 0 Then box.Text = editStartText
                 AddHandler box.DropDown, Sub() RaiseEvent ComboDropDown(Me, New EditorNotifyEventArgs(View, box, editRow, editCol))
-                AddHandler box.SelectionChangeCommitted, Sub()
+                AddHandler box.SelectedIndexChanged, Sub()
                                                              If box.SelectedIndex < 0 Then Exit Sub
                                                              s.Cells(editRow, editCol).Value = cb.ValueAt(box.SelectedIndex)
                                                              RaiseEvent ComboSelChange(Me, New EditorNotifyEventArgs(View, box, editRow, editCol))

@@ -10,6 +10,7 @@ Namespace FarPoint.Win.Spread
 
         Protected Overrides Sub OnPaint(e As PaintEventArgs)
             Dim g = e.Graphics, s = ActiveSheet
+            If layoutDirty Then UpdateScrollBars()
             g.Clear(If(s Is Nothing, BackColor, s.GrayAreaBackColor))
             If s Is Nothing Then Exit Sub
             Dim cols = ColumnLayout(), rows = RowLayout(), a = CellArea

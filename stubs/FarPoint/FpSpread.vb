@@ -130,9 +130,11 @@ Namespace FarPoint.Win.Spread
         Public Sub SetActiveViewport(sheetIndex As Integer, rowViewportIndex As Integer, columnViewportIndex As Integer)
         End Sub
 
+        ' Cells change by the thousand while a screen fills a sheet: the scroll bars follow at the next paint.
+        Private layoutDirty As Boolean
         Friend Sub SheetChanged()
             If editor IsNot Nothing AndAlso ActiveSheet IsNot Nothing AndAlso (editRow >= ActiveSheet.RowCount OrElse editCol >= ActiveSheet.ColumnCount) Then EndEdit(False)
-            UpdateScrollBars()
+            layoutDirty = True
             Invalidate()
         End Sub
 
@@ -199,6 +201,7 @@ Namespace FarPoint.Win.Spread
         End Function
 
         Private Sub UpdateScrollBars()
+            layoutDirty = False
             Dim s = ActiveSheet
             If s Is Nothing Then Exit Sub
             Dim th = hScroll.Height
