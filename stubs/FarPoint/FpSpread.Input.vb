@@ -160,7 +160,9 @@ Namespace FarPoint.Win.Spread
             If hit <> HitArea.Cell AndAlso hit <> HitArea.ColumnHeader AndAlso hit <> HitArea.RowHeader Then Exit Sub
             Dim args As New TextTipFetchEventArgs(View, row, col, hit = HitArea.ColumnHeader, hit = HitArea.RowHeader)
             RaiseEvent TextTipFetch(Me, args)
-            If args.ShowTip AndAlso args.TipText <> "" Then tip.SetToolTip(Me, args.TipText)
+            ' With no text of its own, the tip shows the cell's text.
+            Dim t = If(args.TipText <> "", args.TipText, ActiveSheet.GetText(If(hit = HitArea.ColumnHeader, Area.ColumnHeader, If(hit = HitArea.RowHeader, Area.RowHeader, Area.Data)), row, col))
+            If args.ShowTip AndAlso t <> "" Then tip.SetToolTip(Me, t)
         End Sub
 
         ' Moves the active cell, raising LeaveCell (which may cancel) and EnterCell.
@@ -188,12 +190,18 @@ Namespace FarPoint.Win.Spread
             Return MyBase.IsInputKey(keyData)
         End Function
 
+        ' A key goes to DialogKey, then to KeyDown, then to the sheet's own move; a handler that moves
+        ' the active cell (or sets Handled) takes the key over.
         Protected Overrides Sub OnKeyDown(e As KeyEventArgs)
             Dim s = ActiveSheet
             If s Is Nothing Then MyBase.OnKeyDown(e) : Exit Sub
             Dim r0 = s.ActiveRowIndex, c0 = s.ActiveColumnIndex
+            Dim moved = Function() r0 <> s.ActiveRowIndex OrElse c0 <> s.ActiveColumnIndex OrElse s IsNot ActiveSheet
+            Dim dk As New DialogKeyEventArgs(e.KeyData)
+            RaiseEvent DialogKey(Me, dk)
+            If dk.Handled OrElse moved() Then e.Handled = True : Exit Sub
             MyBase.OnKeyDown(e)
-            If e.Handled OrElse r0 <> s.ActiveRowIndex OrElse c0 <> s.ActiveColumnIndex Then Exit Sub
+            If e.Handled OrElse moved() Then Exit Sub
             Select Case e.KeyCode
                 Case Keys.F2
                     If s.CanEdit(r0, c0) Then StartEdit(r0, c0, Nothing)
@@ -203,6 +211,7 @@ Namespace FarPoint.Win.Spread
                         RaiseEvent ButtonClicked(Me, New EditorNotifyEventArgs(View, Nothing, r0, c0))
                         RaiseEvent Change(Me, New ChangeEventArgs(View, r0, c0))
                     End If
+                Case Keys.Escape
                 Case Else
                     Navigate(e.KeyCode)
             End Select
@@ -304,19 +313,16 @@ Namespace FarPoint.Win.Spread
             If typed IsNot Nothing Then RaiseEvent EditChange(Me, New EditorNotifyEventArgs(View, editor, editRow, editCol))
         End Sub
 
-        ' Enter, Tab, Escape and the arrow keys in the editor are Spread's dialog keys.
+        ' Enter, Tab, Escape and the arrow keys end the edit (Escape dropping it) and go on as keys of the spread.
         Private Sub EditorKeyDown(sender As Object, e As KeyEventArgs)
             Select Case e.KeyCode
                 Case Keys.Enter, Keys.Tab, Keys.Escape, Keys.Up, Keys.Down
                     If TypeOf editor Is ComboBox AndAlso DirectCast(editor, ComboBox).DroppedDown AndAlso e.KeyCode <> Keys.Enter Then Exit Sub
+                    If TypeOf editor Is TextBox AndAlso DirectCast(editor, TextBox).Multiline AndAlso e.KeyCode <> Keys.Escape AndAlso e.KeyCode <> Keys.Tab AndAlso e.KeyCode <> Keys.Enter Then Exit Sub
                     e.Handled = True : e.SuppressKeyPress = True
-                    Dim s = ActiveSheet, r0 = editRow, c0 = editCol
                     EndEdit(e.KeyCode <> Keys.Escape)
                     Focus()
-                    Dim dk As New DialogKeyEventArgs(e.KeyData)
-                    RaiseEvent DialogKey(Me, dk)
-                    If dk.Handled OrElse e.KeyCode = Keys.Escape OrElse s.ActiveRowIndex <> r0 OrElse s.ActiveColumnIndex <> c0 Then Exit Sub
-                    Navigate(e.KeyCode)
+                    OnKeyDown(New KeyEventArgs(e.KeyData))
             End Select
         End Sub
 
