@@ -98,6 +98,7 @@ Namespace FarPoint.Win.Spread.CellType
         Public Property ShowCurrencySymbol As Boolean = True
         Public Sub New()
             ShowSeparator = True
+            DecimalPlaces = CultureInfo.CurrentCulture.NumberFormat.CurrencyDecimalDigits
         End Sub
         Friend Overrides ReadOnly Property Prefix As String
             Get

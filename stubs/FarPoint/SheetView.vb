@@ -262,6 +262,8 @@ Namespace FarPoint.Win.Spread
         Public Property Value As Object
             Get
                 Dim d = First()
+                ' A column header cell that holds nothing shows the column's label on the header's last row.
+                If area = Area.ColumnHeader AndAlso (d Is Nothing OrElse d.Value Is Nothing) AndAlso r1 = sheet.HdrRows.Count - 1 AndAlso c1 < sheet.Cols.Count Then Return sheet.Cols(c1).Label
                 Return If(d Is Nothing, Nothing, d.Value)
             End Get
             Set(value As Object)
