@@ -451,6 +451,15 @@ Namespace FarPoint.Win.Spread
             For Each r In HdrRows
                 Dim n = r.CopyRow() : n.Owner = s.HdrRows : n.Def = s.HdrDefRow : s.HdrRows.Add(n)
             Next
+            s.FtrRows = New List(Of Row)
+            For Each r In FtrRows
+                Dim n = r.CopyRow() : n.Owner = s.FtrRows : s.FtrRows.Add(n)
+            Next
+            s.RowHeaderCols = New List(Of Column)
+            For Each c In RowHeaderCols
+                Dim n = DirectCast(c.CopyStyle(), Column) : n.Owner = s.RowHeaderCols : s.RowHeaderCols.Add(n)
+            Next
+            s.PrintInfo = DirectCast(PrintInfo.Copy(), PrintInfo)
             s.Spans = New List(Of Rectangle)(Spans) : s.HdrSpans = New List(Of Rectangle)(HdrSpans) : s.Sel = New List(Of CellRange)
             Return s
         End Function

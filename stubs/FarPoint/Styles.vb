@@ -352,6 +352,9 @@ Namespace FarPoint.Win.Spread
         Public Property Bottom As Integer
         Public Property Header As Integer
         Public Property Footer As Integer
+        Friend Function Copy() As Object
+            Return MemberwiseClone()
+        End Function
     End Class
 
     ' How SafePrint/PrintSheet lays out a sheet (see FpSpread.Print.vb).
@@ -370,5 +373,10 @@ Namespace FarPoint.Win.Spread
         Public Property ShowColumnHeader As PrintHeader
         Public Property ShowRowHeader As PrintHeader
         Public Property Preview As Boolean
+        Friend Function Copy() As Object
+            Dim p = DirectCast(MemberwiseClone(), PrintInfo)
+            p.Margin = DirectCast(Margin.Copy(), PrintMargin)
+            Return p
+        End Function
     End Class
 End Namespace
