@@ -2,7 +2,6 @@ Imports System.Reflection
 Imports Dapper
 Imports pelnodexModCommon
 Imports pelnodexModCommon.modCommon
-Imports pelnodexModCommon.CsLog
 Imports pelnodexVarSetup.clsVarSetup
 
 ''' <summary>
@@ -740,9 +739,14 @@ Public Module modPaymentBatchWork
 #Region "Screens"
     ''' <summary>True when the sheet has a block selection (more than one row); callers then go through IsSelected rows.</summary>
     Public Function IsBlocked_Spread(spr As FarPoint.Win.Spread.FpSpread, sheetIndex As Integer) As Boolean
-        Dim sels() As FarPoint.Win.Spread.Model.CellRange = spr.Sheets(sheetIndex).GetSelections()
-        If sels Is Nothing OrElse sels.Length = 0 Then Return False
-        Return sels.Length > 1 OrElse sels(0).RowCount <> 1
+        Dim n As Integer = 0
+        With spr.Sheets(sheetIndex)
+            For r As Integer = 0 To .RowCount - 1
+                If .IsSelected(r, .ActiveColumnIndex) Then n += 1
+                If n > 1 Then Return True
+            Next
+        End With
+        Return False
     End Function
 
     ''' <summary>Chart box: ALL clears it (전체 조회); the search button or Enter looks the patient up and shows "chart name".</summary>
