@@ -584,17 +584,10 @@ Public Module modPaymentBatchWork
 
     ''' <summary>진찰(진료실) of the admission on Ymd from the 병실이력 (bsh), else from it; bsCode gets the room on Ymd.</summary>
     Public Function ibwonJinchalSeek(itAuto As Double, Chart As String, Ibymd As String, Ymd As String, ByRef bsCode As String) As String
-        Dim sql As String = ""
-        sql &= " SELECT it_jinchal, it_bscode, "
-        sql &= " (SELECT CONCAT(RPAD(bsh_bscode, 9, ' '), bsh_jinchal) FROM bsh WHERE bsh_chart = it_chart AND bsh_ibymd = it_ibymd AND bsh_ymd <= @Ymd ORDER BY bsh_ymd DESC LIMIT 1) AS bscodejinchal "
-        sql &= " FROM it WHERE it_chart = @Chart AND it_ibymd = @Ibymd "
-        Dim dt As DataTable = pbTable(sql, New With {Chart, Ibymd, Ymd})
+        Dim Jinchal As String = bshJinchalSeek(myCon, Chart, Ibymd, Ymd, bsCode)
+        If Jinchal <> "" Then Return Jinchal
+        Dim dt As DataTable = pbTable(" SELECT it_jinchal, it_bscode FROM it WHERE it_chart = @Chart AND it_ibymd = @Ibymd ", New With {Chart, Ibymd})
         If dt.Rows.Count = 0 Then Return ""
-        Dim bsh As String = dt.Rows(0)("bscodejinchal") & ""
-        If Trim(bsh) <> "" Then
-            bsCode = Trim(Strings.Left(bsh, 9))
-            Return Trim(Mid(bsh, 10))
-        End If
         bsCode = Trim(dt.Rows(0)("it_bscode") & "")
         Return Trim(dt.Rows(0)("it_jinchal") & "")
     End Function
