@@ -352,7 +352,7 @@ Partial Public Class frmTrustCodeMake
             .Category = cmbGu.GetValue
             ' A blank category is stored as "0". The allowed list is compared in upper case, so
             ' "a" passes and stays lower case.
-            If Ttrim(.Category) = "" Then
+            If Trim(.Category) = "" Then
                 .Category = "0"
             End If
             Select Case UCase(.Category)

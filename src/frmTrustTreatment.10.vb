@@ -151,7 +151,7 @@ Retry:
         dsData = My_SELECT(myCon, SQL, WSREC.DBDir)
         If dsData.Rows.Count = 0 Then
             dsData = Nothing
-            importSkcode = Left(importSkcode, Len(importSkcode) - 1)
+            importSkcode = Strings.Left(importSkcode, Len(importSkcode) - 1)
             GoTo Retry
         End If
 
@@ -274,7 +274,7 @@ Retry:
 
                 ' Puts a dot after the third character, so "S7200" is shown as "S72.00". Codes of
                 ' three characters or fewer are shown as they are.
-                .Cells(iRow, colIndex("코드")).Value = If(Len(otdR.skCode) > 3, Left(otdR.skCode, 3) & "." & Mid(otdR.skCode, 4), otdR.skCode)
+                .Cells(iRow, colIndex("코드")).Value = If(Len(otdR.skCode) > 3, Strings.Left(otdR.skCode, 3) & "." & Mid(otdR.skCode, 4), otdR.skCode)
 
                 .Cells(iRow, colIndex("명칭")).Value = otdR.skMyung
                 .Cells(iRow, colIndex("P")).Value = otdR.Part
@@ -395,8 +395,8 @@ Retry:
                     Dim SYmd As String = Replace(Sheet.Cells(iRow, colIndex("개시일자")).Text, "-", "")
                     ' Entries in the injury-cause list begin with a one-character code, so only
                     ' that character is passed on. The special code keeps at most four characters.
-                    Dim docSangHae As String = Left(Trim(Sheet.Cells(iRow, colIndex("상해외인")).Value), 1)
-                    Dim docSpecial As String = Left(Trim(Sheet.Cells(iRow, colIndex("특정기호")).Value), 4)
+                    Dim docSangHae As String = Strings.Left(Trim(Sheet.Cells(iRow, colIndex("상해외인")).Value), 1)
+                    Dim docSpecial As String = Strings.Left(Trim(Sheet.Cells(iRow, colIndex("특정기호")).Value), 4)
 
                     Select Case iCol
                         Case colIndex("코드")

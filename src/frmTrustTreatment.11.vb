@@ -159,10 +159,12 @@ Partial Public Class frmTrustTreatment
     End Sub
     Private Sub mnuSkAllDelete_Click(sender As Object, e As EventArgs) Handles mnuSkAllDelete.Click
         With sprDisease.Sheets(0)
-            ' Setting the count to zero drops every row, hidden ones included, and then 100 blank
-            ' rows are restored.
-            .RowCount = 0
-            .RowCount = 100
+            ' Saved rows are hidden (the save deletes them) and the others removed, from the bottom up;
+            ' then the grid is padded back to 100 rows.
+            For r As Integer = .GetLastNonEmptyRow(NonEmptyItemFlag.Data) To 0 Step -1
+                skOneDelete(r)
+            Next
+            If .RowCount < 100 Then .RowCount = 100
         End With
     End Sub
 #End Region
@@ -327,6 +329,7 @@ Partial Public Class frmTrustTreatment
             otmR.ysCode = ysCode
             otmR.Seq = jyDup '순번
             otmR.Chamgo = spChamgo '참고사항
+            If prevRow >= 0 Then otmR.Auto = NumericV(sprMemo.Sheets(0).Cells(prevRow, sprMemo.Sheets(0).Columns("Auto").Index), 0)
 
             memoSpreadInsert(otmR, prevRow)
         End With
@@ -451,10 +454,10 @@ Partial Public Class frmTrustTreatment
                 Case Else
                     ttR.Gasan = Trim(dr("jk_bogasan") & "")
             End Select
-            ' baseIlto is always 1, while Ilto keeps its read value unless ys_ilto is numeric.
+            ' Ilto keeps the copied dose; baseIlto is the code's own (ys_ilto), 1 when not numeric.
             ttR.baseIlto = 1
             If IsNumeric(Trim(dr("ys_ilto") & "")) Then
-                ttR.Ilto = Trim(dr("ys_ilto") & "")
+                ttR.baseIlto = Trim(dr("ys_ilto") & "")
             End If
             ' Auto, tlAuto and Dup are zeroed so the copies are no longer tied to the rows they
             ' came from.
@@ -463,7 +466,7 @@ Partial Public Class frmTrustTreatment
             ttR.Dup = 0
             ' Each copied row takes the next sequence number, and the counter on ttlR advances
             ' with it.
-            ttR.Seq = ttlR.ttSeq : ttlR.ttSeq += 1
+            ttlR.ttSeq += 1 : ttR.Seq = ttlR.ttSeq
             ttR.dpGubun = dpGubun
             ttR.dpCode = dpCode
             ttR.dpYoyangkiho = dpYoyangkiho

@@ -113,7 +113,7 @@ Partial Public Class frmTrustTreatment
             Case "08"
                 dpGasanPerSeek = Val(Mid(dpChamgo, 9, 2))
             Case Else
-                dpGasanPerSeek = Val(Left(dpChamgo, 2))
+                dpGasanPerSeek = Val(Strings.Left(dpChamgo, 2))
         End Select
 
     End Function

@@ -88,8 +88,8 @@ Partial Public Class frmTrustTreatment
     End Function
 
     Private Sub trustChartLoad(ByRef otlR As trustListRecord)
-        ' This stays False if the load exits early, and becomes True only after every grid and
-        ' the totals are filled.
+        ' False while the grids and totals fill; an early exit sets it back, so the date, combos
+        ' and tabs still answer.
         formLoaded = False
         If otlR.Auto = 0 Then
             ' Only a new record (Auto = 0) whose stored admission date is later than the visit
@@ -98,6 +98,7 @@ Partial Public Class frmTrustTreatment
                 otlR.Ibymd = ibwonDateSeek(otlR.Chart, otlR.Ymd)
                 If Trim(otlR.Ibymd) = "" Then
                     MsgBox("해당일자에 입원기록이 없습니다.!!", vbInformation, "예 시 회 사 (주)")
+                    formLoaded = True
                     Exit Sub
                 End If
             End If

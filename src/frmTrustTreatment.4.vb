@@ -98,7 +98,7 @@ Partial Public Class frmTrustTreatment
                 j += 1
                 Select Case Trim(tlIndex)
                     Case "1"
-                        .Cells(j, ColEnd("코드")).Value = If(Len(Code) > 3, Left(Code, 3) + "." + Mid(Code, 4), Code)
+                        .Cells(j, ColEnd("코드")).Value = If(Len(Code) > 3, Strings.Left(Code, 3) + "." + Mid(Code, 4), Code)
                         .Cells(j, ColEnd("명칭")).Value = Myung
                         .Cells(j, ColEnd("일투")).Value = Gu
                         .Cells(j, 0, j, .ColumnCount - 1).ForeColor = Color.Green

@@ -24,7 +24,7 @@ Partial Public Class frmTrustTreatment
         tlReadFromDrList.bsCode = Strings.Left(Trim(dR("bscodejinchal") & ""), 9)
         tlReadFromDrList.dpGubun = Trim(dR("tl_dpgubun") & "")
         tlReadFromDrList.dpCode = Trim(dR("tl_dpcode") & "")
-        tlReadFromDrList.dpCode = Trim(dR("tl_dpyoyangkiho") & "")
+        tlReadFromDrList.dpYoyangkiho = Trim(dR("tl_dpyoyangkiho") & "")
         tlReadFromDrList.dpIndex = Trim(dR("tl_dpindex") & "")
         tlReadFromDrList.docKind = Trim(dR("tl_dockind") & "")
         tlReadFromDrList.docMeonheo = Trim(dR("tl_docmeonheo") & "")

@@ -188,7 +188,8 @@ Partial Public Class frmTrustTreatment
         spreadToTreatments(otlR)
         spreadToDiseases(otlR)
         spreadToMemos(otlR)
-        If (otlR.TreatmentRecords.Count < 1 And otlR.DiseaseRecords.Count < 1 And otlR.MemoRecords.Count < 1) Then
+        ' Slot 0 of each array is unused, so an upper bound below 1 means no rows.
+        If (UBound(otlR.TreatmentRecords) < 1 And UBound(otlR.DiseaseRecords) < 1 And UBound(otlR.MemoRecords) < 1) Then
             Msg("등록된 자료가 없습니다.", MessageBoxButtons.OK, 1, "")
             Return False
         End If
@@ -253,6 +254,7 @@ Partial Public Class frmTrustTreatment
             ottR.mCode = SqlStr(Trim(.Cells(Row, GetColumnIndex("목")).Value), 0)
             ottR.inUser = SqlStr(Trim(.Cells(Row, GetColumnIndex("User")).Value), 0)
             ottR.Seq = NumericV(.Cells(Row, GetColumnIndex("Seq")), 0)
+            If Trim(ottR.ysCode) = "" Then Return False
             If (.Rows(Row).Visible = False) Then
                 ottR.Dc = "1"
             End If
@@ -313,6 +315,7 @@ Partial Public Class frmTrustTreatment
             otdR.docKind = SqlStr(Strings.Left(.Cells(Row, GetColumnIndex("면허종류")).Value, 1), 0)
             otdR.docMeonheo = SqlStr(Trim(.Cells(Row, GetColumnIndex("면허번호")).Value), 0)
             otdR.inUser = SqlStr(Trim(.Cells(Row, GetColumnIndex("User")).Value), 0)
+            If Trim(otdR.skCode) = "" Then Return False
             If (.Rows(Row).Visible = False) Then
                 otdR.Dc = "1"
             End If

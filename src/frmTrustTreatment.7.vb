@@ -214,8 +214,8 @@ Partial Public Class frmTrustTreatment
             Dir = WSREC.JinryoDir + ojrR.Saup
         End If
 
-        Dim tblJrMonth As String = "jr" + Left(ojrR.Ymd, 6)
-        TableCreate(myCon, If(isHanbang, "hjinryo", "jinryo"), Dir, tblJrMonth)
+        Dim tblJrMonth As String = If(isChung, "cjr", "jr") + Strings.Left(ojrR.Ymd, 6)
+        TableCreate(myCon, If(isChung, If(isHanbang, "hchung", "chung"), If(isHanbang, "hjinryo", "jinryo")), Dir, tblJrMonth)
 
 
         ojrR.Auto = jrAutoSeek(Dir, tblJrMonth, ojrR.Saup, ojrR.Weibgu, ojrR.Chart, ojrR.Yuhyung, ojrR.Jinchal, ojrR.Ymd)
@@ -332,7 +332,7 @@ Partial Public Class frmTrustTreatment
         accountDetailShow(nusrR, ttlR.Saup, "1", ttlR.Chart, ttlR.Yuhyung, ttlR.Ymd, ttlR.Ibymd, "1", "", "")
     End Sub
 
-    Private Sub btnDpCode_Click(sender As Object, e As EventArgs) Handles btnDpCode.Click
+    Private Sub btnDpCode_Click(sender As Object, e As EventArgs) Handles btnDpCode.Click, lblDpCode.Click
         Dim o = DllReflection("pelnodexSeek.dll", "clsSeek")
         Dim dpCode = ""
         o.dpSearch(WSREC, myCon, "", "04", dpCode)
@@ -340,9 +340,9 @@ Partial Public Class frmTrustTreatment
         o = Nothing
         If Trim(dpCode) = "" Then Exit Sub
 
-        set_SelectedValue(cmbDpCode, 0, dpCode)
+        SelectedValue(cmbDpCode, 0) = dpCode
         If Trim(ttlR.Chart) = "" Then Exit Sub
-        Dim dpIndex As String = get_SelectedValue(cmbDpIndex, 0)
+        Dim dpIndex As String = SelectedValue(cmbDpIndex, 0)
         If Val(dpIndex) < 1 Or Val(dpIndex) > 4 Then dpIndex = "0"
 
         chartLoad(dpCode, dpIndex)
@@ -363,7 +363,8 @@ Partial Public Class frmTrustTreatment
         otlR.Ibymd = ttlR.Ibymd
         otlR.bsCode = ttlR.bsCode
         otlR.Ymd = Format(dtpYmd.Value, "yyyyMMdd")
-        otlR.dpGubun = ttlR.dpGubun
+        ' Records are saved with dp_gubun "04", so a new record (gubun still blank) looks them up with it.
+        otlR.dpGubun = "04"
 
         trustClear()
 
@@ -386,10 +387,10 @@ Partial Public Class frmTrustTreatment
         If formLoaded = False Then Exit Sub
 
         If Trim(ttlR.Chart) = "" Then Exit Sub
-        Dim dpCode As String = get_SelectedValue(cmbDpCode, 0)
+        Dim dpCode As String = SelectedValue(cmbDpCode, 0)
         If Trim(dpCode) = "" Then Exit Sub
 
-        Dim dpIndex As String = get_SelectedValue(cmbDpIndex, 0)
+        Dim dpIndex As String = SelectedValue(cmbDpIndex, 0)
         If Val(dpIndex) < 1 Or Val(dpIndex) > 4 Then dpIndex = "0"
 
         chartLoad(dpCode, dpIndex)
@@ -399,10 +400,10 @@ Partial Public Class frmTrustTreatment
         If formLoaded = False Then Exit Sub
         If Trim(ttlR.Chart) = "" Then Exit Sub
 
-        Dim dpCode As String = get_SelectedValue(cmbDpCode, 0)
+        Dim dpCode As String = SelectedValue(cmbDpCode, 0)
         If Trim(dpCode) = "" Then Exit Sub
 
-        Dim dpIndex As String = get_SelectedValue(cmbDpIndex, 0)
+        Dim dpIndex As String = SelectedValue(cmbDpIndex, 0)
         If Val(dpIndex) < 1 Or Val(dpIndex) > 4 Then dpIndex = "0"
 
         chartLoad(dpCode, dpIndex)

@@ -203,7 +203,7 @@ Partial Public Class frmTrustTreatment
                     ' yCodeSeek finds a code for this row.
                     mnuMedInfoYs.Visible = False
                     Dim rSetting As String = clientSetupRead("0002", "84")
-                    If UCase(Left(rSetting, 1)) = "Y" Then
+                    If UCase(Strings.Left(rSetting, 1)) = "Y" Then
                         If yCodeSeek(cds) <> "" Then mnuMedInfoYs.Visible = True
                     End If
 
@@ -383,6 +383,7 @@ Partial Public Class frmTrustTreatment
         Dim obCode As New frmTrustCodeMake
 
         With obCode
+            .Saup = ttlR.Saup
             .syCode = yCode
             .sYmd = Ymd
             ' sysCode is cleared so that a dialog closed without a choice yields a blank code and

@@ -114,7 +114,6 @@ Partial Public Class frmTrustTreatment
 
                                 Dim myCode As String = Strings.Left(.Cells(spr2Row, nCol("코드")).Value, 20),
                                         myG As String = Strings.Left(.Cells(spr2Row, nCol("G")).Value, 1),
-                                        Bun As String = Trim(.Cells(spr2Row, nCol("구분")).Value),
                                         GasanGb As String = Trim(.Cells(spr2Row, nCol("가산구분")).Value),
                                         Danga As Double = Val(.Cells(spr2Row, nCol("단가")).Value)
 
