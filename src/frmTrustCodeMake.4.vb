@@ -148,7 +148,7 @@ Partial Public Class frmTrustCodeMake
             .engMyung = ""
             .DrugType = "3"
             ctStr = yakgaHMCodeSeek(aRtn.Bunryu, aRtn.Toyeo, .buCode)
-            .hCode = Left(ctStr, 2)
+            .hCode = Strings.Left(ctStr, 2)
             .mCode = Mid(ctStr, 3, 2)
             .Gasan = "1"
             .Susul = ""
@@ -403,13 +403,13 @@ Partial Public Class frmTrustCodeMake
 
         aStr = Replace(WSREC.IlbanPer, ",", "")
         I1 = 1.0
-        If IsNumeric(Left(aStr, 3)) = True Then I1 = CSng(Left(aStr, 3)) / 100
+        If IsNumeric(Strings.Left(aStr, 3)) = True Then I1 = CSng(Strings.Left(aStr, 3)) / 100
         I2 = 1.0
         If IsNumeric(Mid(aStr, 4, 3)) = True Then I2 = CSng(Mid(aStr, 4, 3)) / 100
 
         aStr = Replace(WSREC.JaboPer, ",", "")
         J1 = 1.0
-        If IsNumeric(Left(aStr, 3)) = True Then J1 = CSng(Left(aStr, 3)) / 100
+        If IsNumeric(Strings.Left(aStr, 3)) = True Then J1 = CSng(Strings.Left(aStr, 3)) / 100
         J2 = 1.0
         If IsNumeric(Mid(aStr, 4, 3)) = True Then J2 = CSng(Mid(aStr, 4, 3)) / 100
     End Sub
