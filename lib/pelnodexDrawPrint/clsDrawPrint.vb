@@ -63,7 +63,7 @@ Namespace pelnodexDrawPrint
             curFont = New Drawing.Font(FontName(name), size, style, unit, gdiCharSet, vertical)
         End Sub
 
-        Private Shared Function FontName(name As String) As String
+        Friend Shared Function FontName(name As String) As String
             If Drawing.FontFamily.Families.Any(Function(f) f.Name = name) Then Return name
             Return If(name.EndsWith("체"), "NanumGothicCoding", "NanumGothic")
         End Function
