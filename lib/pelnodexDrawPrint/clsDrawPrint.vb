@@ -63,8 +63,10 @@ Namespace pelnodexDrawPrint
             curFont = New Drawing.Font(FontName(name), size, style, unit, gdiCharSet, vertical)
         End Sub
 
+        Private Shared ReadOnly installed As New HashSet(Of String)(Drawing.FontFamily.Families.Select(Function(f) f.Name))
+
         Friend Shared Function FontName(name As String) As String
-            If Drawing.FontFamily.Families.Any(Function(f) f.Name = name) Then Return name
+            If installed.Contains(name) Then Return name
             Return If(name.EndsWith("체"), "NanumGothicCoding", "NanumGothic")
         End Function
 
