@@ -175,13 +175,14 @@ Namespace DevComponents.DotNetBar
     Namespace Controls
 
         ' Its visible custom buttons sit over its right end (as labels beside it in its parent, so
-        ' that they draw); a click on ButtonCustom raises ButtonCustomClick.
+        ' that they draw); a click on ButtonCustom raises ButtonCustomClick, on ButtonCustom2 ButtonCustom2Click.
         Public Class TextBoxX
             Inherits TextBox
 
             Private ReadOnly _buttons As New Dictionary(Of InputButtonSettings, Label)
 
             Public Event ButtonCustomClick As EventHandler
+            Public Event ButtonCustom2Click As EventHandler
 
             Public ReadOnly Property Border As New ElementStyle
             Public ReadOnly Property BackgroundStyle As New ElementStyle
@@ -197,7 +198,8 @@ Namespace DevComponents.DotNetBar
             Public Sub New()
                 ButtonCustom = New InputButtonSettings With {.Changed = AddressOf LayoutButtons,
                                                             .Clicked = Sub() RaiseEvent ButtonCustomClick(Me, EventArgs.Empty)}
-                ButtonCustom2 = New InputButtonSettings With {.Changed = AddressOf LayoutButtons}
+                ButtonCustom2 = New InputButtonSettings With {.Changed = AddressOf LayoutButtons,
+                                                             .Clicked = Sub() RaiseEvent ButtonCustom2Click(Me, EventArgs.Empty)}
             End Sub
 
             Private Sub LayoutButtons()
