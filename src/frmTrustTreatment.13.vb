@@ -30,6 +30,39 @@ Partial Public Class frmTrustTreatment
     End Class
 #End Region
 
+    ''' <summary>The index of sheet's column tagged tag, -1 when it has none.</summary>
+    Private Function ColumnIndex(sheet As SheetView, tag As String) As Integer
+        Dim col As Column = sheet.Columns(tag)
+        Return If(col Is Nothing, -1, col.Index)
+    End Function
+
+    ''' <summary>A cell value as text; Nothing and DBNull give "".</summary>
+    Private Function GetStrNew(value As Object, mode As Integer) As String
+        If value Is Nothing OrElse IsDBNull(value) Then Return ""
+        Return CStr(value)
+    End Function
+
+    ''' <summary>
+    ''' s cut or padded with spaces to width display columns, a Hangul (wide) character taking two.
+    ''' </summary>
+    Private Function HLeft(s As String, width As Integer, flag As Boolean) As String
+        Dim r As New System.Text.StringBuilder, w As Integer = 0
+        For Each ch As Char In s & ""
+            Dim cw As Integer = If(AscW(ch) > 255, 2, 1)
+            If w + cw > width Then Exit For
+            r.Append(ch)
+            w += cw
+        Next
+        Return r.ToString() & Space(width - w)
+    End Function
+
+    ''' <summary>
+    ''' The licence kind and number of doctor (진찰) Jinchal in force on Ymd, from the doctor table.
+    ''' </summary>
+    Private Sub JinchalCheck2(Jinchal As String, Ymd As String, ByRef docKind As String, ByRef docMeonheo As String, a As String, b As String)
+        jinchalMyungSeek(Jinchal, Ymd, "", docKind, docMeonheo)
+    End Sub
+
     ''' <summary>
     ''' A SELECT in WSREC.DBDir whose values go as @name parameters, given as name, value pairs.
     ''' </summary>
