@@ -112,7 +112,6 @@ Namespace FarPoint.Win.Spread.CellType
         Public Property Calendar As Calendar
         Public Property CalendarSurroundingDaysColor As Color
         Public Property MinimumDate As Date = New Date(1, 1, 1)
-        Public Property MaximumDate As Date = New Date(9999, 12, 31)
         Public Property MaximumTime As TimeSpan
         Public Property TimeDefault As Date
         Friend Overrides Function Format(value As Object) As String
@@ -128,7 +127,6 @@ Namespace FarPoint.Win.Spread.CellType
 
     Public Class CheckBoxCellType
         Inherits BaseCellType
-        Public Property ThreeState As Boolean
         Friend Overrides Function Format(value As Object) As String
             Return If(IsChecked(value), "True", "False")
         End Function
@@ -187,7 +185,6 @@ Namespace FarPoint.Win.Spread.CellType
         Inherits BaseCellType
         Public Property Text As String = ""
         Public Property Picture As Image
-        Public Property ButtonColor As Color = SystemColors.Control
         Public Property ButtonColor2 As Color
         Friend Overrides ReadOnly Property IsReadOnly As Boolean
             Get
@@ -224,6 +221,5 @@ Namespace FarPoint.Win.Spread.CellType
     Public Class EnhancedCornerRenderer
         Public Property BackColor As Color
         Public Property ForeColor As Color
-        Public Property GridLineColor As Color
     End Class
 End Namespace

@@ -2,7 +2,6 @@
 Namespace FarPoint.Win.Spread
     Public Class CellClickEventArgs
         Inherits EventArgs
-        Public ReadOnly Property View As SpreadView
         Public ReadOnly Property Row As Integer
         Public ReadOnly Property Column As Integer
         Public ReadOnly Property X As Integer
@@ -11,61 +10,39 @@ Namespace FarPoint.Win.Spread
         Public ReadOnly Property ColumnHeader As Boolean
         Public ReadOnly Property RowHeader As Boolean
         Public Property Cancel As Boolean
-        Public Sub New(view As SpreadView, row As Integer, column As Integer, x As Integer, y As Integer, button As MouseButtons, columnHeader As Boolean, rowHeader As Boolean)
-            _View = view : _Row = row : _Column = column : _X = x : _Y = y : _Button = button : _ColumnHeader = columnHeader : _RowHeader = rowHeader
+        Public Sub New(row As Integer, column As Integer, x As Integer, y As Integer, button As MouseButtons, columnHeader As Boolean, rowHeader As Boolean)
+            _Row = row : _Column = column : _X = x : _Y = y : _Button = button : _ColumnHeader = columnHeader : _RowHeader = rowHeader
         End Sub
     End Class
 
-    ' The view a spread event comes from.
-    Public Class SpreadView
-        Public ReadOnly Property Sheet As SheetView
-        Public ReadOnly Property Spread As FpSpread
-        Friend Sub New(spread As FpSpread)
-            _Spread = spread : _Sheet = spread.ActiveSheet
-        End Sub
-    End Class
 
     Public Class EditorNotifyEventArgs
         Inherits EventArgs
-        Public ReadOnly Property View As SpreadView
-        Public ReadOnly Property EditingControl As Control
         Public ReadOnly Property Row As Integer
         Public ReadOnly Property Column As Integer
-        Public Sub New(view As SpreadView, editingControl As Control, row As Integer, column As Integer)
-            _View = view : _EditingControl = editingControl : _Row = row : _Column = column
+        Public Sub New(row As Integer, column As Integer)
+            _Row = row : _Column = column
         End Sub
     End Class
 
-    Public Class ChangeEventArgs
-        Inherits EventArgs
-        Public ReadOnly Property View As SpreadView
-        Public ReadOnly Property Row As Integer
-        Public ReadOnly Property Column As Integer
-        Public Sub New(view As SpreadView, row As Integer, column As Integer)
-            _View = view : _Row = row : _Column = column
-        End Sub
-    End Class
 
     Public Class EnterCellEventArgs
         Inherits EventArgs
-        Public ReadOnly Property View As SpreadView
         Public ReadOnly Property Row As Integer
         Public ReadOnly Property Column As Integer
-        Public Sub New(view As SpreadView, row As Integer, column As Integer)
-            _View = view : _Row = row : _Column = column
+        Public Sub New(row As Integer, column As Integer)
+            _Row = row : _Column = column
         End Sub
     End Class
 
     Public Class LeaveCellEventArgs
         Inherits EventArgs
-        Public ReadOnly Property View As SpreadView
         Public ReadOnly Property Row As Integer
         Public ReadOnly Property Column As Integer
         Public ReadOnly Property NewRow As Integer
-        Public ReadOnly Property NewColumn As Integer
         Public Property Cancel As Boolean
-        Public Sub New(view As SpreadView, row As Integer, column As Integer, newRow As Integer, newColumn As Integer)
-            _View = view : _Row = row : _Column = column : _NewRow = newRow : _NewColumn = newColumn
+        Public Sub New(row As Integer, column As Integer, newRow As Integer, newColumn As Integer)
+            _Row = row : _Column = column : _NewRow = newRow
         End Sub
     End Class
 
@@ -83,25 +60,22 @@ Namespace FarPoint.Win.Spread
         Public ReadOnly Property RowCount As Integer
         Public ReadOnly Property ColumnCount As Integer
         Public ReadOnly Property ToRow As Integer
-        Public ReadOnly Property ToColumn As Integer
+        Friend ReadOnly ToColumn As Integer
         Public Property Cancel As Boolean
         Public Sub New(row As Integer, column As Integer, rowCount As Integer, columnCount As Integer, toRow As Integer, toColumn As Integer)
-            _Row = row : _Column = column : _RowCount = rowCount : _ColumnCount = columnCount : _ToRow = toRow : _ToColumn = toColumn
+            _Row = row : _Column = column : _RowCount = rowCount : _ColumnCount = columnCount : _ToRow = toRow : Me.ToColumn = toColumn
         End Sub
     End Class
 
     Public Class TextTipFetchEventArgs
         Inherits EventArgs
-        Public ReadOnly Property View As SpreadView
         Public ReadOnly Property Row As Integer
         Public ReadOnly Property Column As Integer
         Public ReadOnly Property ColumnHeader As Boolean
         Public ReadOnly Property RowHeader As Boolean
         Public Property ShowTip As Boolean
-        Public Property TipText As String = ""
-        Public Property TipWidth As Integer
-        Public Sub New(view As SpreadView, row As Integer, column As Integer, columnHeader As Boolean, rowHeader As Boolean)
-            _View = view : _Row = row : _Column = column : _ColumnHeader = columnHeader : _RowHeader = rowHeader
+        Public Sub New(row As Integer, column As Integer, columnHeader As Boolean, rowHeader As Boolean)
+            _Row = row : _Column = column : _ColumnHeader = columnHeader : _RowHeader = rowHeader
         End Sub
     End Class
 
@@ -117,7 +91,6 @@ Namespace FarPoint.Win.Spread
 
     Public Delegate Sub CellClickEventHandler(sender As Object, e As CellClickEventArgs)
     Public Delegate Sub EditorNotifyEventHandler(sender As Object, e As EditorNotifyEventArgs)
-    Public Delegate Sub ChangeEventHandler(sender As Object, e As ChangeEventArgs)
     Public Delegate Sub EnterCellEventHandler(sender As Object, e As EnterCellEventArgs)
     Public Delegate Sub LeaveCellEventHandler(sender As Object, e As LeaveCellEventArgs)
     Public Delegate Sub DialogKeyEventHandler(sender As Object, e As DialogKeyEventArgs)

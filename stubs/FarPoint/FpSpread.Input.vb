@@ -71,7 +71,7 @@ Namespace FarPoint.Win.Spread
                 Case HitArea.Tab
                     ActiveSheetIndex = row
                 Case HitArea.ColumnHeader, HitArea.RowHeader, HitArea.Cell
-                    Dim args As New CellClickEventArgs(View, row, col, e.X, e.Y, e.Button, hit = HitArea.ColumnHeader, hit = HitArea.RowHeader)
+                    Dim args As New CellClickEventArgs(row, col, e.X, e.Y, e.Button, hit = HitArea.ColumnHeader, hit = HitArea.RowHeader)
                     RaiseEvent CellClick(Me, args)
                     If args.Cancel OrElse e.Button <> MouseButtons.Left OrElse hit = HitArea.ColumnHeader Then Exit Sub
                     If hit = HitArea.RowHeader Then col = s.ActiveColumnIndex
@@ -94,10 +94,9 @@ Namespace FarPoint.Win.Spread
                         Dim ct = s.GetCellType(Area.Data, row, col)
                         If TypeOf ct Is CheckBoxCellType Then
                             s.Cells(row, col).Value = Not CheckBoxCellType.IsChecked(s.Cells(row, col).Value)
-                            RaiseEvent ButtonClicked(Me, New EditorNotifyEventArgs(View, Nothing, row, col))
-                            RaiseEvent Change(Me, New ChangeEventArgs(View, row, col))
+                            RaiseEvent ButtonClicked(Me, New EditorNotifyEventArgs(row, col))
                         ElseIf TypeOf ct Is ButtonCellType Then
-                            RaiseEvent ButtonClicked(Me, New EditorNotifyEventArgs(View, Nothing, row, col))
+                            RaiseEvent ButtonClicked(Me, New EditorNotifyEventArgs(row, col))
                         ElseIf TypeOf ct Is ComboBoxCellType Then
                             StartEdit(row, col, Nothing)
                         End If
@@ -135,7 +134,7 @@ Namespace FarPoint.Win.Spread
             Dim row, col As Integer
             Dim hit = HitTest(e.Location, row, col)
             If hit <> HitArea.Cell AndAlso hit <> HitArea.ColumnHeader AndAlso hit <> HitArea.RowHeader Then Exit Sub
-            Dim args As New CellClickEventArgs(View, row, col, e.X, e.Y, e.Button, hit = HitArea.ColumnHeader, hit = HitArea.RowHeader)
+            Dim args As New CellClickEventArgs(row, col, e.X, e.Y, e.Button, hit = HitArea.ColumnHeader, hit = HitArea.RowHeader)
             RaiseEvent CellDoubleClick(Me, args)
             If Not args.Cancel AndAlso hit = HitArea.Cell AndAlso editor Is Nothing AndAlso ActiveSheet.CanEdit(row, col) Then StartEdit(row, col, Nothing)
         End Sub
@@ -158,10 +157,10 @@ Namespace FarPoint.Win.Spread
             tipCell = New Point(col, row)
             tip.SetToolTip(Me, Nothing)
             If hit <> HitArea.Cell AndAlso hit <> HitArea.ColumnHeader AndAlso hit <> HitArea.RowHeader Then Exit Sub
-            Dim args As New TextTipFetchEventArgs(View, row, col, hit = HitArea.ColumnHeader, hit = HitArea.RowHeader)
+            Dim args As New TextTipFetchEventArgs(row, col, hit = HitArea.ColumnHeader, hit = HitArea.RowHeader)
             RaiseEvent TextTipFetch(Me, args)
-            ' With no text of its own, the tip shows the cell's text.
-            Dim t = If(args.TipText <> "", args.TipText, ActiveSheet.GetText(If(hit = HitArea.ColumnHeader, Area.ColumnHeader, If(hit = HitArea.RowHeader, Area.RowHeader, Area.Data)), row, col))
+            ' The tip shows the cell's text.
+            Dim t = ActiveSheet.GetText(If(hit = HitArea.ColumnHeader, Area.ColumnHeader, If(hit = HitArea.RowHeader, Area.RowHeader, Area.Data)), row, col)
             If args.ShowTip AndAlso t <> "" Then tip.SetToolTip(Me, t)
         End Sub
 
@@ -170,12 +169,12 @@ Namespace FarPoint.Win.Spread
             Dim s = ActiveSheet
             If row < 0 OrElse col < 0 OrElse row >= s.RowCount OrElse col >= s.ColumnCount Then Return False
             If row <> s.ActiveRowIndex OrElse col <> s.ActiveColumnIndex Then
-                Dim la As New LeaveCellEventArgs(View, s.ActiveRowIndex, s.ActiveColumnIndex, row, col)
+                Dim la As New LeaveCellEventArgs(s.ActiveRowIndex, s.ActiveColumnIndex, row, col)
                 RaiseEvent LeaveCell(Me, la)
                 If la.Cancel Then Return False
                 s.ActiveRowIndex = row : s.ActiveColumnIndex = col
                 ShowCell(row, col)
-                RaiseEvent EnterCell(Me, New EnterCellEventArgs(View, row, col))
+                RaiseEvent EnterCell(Me, New EnterCellEventArgs(row, col))
             End If
             Invalidate()
             Return True
@@ -208,8 +207,7 @@ Namespace FarPoint.Win.Spread
                 Case Keys.Space
                     If s.CanEdit(r0, c0) AndAlso TypeOf s.GetCellType(Area.Data, r0, c0) Is CheckBoxCellType Then
                         s.Cells(r0, c0).Value = Not CheckBoxCellType.IsChecked(s.Cells(r0, c0).Value)
-                        RaiseEvent ButtonClicked(Me, New EditorNotifyEventArgs(View, Nothing, r0, c0))
-                        RaiseEvent Change(Me, New ChangeEventArgs(View, r0, c0))
+                        RaiseEvent ButtonClicked(Me, New EditorNotifyEventArgs(r0, c0))
                     End If
                 Case Keys.Escape
                 Case Else
@@ -258,12 +256,6 @@ Namespace FarPoint.Win.Spread
         End Sub
 
         ' ---- editing ----
-        Public ReadOnly Property EditMode As Boolean
-            Get
-                Return editor IsNot Nothing
-            End Get
-        End Property
-
         ' Puts a text box (or for a combo cell, a combo box) over the cell.
         Private Sub StartEdit(row As Integer, col As Integer, typed As String)
             Dim s = ActiveSheet, ct = s.GetCellType(Area.Data, row, col)
@@ -280,13 +272,13 @@ Namespace FarPoint.Win.Spread
                 If cb.ListWidth > 0 Then box.DropDownWidth = Math.Max(cb.ListWidth, rect.Width)
                 box.SelectedIndex = Math.Min(cb.IndexOf(s.Cells(row, col).Value), box.Items.Count - 1)
                 If cb.Editable AndAlso box.SelectedIndex < 0 Then box.Text = editStartText
-                AddHandler box.DropDown, Sub() RaiseEvent ComboDropDown(Me, New EditorNotifyEventArgs(View, box, editRow, editCol))
+                AddHandler box.DropDown, Sub() RaiseEvent ComboDropDown(Me, New EditorNotifyEventArgs(editRow, editCol))
                 AddHandler box.SelectedIndexChanged, Sub()
                                                              If box.SelectedIndex < 0 Then Exit Sub
                                                              s.Cells(editRow, editCol).Value = cb.ValueAt(box.SelectedIndex)
-                                                             RaiseEvent ComboSelChange(Me, New EditorNotifyEventArgs(View, box, editRow, editCol))
+                                                             RaiseEvent ComboSelChange(Me, New EditorNotifyEventArgs(editRow, editCol))
                                                          End Sub
-                AddHandler box.DropDownClosed, Sub() RaiseEvent ComboCloseUp(Me, New EditorNotifyEventArgs(View, box, editRow, editCol))
+                AddHandler box.DropDownClosed, Sub() RaiseEvent ComboCloseUp(Me, New EditorNotifyEventArgs(editRow, editCol))
                 editor = box
             Else
                 Dim tb As New TextBox With {.BorderStyle = BorderStyle.None, .Font = If(font, Me.Font), .Text = If(typed, editStartText)}
@@ -297,8 +289,9 @@ Namespace FarPoint.Win.Spread
                     Dim v = s.Cells(row, col).Value
                     tb.Text = If(v Is Nothing OrElse IsDBNull(v), "", Convert.ToString(v))
                 End If
+                If typed Is Nothing Then editStartText = tb.Text
                 tb.TextAlign = If(TypeOf ct Is NumberCellType, System.Windows.Forms.HorizontalAlignment.Right, System.Windows.Forms.HorizontalAlignment.Left)
-                AddHandler tb.TextChanged, Sub() RaiseEvent EditChange(Me, New EditorNotifyEventArgs(View, tb, editRow, editCol))
+                AddHandler tb.TextChanged, Sub() RaiseEvent EditChange(Me, New EditorNotifyEventArgs(editRow, editCol))
                 editor = tb
             End If
             AddHandler editor.KeyDown, AddressOf EditorKeyDown
@@ -310,7 +303,7 @@ Namespace FarPoint.Win.Spread
             If TypeOf editor Is TextBox Then DirectCast(editor, TextBox).SelectionStart = editor.Text.Length
             RaiseEvent EditModeOn(Me, EventArgs.Empty)
             If TypeOf editor Is ComboBox Then DirectCast(editor, ComboBox).DroppedDown = True
-            If typed IsNot Nothing Then RaiseEvent EditChange(Me, New EditorNotifyEventArgs(View, editor, editRow, editCol))
+            If typed IsNot Nothing Then RaiseEvent EditChange(Me, New EditorNotifyEventArgs(editRow, editCol))
         End Sub
 
         ' Enter, Tab, Escape and the arrow keys end the edit (Escape dropping it) and go on as keys of the spread.
@@ -327,30 +320,33 @@ Namespace FarPoint.Win.Spread
         End Sub
 
         ' Takes the editor away, storing its text in the cell when commit is set.
-        Private Sub EndEdit(commit As Boolean)
+        Private Sub EndEdit(commit As Boolean, Optional deferRemove As Boolean = False)
             If editor Is Nothing Then Exit Sub
             Dim ed = editor, s = ActiveSheet
             editor = Nothing
-            Dim changed = False
             If commit AndAlso s IsNot Nothing AndAlso editRow < s.RowCount AndAlso editCol < s.ColumnCount Then
                 If TypeOf ed Is ComboBox Then
                     Dim cb = DirectCast(s.GetCellType(Area.Data, editRow, editCol), ComboBoxCellType), box = DirectCast(ed, ComboBox)
                     If cb.Editable AndAlso box.SelectedIndex < 0 Then s.Cells(editRow, editCol).Text = box.Text
-                    changed = s.GetText(Area.Data, editRow, editCol) <> editStartText
                 ElseIf ed.Text <> editStartText Then
                     s.Cells(editRow, editCol).Text = ed.Text
-                    changed = True
                 End If
             End If
-            Controls.Remove(ed)
-            ed.Dispose()
-            RaiseEvent EditModeOff(Me, EventArgs.Empty)
-            If changed Then RaiseEvent Change(Me, New ChangeEventArgs(View, editRow, editCol))
+            If deferRemove Then
+                BeginInvoke(New Action(Sub()
+                                           Controls.Remove(ed)
+                                           ed.Dispose()
+                                       End Sub))
+            Else
+                Controls.Remove(ed) : ed.Dispose()
+            End If
             Invalidate()
         End Sub
 
-        Public Sub StopCellEditing()
-            EndEdit(True)
+        ' Focus going to another control of the screen (a button) ends the edit with its text kept.
+        Protected Overrides Sub OnLeave(e As EventArgs)
+            If editor IsNot Nothing Then EndEdit(True, True)
+            MyBase.OnLeave(e)
         End Sub
     End Class
 End Namespace

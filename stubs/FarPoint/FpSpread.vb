@@ -67,8 +67,6 @@ Namespace FarPoint.Win.Spread
         Public Event ComboCloseUp As EditorNotifyEventHandler
         Public Event EditChange As EditorNotifyEventHandler
         Public Event EditModeOn As EventHandler
-        Public Event EditModeOff As EventHandler
-        Public Event Change As ChangeEventHandler
         Public Event EnterCell As EnterCellEventHandler
         Public Event LeaveCell As LeaveCellEventHandler
         Public Event DialogKey As DialogKeyEventHandler
@@ -138,12 +136,6 @@ Namespace FarPoint.Win.Spread
             Invalidate()
         End Sub
 
-        Private ReadOnly Property View As SpreadView
-            Get
-                Return New SpreadView(Me)
-            End Get
-        End Property
-
         ' ---- layout ----
         Private ReadOnly Property ShowTabs As Boolean
             Get
@@ -188,9 +180,7 @@ Namespace FarPoint.Win.Spread
         Private Function RowLayout() As List(Of (Row As Integer, Y As Integer, H As Integer))
             Dim s = ActiveSheet, a = CellArea, list As New List(Of (Row As Integer, Y As Integer, H As Integer)), y = a.Top
             If s Is Nothing Then Return list
-            Dim frozen = Enumerable.Range(0, Math.Min(s.FrozenRowCount, s.RowCount))
-            Dim rest = Enumerable.Range(Math.Max(s.TopRow, s.FrozenRowCount), Math.Max(0, s.RowCount - Math.Max(s.TopRow, s.FrozenRowCount)))
-            For Each r In frozen.Concat(rest)
+            For r = Math.Max(0, s.TopRow) To s.RowCount - 1
                 If y >= a.Bottom Then Exit For
                 If Not s.Rws(r).Visible Then Continue For
                 Dim h = CInt(s.Rws(r).Height)
@@ -228,19 +218,17 @@ Namespace FarPoint.Win.Spread
         Friend Sub ShowCell(row As Integer, column As Integer)
             Dim s = ActiveSheet
             If s Is Nothing OrElse row < 0 OrElse row >= s.RowCount Then Exit Sub
-            If row >= s.FrozenRowCount Then
-                If row < s.TopRow Then
-                    s.TopRow = row
-                Else
-                    Dim rows = RowLayout()
-                    Dim last = rows.LastOrDefault(Function(r) r.Y + r.H <= CellArea.Bottom)
-                    If rows.Count > 0 AndAlso row > last.Row Then
-                        Dim h = 0, top = row
-                        While top > s.FrozenRowCount AndAlso h + CInt(s.Rws(top - 1).Height) + CInt(s.Rws(row).Height) <= CellArea.Height
-                            top -= 1 : h += If(s.Rws(top).Visible, CInt(s.Rws(top).Height), 0)
-                        End While
-                        s.TopRow = top
-                    End If
+            If row < s.TopRow Then
+                s.TopRow = row
+            Else
+                Dim rows = RowLayout()
+                Dim last = rows.LastOrDefault(Function(r) r.Y + r.H <= CellArea.Bottom)
+                If rows.Count > 0 AndAlso row > last.Row Then
+                    Dim h = 0, top = row
+                    While top > 0 AndAlso h + CInt(s.Rws(top - 1).Height) + CInt(s.Rws(row).Height) <= CellArea.Height
+                        top -= 1 : h += If(s.Rws(top).Visible, CInt(s.Rws(top).Height), 0)
+                    End While
+                    s.TopRow = top
                 End If
             End If
             If column >= s.FrozenColumnCount AndAlso column < s.ColumnCount Then

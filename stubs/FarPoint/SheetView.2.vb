@@ -50,7 +50,6 @@ Namespace FarPoint.Win.Spread
         Public Property ActiveSkin As SheetSkin
         Public Property DisplayZero As Boolean = True
         Public Property FrozenColumnCount As Integer
-        Public Property FrozenRowCount As Integer
         Public Property GrayAreaBackColor As Color = SystemColors.ControlDark
         Public Property HorizontalGridLine As New GridLine(GridLineType.Flat)
         Public Property VerticalGridLine As New GridLine(GridLineType.Flat)
@@ -416,25 +415,9 @@ Namespace FarPoint.Win.Spread
         Public Function IsSelected(row As Integer, column As Integer) As Boolean
             Return Sel.Any(Function(s) s.Contains(row, column))
         End Function
-        Public ReadOnly Property SelectionCount As Integer
-            Get
-                Return Sel.Count
-            End Get
-        End Property
-        Public Function GetSelection(index As Integer) As CellRange
-            Return Sel(index)
-        End Function
         Public Function GetSelections() As CellRange()
             Return Sel.ToArray()
         End Function
-        Public Sub AddSelection(row As Integer, column As Integer, rowCount As Integer, columnCount As Integer)
-            Sel.Add(New CellRange(row, column, rowCount, columnCount))
-            Changed()
-        End Sub
-        Public Sub ClearSelection()
-            Sel.Clear()
-            Changed()
-        End Sub
 
         Public Function Clone() As SheetView
             Dim s = DirectCast(MemberwiseClone(), SheetView)

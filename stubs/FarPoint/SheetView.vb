@@ -32,7 +32,6 @@ Namespace FarPoint.Win.Spread
         Inherits StyleInfo
         Public Value As Object
         Public Formula As String
-        Public Note As String
     End Class
 
     Friend Enum Area
@@ -289,15 +288,6 @@ Namespace FarPoint.Win.Spread
             End Get
             Set(value As String)
                 SetAll(Sub(d) d.Formula = value)
-            End Set
-        End Property
-        Public Property Note As String
-            Get
-                Dim d = First()
-                Return If(d Is Nothing, "", d.Note)
-            End Get
-            Set(value As String)
-                SetAll(Sub(d) d.Note = value)
             End Set
         End Property
         Public Property Tag As Object

@@ -51,9 +51,6 @@ Namespace FarPoint.Win
         Public Sub New(style As ComplexBorderSideStyle, color As Color)
             Me.Style = style : Me.Color = color
         End Sub
-        Public Sub New(color As Color, width As Integer)
-            Me.Color = color : Me.Style = If(width > 1, ComplexBorderSideStyle.MediumLine, ComplexBorderSideStyle.ThinLine)
-        End Sub
         Friend ReadOnly Property Width As Integer
             Get
                 Select Case Style
@@ -71,9 +68,6 @@ Namespace FarPoint.Win
         Public ReadOnly Property Top As ComplexBorderSide
         Public ReadOnly Property Right As ComplexBorderSide
         Public ReadOnly Property Bottom As ComplexBorderSide
-        Public Sub New(side As ComplexBorderSide)
-            Me.New(side, side, side, side)
-        End Sub
         Public Sub New(left As ComplexBorderSide, top As ComplexBorderSide, right As ComplexBorderSide, bottom As ComplexBorderSide)
             _Left = left : _Top = top : _Right = right : _Bottom = bottom
         End Sub
@@ -204,11 +198,8 @@ Namespace FarPoint.Win.Spread
         Public Sub New(type As GridLineType)
             _Type = type
         End Sub
-        Public Sub New(type As GridLineType, color As Color)
-            _Type = type : _Color = color
-        End Sub
         Public Sub New(type As GridLineType, color As Color, highlightColor As Color, shadowColor As Color)
-            Me.New(type, color)
+            _Type = type : _Color = color
         End Sub
     End Class
 
@@ -223,9 +214,6 @@ Namespace FarPoint.Win.Spread
         End Sub
         Public Sub New(name As String)
             Me.Name = name
-        End Sub
-        Public Sub New(name As String, parent As String)
-            Me.Name = name : Me.Parent = parent
         End Sub
     End Class
 
@@ -292,32 +280,18 @@ Namespace FarPoint.Win.Spread
         Public Property TrackBarBackColor As Color
     End Class
     Public Class EnhancedScrollBarRenderer
-        Public Property ArrowColor As Color
-        Public Property ArrowHoveredColor As Color
-        Public Property ArrowSelectedColor As Color
-        Public Property ButtonBackgroundColor As Color
-        Public Property ButtonBorderColor As Color
-        Public Property ButtonHoveredBackgroundColor As Color
-        Public Property ButtonHoveredBorderColor As Color
-        Public Property ButtonSelectedBackgroundColor As Color
-        Public Property ButtonSelectedBorderColor As Color
-        Public Property TrackBarBackgroundColor As Color
-        Public Property TrackBarSelectedBackgroundColor As Color
     End Class
     Public Class FlatFocusIndicatorRenderer
     End Class
     Public Class EnhancedFocusIndicatorRenderer
-        Public Property Thickness As Integer
         Public Sub New()
         End Sub
         Public Sub New(thickness As Integer)
-            Me.Thickness = thickness
         End Sub
     End Class
     Public Class DefaultSelectionRenderer
     End Class
     Public Class EnhancedInterfaceRenderer
-        Public Property ArrowColorEnabled As Color
         Public Property ScrollBoxBackgroundColor As Color
         Public Property SheetTabLowerActiveColor As Color
         Public Property SheetTabLowerNormalColor As Color
