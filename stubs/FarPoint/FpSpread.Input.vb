@@ -79,8 +79,9 @@ Namespace FarPoint.Win.Spread
                     dragStart = New Point(col, row)
                     If Not MoveActiveCell(row, col) Then Exit Sub
                     Dim rowSel = s.RowSelecting OrElse hit = HitArea.RowHeader
-                    Dim ctrl = (ModifierKeys And Keys.Control) <> 0 AndAlso s.SelectionPolicy = Model.SelectionPolicy.MultiRange AndAlso s.OperationMode <> OperationMode.SingleSelect
-                    Dim shift = (ModifierKeys And Keys.Shift) <> 0 AndAlso s.SelectionPolicy <> Model.SelectionPolicy.Single AndAlso s.OperationMode <> OperationMode.SingleSelect
+                    Dim normal = s.OperationMode = OperationMode.Normal
+                    Dim ctrl = (ModifierKeys And Keys.Control) <> 0 AndAlso (s.OperationMode = OperationMode.ExtendedSelect OrElse (normal AndAlso s.SelectionPolicy = Model.SelectionPolicy.MultiRange))
+                    Dim shift = (ModifierKeys And Keys.Shift) <> 0 AndAlso (s.OperationMode = OperationMode.ExtendedSelect OrElse s.OperationMode = OperationMode.MultiSelect OrElse (normal AndAlso s.SelectionPolicy <> Model.SelectionPolicy.Single))
                     If shift Then
                         s.Sel.Clear()
                         s.Sel.Add(New CellRange(Math.Min(selAnchor.Y, row), If(rowSel, -1, Math.Min(selAnchor.X, col)), Math.Abs(row - selAnchor.Y) + 1, Math.Abs(col - selAnchor.X) + 1))

@@ -243,7 +243,8 @@ Namespace FarPoint.Win.Spread
 
         ' Whether the user may change the cell.
         Friend Function CanEdit(r As Integer, c As Integer) As Boolean
-            If OperationMode = OperationMode.ReadOnly OrElse OperationMode = OperationMode.RowMode OrElse OperationMode = OperationMode.SingleSelect OrElse OperationMode = OperationMode.MultiSelect OrElse OperationMode = OperationMode.ExtendedSelect Then Return False
+            ' Only Normal and RowMode sheets take edits.
+            If OperationMode <> OperationMode.Normal AndAlso OperationMode <> OperationMode.RowMode Then Return False
             If Protect AndAlso IsLocked(Area.Data, r, c) Then Return False
             Dim ct = GetCellType(Area.Data, r, c)
             Return ct Is Nothing OrElse Not ct.IsReadOnly OrElse TypeOf ct Is ButtonCellType
