@@ -96,7 +96,7 @@ Namespace FarPoint.Win.Spread
         End Property
     End Class
 
-    ' A range of rows or columns: setting a property sets it on each.
+    ' The rows (or columns) of a sheet or header, by index or by Tag; Columns(a, b) sets a property on each of a range.
     Public Class Rows
         Private ReadOnly list As List(Of Row), sheet As SheetView
         Public ReadOnly Property [Default] As Row
@@ -113,42 +113,12 @@ Namespace FarPoint.Win.Spread
                 Return list.FirstOrDefault(Function(r) Equals(Convert.ToString(r.Tag), tag))
             End Get
         End Property
-        Default Public ReadOnly Property Item(row As Integer, row2 As Integer) As RowRange
-            Get
-                Return New RowRange(list.GetRange(row, row2 - row + 1))
-            End Get
-        End Property
         Public Function [Get](index As Integer) As Row
             Return list(index)
         End Function
-        Public ReadOnly Property Count As Integer
-            Get
-                Return list.Count
-            End Get
-        End Property
         Public Sub Add(row As Integer, count As Integer)
             sheet.AddRows(row, count)
         End Sub
-        Public Sub Remove(row As Integer, count As Integer)
-            sheet.RemoveRows(row, count)
-        End Sub
-    End Class
-
-    Public Class RowRange
-        Private ReadOnly rs As List(Of Row)
-        Friend Sub New(rs As List(Of Row))
-            Me.rs = rs
-        End Sub
-        Public WriteOnly Property Visible As Boolean
-            Set(value As Boolean)
-                rs.ForEach(Sub(r) r.Visible = value)
-            End Set
-        End Property
-        Public WriteOnly Property Height As Single
-            Set(value As Single)
-                rs.ForEach(Sub(r) r.Height = value)
-            End Set
-        End Property
     End Class
 
     Public Class Columns
@@ -177,11 +147,6 @@ Namespace FarPoint.Win.Spread
         Public Function [Get](index As Integer) As Column
             Return list(index)
         End Function
-        Public ReadOnly Property Count As Integer
-            Get
-                Return list.Count
-            End Get
-        End Property
     End Class
 
     Public Class ColumnRange
@@ -192,16 +157,6 @@ Namespace FarPoint.Win.Spread
         Public WriteOnly Property Visible As Boolean
             Set(value As Boolean)
                 cs.ForEach(Sub(c) c.Visible = value)
-            End Set
-        End Property
-        Public WriteOnly Property Width As Single
-            Set(value As Single)
-                cs.ForEach(Sub(c) c.Width = value)
-            End Set
-        End Property
-        Public WriteOnly Property Locked As Boolean
-            Set(value As Boolean)
-                cs.ForEach(Sub(c) c.Locked = value)
             End Set
         End Property
     End Class
@@ -224,9 +179,6 @@ Namespace FarPoint.Win.Spread
         Public Function [Get](row As Integer, column As Integer) As Cell
             Return Item(row, column)
         End Function
-        Public Function [Get](row As Integer, column As Integer, row2 As Integer, column2 As Integer) As Cell
-            Return Item(row, column, row2, column2)
-        End Function
     End Class
 
     ' One cell, or a block of cells: reading gives the first cell, setting sets every cell of the block.
@@ -236,16 +188,6 @@ Namespace FarPoint.Win.Spread
         Friend Sub New(sheet As SheetView, area As Area, r1 As Integer, c1 As Integer, r2 As Integer, c2 As Integer)
             Me.sheet = sheet : Me.area = area : Me.r1 = r1 : Me.c1 = c1 : Me.r2 = r2 : Me.c2 = c2
         End Sub
-        Public ReadOnly Property Row As Row
-            Get
-                Return If(area = Area.Data, sheet.Rws(r1), Nothing)
-            End Get
-        End Property
-        Public ReadOnly Property Column As Column
-            Get
-                Return sheet.Cols(c1)
-            End Get
-        End Property
         Private Function First() As CellData
             Return sheet.Data(area, r1, c1, False)
         End Function
