@@ -1,7 +1,7 @@
 Imports System.Drawing.Printing
 
 Namespace pelnodexModCommon
-    ' The receipt printer chosen by name; a part of modCommon kept beside the drawing class.
+    ' The printer chosen by name (the receipts' PrintDocument).
     Partial Public Module modCommon
         ''' <summary>The installed printers' names (on Windows read as WMI Win32_Printer objects).</summary>
         Public ReadOnly Property Win32_PrinterObj As String()
