@@ -1,4 +1,3 @@
-Imports System.Drawing.Printing
 Imports System.Runtime.CompilerServices
 Imports FarPoint.Win
 Imports FarPoint.Win.Spread
@@ -56,7 +55,7 @@ Namespace pelnodexModComSpread
             Dim sh As SheetView = CType(sender, FpSpread).ActiveSheet
             Dim all As Boolean = True
             For r As Integer = 0 To sh.RowCount - 1
-                If Not CBool(If(sh.Cells(r, e.Column).Value, False)) Then all = False : Exit For
+                If Not True.Equals(sh.Cells(r, e.Column).Value) Then all = False : Exit For
             Next
             For r As Integer = 0 To sh.RowCount - 1
                 sh.Cells(r, e.Column).Value = Not all
