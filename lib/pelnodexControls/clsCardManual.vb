@@ -18,7 +18,7 @@ Namespace pelnodexControls
                 frm.Controls.Add(New Label With {.Text = "승인금액 : " & Format(cardR.Amount, "#,##0") & " 원", .Location = New Point(12, 10), .AutoSize = True})
                 For i As Integer = 0 To names.Length - 1
                     frm.Controls.Add(New Label With {.Text = names(i), .Location = New Point(12, 38 + i * 30), .AutoSize = True})
-                    boxes(i) = New TextBox With {.Text = values(i), .Location = New Point(130, 35 + i * 30), .Width = 185}
+                    boxes(i) = New TextBox With {.Text = values(i), .Location = New Point(145, 35 + i * 30), .Width = 170}
                     frm.Controls.Add(boxes(i))
                 Next
                 Dim ok As New Button With {.Text = "확인", .Location = New Point(160, frm.ClientSize.Height - 32)}
