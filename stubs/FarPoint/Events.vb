@@ -20,8 +20,9 @@ Namespace FarPoint.Win.Spread
         Inherits EventArgs
         Public ReadOnly Property Row As Integer
         Public ReadOnly Property Column As Integer
-        Public Sub New(row As Integer, column As Integer)
-            _Row = row : _Column = column
+        Public ReadOnly Property EditingControl As Control
+        Public Sub New(row As Integer, column As Integer, Optional editingControl As Control = Nothing)
+            _Row = row : _Column = column : _EditingControl = editingControl
         End Sub
     End Class
 

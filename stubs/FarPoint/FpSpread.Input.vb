@@ -292,7 +292,7 @@ Namespace FarPoint.Win.Spread
                 End If
                 If typed Is Nothing Then editStartText = tb.Text
                 tb.TextAlign = If(TypeOf ct Is NumberCellType, System.Windows.Forms.HorizontalAlignment.Right, System.Windows.Forms.HorizontalAlignment.Left)
-                AddHandler tb.TextChanged, Sub() RaiseEvent EditChange(Me, New EditorNotifyEventArgs(editRow, editCol))
+                AddHandler tb.TextChanged, Sub() RaiseEvent EditChange(Me, New EditorNotifyEventArgs(editRow, editCol, tb))
                 editor = tb
             End If
             AddHandler editor.KeyDown, AddressOf EditorKeyDown
@@ -304,7 +304,7 @@ Namespace FarPoint.Win.Spread
             If TypeOf editor Is TextBox Then DirectCast(editor, TextBox).SelectionStart = editor.Text.Length
             RaiseEvent EditModeOn(Me, EventArgs.Empty)
             If TypeOf editor Is ComboBox Then DirectCast(editor, ComboBox).DroppedDown = True
-            If typed IsNot Nothing Then RaiseEvent EditChange(Me, New EditorNotifyEventArgs(editRow, editCol))
+            If typed IsNot Nothing Then RaiseEvent EditChange(Me, New EditorNotifyEventArgs(editRow, editCol, editor))
         End Sub
 
         ' Enter, Tab, Escape and the arrow keys end the edit (Escape dropping it) and go on as keys of the spread.
