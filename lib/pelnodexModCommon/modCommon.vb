@@ -65,11 +65,13 @@ Namespace pelnodexModCommon
             Return con.Execute(sql, prm)
         End Function
 
-        ''' <summary>Creates db.table, if missing, from its template pvtemplate.stem (table without trailing digits).</summary>
-        Public Sub TableCreate(con As MySqlConnection, group As String, db As String, table As String)
-            Dim stem As String = Text.RegularExpressions.Regex.Replace(Trim(table), "\d+$", "")
+        ''' <summary>Creates each db.table, if missing, from its template pvtemplate.stem (the table without trailing digits).</summary>
+        Public Sub TableCreate(con As MySqlConnection, group As String, db As String, ParamArray tables() As String)
             If Trim(db & "") = "" Then db = con.Database
-            My_EXECUTE(con, "CREATE TABLE IF NOT EXISTS `" & Trim(db) & "`.`" & Trim(table) & "` LIKE pvtemplate.`" & stem & "`", "")
+            For Each table In tables
+                Dim stem As String = Text.RegularExpressions.Regex.Replace(Trim(table), "\d+$", "")
+                My_EXECUTE(con, "CREATE TABLE IF NOT EXISTS `" & Trim(db) & "`.`" & Trim(table) & "` LIKE pvtemplate.`" & stem & "`", "")
+            Next
         End Sub
 
         ''' <summary>True when db.table exists; a missing table is made first when create is True.</summary>
@@ -343,6 +345,31 @@ Namespace pelnodexModCommon
             If Trim(gongsang & "") <> "" Then r = Trim(r & " " & CodeMyungSeek("공상", gongsang))
             Return r
         End Function
+
+        ''' <summary>The name of a medical-aid class (종별).</summary>
+        Public Function jongblNameSeek(jongbl As String) As String
+            Return CodeMyungSeek("종별", jongbl)
+        End Function
+
+        ''' <summary>Opens con to an MS-SQL server (the SMS centre); False, logged, when it can't.</summary>
+        Public Function MSSQLConnection2(ByRef con As SqlClient.SqlConnection, server As String, db As String, user As String, pwd As String) As Boolean
+            Try
+                Dim b As New SqlClient.SqlConnectionStringBuilder With {.DataSource = Trim(server), .InitialCatalog = Trim(db), .UserID = Trim(user), .Password = Trim(pwd)}
+                con = New SqlClient.SqlConnection(b.ConnectionString)
+                con.Open()
+                Return True
+            Catch ex As Exception
+                ErrLog2("MSSQL 연결 오류 : " & ex.Message)
+                Return False
+            End Try
+        End Function
+
+        ''' <summary>Runs a statement on an MS-SQL connection.</summary>
+        Public Sub MSSQL_EXECUTE(con As SqlClient.SqlConnection, sql As String)
+            Using cmd As New SqlClient.SqlCommand(sql, con)
+                cmd.ExecuteNonQuery()
+            End Using
+        End Sub
 
         ''' <summary>The patient's ID number, decrypted.</summary>
         Public Function wjJuminSeek(chart As String, Optional encType As String = "") As String
