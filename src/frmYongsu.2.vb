@@ -85,6 +85,80 @@ Partial Public Class frmYongsu
         Return True
     End Function
 
+    ''' <summary>
+    ''' Loads the patient (wj) and, for an inpatient, the admission (it) of billR into Person and
+    ''' Admission, sizes and clears Sections, and puts billR on the controls that 계산 reads back.
+    ''' A blank period becomes the admission (to the discharge, if any) or the receipt day.
+    ''' </summary>
+    Private Sub injukSetting()
+        ReDim Sections(2)
+        snRecordsClear(Sections)
+
+        Person.Initialize() : Admission.Initialize()
+        Person.Chart = billR.Chart
+        Dim dt As DataTable = injukTable("SELECT wj_suname, " & Decryptsql("wj_jumin", "wj_jumin") & ", wj_enctype FROM " & WSREC.DBDir & ".wj WHERE wj_chart = @chart", "")
+        If dt.Rows.Count > 0 Then
+            Person.Suname = Trim(dt.Rows(0)("wj_suname") & "")
+            Person.Jumin = DecryptValue(Trim(dt.Rows(0)("wj_jumin") & ""), Trim(dt.Rows(0)("wj_enctype") & ""))
+        End If
+        Person.Wj22 = wjCheckNoSeek(billR.Chart, Person.Wj23, Person.Wj24)
+
+        If Trim(billR.Weibgu) = "1" Then
+            ' The admission begun on billR.Ibymd, or else the latest one begun by the receipt day.
+            dt = injukTable("SELECT it_ibymd, it_gubun, it_bscode, it_teymd, it_auto FROM " & WSREC.DBDir & ".it WHERE it_chart = @chart AND it_ibymd <= @ibymd ORDER BY it_ibymd DESC LIMIT 1",
+                            If(Trim(billR.Ibymd) <> "", billR.Ibymd, billR.Ymd))
+            If dt.Rows.Count > 0 Then
+                With Admission
+                    .Chart = billR.Chart : .Ibymd = Trim(dt.Rows(0)("it_ibymd") & "") : .Gubun = Trim(dt.Rows(0)("it_gubun") & "")
+                    .Bscode = Trim(dt.Rows(0)("it_bscode") & "") : .itTeymd = Trim(dt.Rows(0)("it_teymd") & "") : .It30 = Trim(dt.Rows(0)("it_auto") & "")
+                End With
+                billR.Ibymd = Admission.Ibymd
+            End If
+        End If
+        If Trim(billR.Symd) = "" Then billR.Symd = If(Trim(billR.Weibgu) = "1" And Admission.Ibymd <> "", Admission.Ibymd, billR.Ymd)
+        If Trim(billR.Eymd) = "" Then billR.Eymd = If(Trim(billR.Weibgu) = "1" And Admission.itTeymd <> "", Admission.itTeymd, billR.Ymd)
+
+        txtChart.Text = billR.Chart
+        txtSuname.Text = Person.Suname
+        txtSex.Text = sexSeek(Person.Jumin) & "/" & Trim(NaiGaesan(billR.Ymd, Person.Jumin))
+        txtYuhyung.Text = yuhyungNameSeek(billR.Yuhyung)
+        txtIbymd.Text = If(Admission.Ibymd <> "", Format(myVal(Admission.Ibymd), "0000-00-00"), "")
+        txtBscode.Text = Bstrim(Admission.Bscode, 0)
+        txtKwamok.Text = billR.kwaMyung
+        txtDrgCode.Text = Admission.Drgcode
+        cmbSaup.Text = billR.Saup & " 사업자"
+        ' Checking the button fills cmbSunapgu only when it changes, so the list is set here as well.
+        If Trim(billR.Weibgu) = "2" Then optWe.Checked = True Else optIb.Checked = True
+        SunapGubunSet(Trim(billR.Weibgu))
+        cmbJinchal.Text = billR.Jinchal & " " & jinchalMyungSeek(billR.Jinchal, billR.Ymd)
+        dtpSymd.Value = Format(myVal(billR.Symd), "0000-00-00")
+        dtpEymd.Value = Format(myVal(billR.Eymd), "0000-00-00")
+        dtpSnymd.Value = Format(myVal(billR.Ymd), "0000-00-00")
+        dtpPymd.Value = Format(Now, "yyyy-MM-dd")
+        ' The list shows the admission's receipts, or the receipt year's.
+        dtpFymd.Value = Format(myVal(If(Admission.Ibymd <> "", Admission.Ibymd, Mid(billR.Ymd, 1, 4) & "0101")), "0000-00-00")
+        dtpLymd.Value = Format(myVal(billR.Ymd), "0000-00-00")
+        ' The items are 1, 2, 3 in that order.
+        cmbMagamgu.SelectedIndex = Val(magamGubunCheck()) - 1
+        cmbMagamgu.Tag = ""
+        misuTotalDisplay()
+
+        txtCheckNO.Text = Person.Wj22
+        If Val(Person.Wj23) = 1 Then optCashGubun1_2.Checked = True Else optCashGubun1_1.Checked = True
+        If Val(Person.Wj24) = 1 Then optCashGubun2_1.Checked = True Else optCashGubun2_2.Checked = True
+    End Sub
+
+    ''' <summary>Rows of a query with @chart = billR.Chart and @ibymd.</summary>
+    Private Function injukTable(ByVal sql As String, ByVal ibymd As String) As DataTable
+        Dim dt As New DataTable
+        Using da As New MySql.Data.MySqlClient.MySqlDataAdapter(sql, myCon)
+            da.SelectCommand.Parameters.AddWithValue("@chart", billR.Chart)
+            da.SelectCommand.Parameters.AddWithValue("@ibymd", ibymd)
+            da.Fill(dt)
+        End Using
+        Return dt
+    End Function
+
     Private Sub IndexComboSet()
 
         With cmbIndex
@@ -282,11 +356,11 @@ Partial Public Class frmYongsu
                                Optional ByVal tnonMsgBox As Boolean = False)
 
         ' Sections is cleared before every calculation so results from an earlier run do not carry
-        ' into this one. The ByRef arguments are handed to calculateStart unchanged and come back
+        ' into this one. The ByRef arguments are handed to calculateCore unchanged and come back
         ' holding its results.
         snRecordsClear(Sections)
 
-        calculateStart(YuConv, ySymd, yEymd, yChongKumak, yBonKumak, yChungKumak, yJangKumak, yBigup, yAll100, yDaebulKumak,
+        calculateCore(YuConv, ySymd, yEymd, yChongKumak, yBonKumak, yChungKumak, yJangKumak, yBigup, yAll100, yDaebulKumak,
                        yAChongKumak, yBChongKumak, yChong, yBChungKumak, sunapGu, yJiwonKumak, ySChong, yDrugMargin, yIlsu, yKwamok, yJongbl, yDRGCode, yDuty, lblInfo,
                        notLimitCheck, smartCheck, nhicList, tnonMsgBox)
     End Sub

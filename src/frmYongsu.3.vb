@@ -12,7 +12,7 @@ Partial Public Class frmYongsu
     ''' False, with controls enabled again, when no slice calculated. With YuConv, the passed dates
     ''' replace the bill's dates and the totals come back through the ByRef arguments.
     ''' </summary>
-    Private Function calculateStart(Optional ByRef YuConv As Boolean = False, Optional ByRef ySymd As String = "", Optional ByRef yEymd As String = "", _
+    Private Function calculateCore(Optional ByRef YuConv As Boolean = False, Optional ByRef ySymd As String = "", Optional ByRef yEymd As String = "", _
             Optional ByRef yChongKumak As Double = 0, Optional ByRef yBonKumak As Double = 0, Optional ByRef yChungKumak As Double = 0, Optional ByRef yJangKumak As Double = 0, Optional ByRef yBigup As Double = 0,
             Optional ByRef yAll100 As Double = 0, Optional ByRef yDaebulKumak As Double = 0, Optional ByRef yAChongKumak As Double = 0, Optional ByRef yBChongKumak As Double = 0, _
             Optional ByRef yChong As Double = 0, Optional ByRef yBChungKumak As Double = 0, Optional ByRef sunapGu As String = "", Optional ByRef yJiwonKumak As Double = 0, Optional ByRef ySChong As Double = 0, _
@@ -110,7 +110,7 @@ Partial Public Class frmYongsu
             cmdSave.Enabled = False : cmdCashCardAuth.Enabled = False
         End If
 
-        calculateStart = True
+        calculateCore = True
 
         If YuConv Then yChongKumak = CalculateRec.totR.chongKumak : yBonKumak = CalculateRec.totR.bonKumak : yChungKumak = CalculateRec.totR.chungKumak : yJangKumak = CalculateRec.totR.jangKumak
         ' The returned daebul amount includes sangKumak.
