@@ -245,7 +245,7 @@ Partial Public Class frmYongsu
 
 
             '//2019년 7월 한도액 적용
-            If (Left(acR.clR.Startymd, 4) = Left(acR.itR.Ibymd, 4)) Then totalBonKumak += prevBonKumak
+            If (Microsoft.VisualBasic.Left(acR.clR.Startymd, 4) = Microsoft.VisualBasic.Left(acR.itR.Ibymd, 4)) Then totalBonKumak += prevBonKumak
 
             ' If the earlier total alone is already over the ceiling, this visit's whole copayment
             ' is excess.

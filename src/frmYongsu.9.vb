@@ -76,7 +76,7 @@ Partial Public Class frmYongsu
                         '양방
                         kumakDisplay(Me.Sections(1), 1, 0, 0)
 
-                        stDisplayH(Me.Sections(1), Me.sprYangbang)
+                        stDisplay(Me.Sections(1), Me.sprYangbang, 1)
                     End If
 
                     stDisplay(Me.Sections(0), Me.sprAll, 0)
@@ -403,7 +403,7 @@ Partial Public Class frmYongsu
                                 .Kt(WSREC, myCon, "23", "Y", CurrentUser)
                             End With
                             sayuComboSet(sprKumak, ComSpread.Rows(c1).Index, ComSpread.Columns("양방").Index, "23")
-                            sayuComboSet(sprKumak, ComSpread.Rows(c1).Index, ComSpread.Columns("양방").Index, "23")
+                            sayuComboSet(sprKumak, ComSpread.Rows(c1).Index, ComSpread.Columns("한방").Index, "23")
                         End If
                     Case "미수사유"
                         If Msg("미수사유를 등록하시겠습니까?", MessageBoxButtons.OKCancel, 1, "") = DialogResult.OK Then
@@ -412,7 +412,7 @@ Partial Public Class frmYongsu
                                 .Kt(WSREC, myCon, "24", "Y", CurrentUser)
                             End With
                             sayuComboSet(sprKumak, ComSpread.Rows(c1).Index, ComSpread.Columns("양방").Index, "24")
-                            sayuComboSet(sprKumak, ComSpread.Rows(c1).Index, ComSpread.Columns("양방").Index, "24")
+                            sayuComboSet(sprKumak, ComSpread.Rows(c1).Index, ComSpread.Columns("한방").Index, "24")
                         End If
                 End Select
             Case "양방2", "한방2"
