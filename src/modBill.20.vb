@@ -111,7 +111,7 @@ Partial Module modBill
             sscJR.hCode = Trim(osnR.slR(I).ohCode)                                                          '  의보코드
             sscJR.mCode = Trim(osnR.slR(I).omCode)  
                                                                 ' 의료보험수가
-            sscJR.hmCode = modYoungsuSmartCheck.hmCodeSeek(osnR.slR(I).ohCode, osnR.slR(I).omCode, osnR.slR(I).Yakgu, osnR.slR(I).dpGubun, osnR.Gongsang, "", "")   ' 의료보험수가
+            sscJR.hmCode = modYoungsuSmartCheck.hmCodeSeek(osnR.slR(I).ohCode, osnR.slR(I).omCode, osnR.slR(I).Yakgu, osnR.slR(I).Gu, osnR.slR(I).dpGubun, osnR.Gongsang, "")   ' 의료보험수가
             sscJR.DrugClass = Trim(osnR.slR(I).Yakgu)                                                       '  약구분
             sscJR.yCode = Trim(osnR.slR(I).yCode)                                                           '  원내코드
             sscJR.ysCode = Trim(osnR.slR(I).ysCode)                                                           '  원내수가

@@ -174,15 +174,15 @@ Partial Module modYoungsuPrint
         Print(j, "현금 영수" & ypR.CashYongKumak)
         Print(j, "현금 금액" & ypR.cashKumak)
         Print(j, "합     계" & ypR.sunapKumak)
-        ' A cashYongGubun other than "1" or "2" prints no cash-receipt approval line, but the
+        ' A cashYongGubun other than "1" or "0" prints no cash-receipt approval line, but the
         ' identity line below still prints.
         If Trim(ypR.cashAuthNum) <> "" And Trim(ypR.cashYongGubun) = "1" Then
             Print(j, "현금영수증  (지출증빙)승인번호) " & ypR.cashAuthNum)
-        ElseIf Trim(ypR.cashAuthNum) <> "" And Trim(ypR.cashYongGubun) = "2" Then
+        ElseIf Trim(ypR.cashAuthNum) <> "" And Trim(ypR.cashYongGubun) = "0" Then
             Print(j, "현금영수증  (소득공제)승인번호) " & ypR.cashAuthNum)
         End If
         If Trim(ypR.cashAuthNum) <> "" Then
-            Print(j, "신분확인 ) " & Trim(ypR.cashAuthNum))
+            Print(j, "신분확인 ) " & Trim(ypR.sinbunNum))
         End If
         If Trim(ypR.cardAuthNum) <> "" Then
             Print(j, "----------------------------------------")
@@ -212,7 +212,7 @@ Partial Module modYoungsuPrint
         Print(j, "상    호 " & Trim(ypR.hosName))
         Print(j, "성    명 " & Trim(ypR.HospitalRepresentative) & "       (서명)")
         ' The pattern assumes an eight-digit year, month and day value.
-        Print(j, "발 행 일 " & Format(ypR.PaymentDate, "0000년 00월 00일"))
+        Print(j, "발 행 일 " & Format(Val(ypR.PaymentDate), "0000년 00월 00일"))
         Print(j, "")
         Print(j, "* 이 계산서·영수증은 소득세법상 의료비")
         Print(j, "  또는 조세특례제한법상 현금영수증(현금")

@@ -7,11 +7,12 @@ Partial Module modYoungsuPrint
         Dim SerialPort As System.IO.Ports.SerialPort = New System.IO.Ports.SerialPort
         Dim aa As Integer
         Dim myform As New frmYongsu
-        SerialPort.PortName = Mid(prtDev, 4, 1)
+        SerialPort.PortName = "COM" & Mid(prtDev, 4, 1)
         SerialPort.BaudRate = 9600
         SerialPort.Parity = System.IO.Ports.Parity.None
         SerialPort.DataBits = 8
         SerialPort.StopBits = System.IO.Ports.StopBits.One
+        SerialPort.Encoding = System.Text.Encoding.GetEncoding(949) ' the printer takes Korean text in code page 949
 
         SerialPort.Open()
 
@@ -162,7 +163,7 @@ Partial Module modYoungsuPrint
         SerialPort.WriteLine("상    호 " & Trim(ypR.hosName))
         SerialPort.WriteLine("성    명 " & Trim(ypR.HospitalRepresentative) & "   (서명)")
         ' The pattern splits an eight-digit number into four, two and two digits.
-        SerialPort.WriteLine("발 행 일 " & Format(ypR.PaymentDate, "0000년 00월 00일"))
+        SerialPort.WriteLine("발 행 일 " & Format(Val(ypR.PaymentDate), "0000년 00월 00일"))
         SerialPort.WriteLine("")
         SerialPort.WriteLine("* 이 계산서·영수증은 소득세법상 의료비 또는 조   세특례제한법상 현금영수증(현금영수증 승인번호   가 기재된 경우 )공제신청에 사용할 수 있습니다.  다만,지출증빙용으로 발급된 현금영수증(지출증빙  )은 공제신청에 사용할 수 없습니다.")
         SerialPort.WriteLine("* 이 계산서·영수증에 대한 세부내역을 요구할수    있습니다.")

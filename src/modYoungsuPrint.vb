@@ -150,15 +150,15 @@ Partial Friend Module modYoungsuPrint
         sub2RecordSetting(ypR.bohumR(21), ypR.bigupR(21), osnR.Str.hsisulR, ostR2)
         sub2RecordSetting(ypR.bohumR(22), ypR.bigupR(22), osnR.Str.hmulriR, ostR2)
         sub2RecordSetting(ypR.bohumR(23), ypR.bigupR(23), osnR.Str.hchupyakR, ostR2)
-        ypR.bigupR(24) = Format(osnR.Schong, "#,###")
+        ypR.bohumR(24) = Format(osnR.Schong, "#,###")
 
         '본인부담계 별합금액
         ypR.bigupR(24) = Format(osnR.All100 + osnR.bigupKumak, "#,###")
 
         '본인부담액 별합금액
-        ypR.bigupR(25) = Format(osnR.boninKumak, "#,###")
+        ypR.bohumR(25) = Format(osnR.boninKumak, "#,###")
         ypR.bigupR(25) = Format(osnR.All100 + osnR.bigupKumak, "#,###")
-        ypR.bigupR(27) = Format(osnR.chungKumak, "#,###")
+        ypR.bohumR(27) = Format(osnR.chungKumak, "#,###")
         sub2RecordSetting(ypR.bohumR(28), ypR.bigupR(28), osnR.Str.certR, ostR2)
 
         ypR.ChongKumak = Format(osnR.ChongKumak, "#,###") '총진료비 금액
@@ -222,6 +222,55 @@ Partial Friend Module modYoungsuPrint
         ypR.examTitle = examTitle
 
     End Sub
+
+    ''' <summary>
+    ''' Prints the receipt of osnR on this workstation's form ([영수증] 양식 in clientsetup.ini, "1" when
+    ''' unset) to its printer or port ([영수증] 출력장치, the default printer when unset), as many sheets as
+    ''' the first character of WSREC.Setup118 (2 when unset: the recipient's and the supplier's copy).
+    ''' With a UBcare site (WSREC.Setup170) the receipt carries the 2D barcode, logged in civilasslist.
+    ''' pRow, pCol, pTop and pLeft are the page setup values of pageSetupRead; every caller passes 0.
+    ''' </summary>
+    Public Sub printSet(ByVal osnR As pelnodexCalculateStructure.clsCalculateStructure.snRecord, ByVal pRow As Integer, ByVal pCol As Integer, ByVal pTop As Integer, ByVal pLeft As Integer, Optional ByVal prtImg As Boolean = False, Optional ByVal PrinterName As String = "", Optional ByVal examTitle As Boolean = False)
+        Dim yForm As String = Trim(clientSetupRead("영수증", "양식"))
+        Dim yMaesu As Integer = Val(Left(WSREC.Setup118, 1))
+        Dim yPrtDev As String = Trim(clientSetupRead("영수증", "출력장치"))
+        If yForm = "" Then yForm = "1"
+        If yMaesu = 0 Then yMaesu = 2
+
+        _printRecord = New yongsuPrintRecord
+        _printRecord.Initialize()
+        ypRecordSetting(osnR, _printRecord, yForm, yMaesu, yPrtDev, examTitle)
+
+        If Trim(WSREC.Setup170) <> "" And UCase(Trim(WSREC.Setup170)) <> "N" Then
+            ubcareYongsuSetting(osnR, _printRecord.barcodeFile, _printRecord.barcodeNumber)
+            _printRecord.imgBarcode = fileToImage(_printRecord.barcodeFile)
+            If _printRecord.imgBarcode IsNot Nothing Then calTableInsert(calRecordSetting(osnR, _printRecord, 1, 1))
+        End If
+
+        Select Case UCase(yForm)
+            Case "D"
+                printTypeD(_printRecord, yMaesu, yPrtDev)
+            Case "F"
+                printTypeF(_printRecord, yMaesu, yPrtDev)
+            Case "S"
+                printTypeS(_printRecord, yMaesu, yPrtDev)
+            Case "G"
+                ' The A4 form is laid out in millimetres: one sheet per copy.
+                Dim prtDoc = New System.Drawing.Printing.PrintDocument() With {.PrintController = New System.Drawing.Printing.StandardPrintController()}
+                If yPrtDev <> "" Then prtDoc.PrinterSettings.PrinterName = Get_PrinterName(yPrtDev, Win32_PrinterObj, False)
+                pPage = 0
+                AddHandler prtDoc.PrintPage, Sub(sender As Object, e As System.Drawing.Printing.PrintPageEventArgs)
+                                                 _drawPrinter.Set_Position(e, 210, 297)
+                                                 pPage += 1
+                                                 printTypeG(_printRecord, 1, yPrtDev)
+                                                 e.HasMorePages = pPage < yMaesu
+                                             End Sub
+                prtDoc.Print()
+            Case Else
+                printTypeSelect(_printRecord, yForm, yMaesu, yPrtDev, osnR.Hanbang, prtImg, PrinterName)
+        End Select
+    End Sub
+
     ''' <summary>
     ''' Masks by length: 10 characters keep the first 3 and last 4, 11 keep 3 and 4 around four
     ''' asterisks, and 13 keep the first 7. Any other length keeps up to 8 characters and adds eight
