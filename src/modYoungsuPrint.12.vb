@@ -46,87 +46,87 @@ Partial Module modYoungsuPrint
         ' it in order until it is closed.
         FileOpen(j, "영수증", OpenMode.Output, OpenAccess.Write)
 
-        Print(j, Chr(17))
-        Print(j, Chr(19))
+        PrintLine(j, Chr(17))
+        PrintLine(j, Chr(19))
         ' When InsuranceType is neither "2" nor "1", no title line is printed. For inpatients,
         ' itGubun "2" picks the discharge title and anything else the interim title.
         If Trim(ypR.InsuranceType) = "2" Then
-            Print(j, "   【 외래 진료비 계산서영수증 】")
+            PrintLine(j, "   【 외래 진료비 계산서영수증 】")
         ElseIf ypR.InsuranceType = "1" Then
             If Trim(ypR.itGubun) = "2" Then
-                Print(j, "  【 입원(퇴원)진료비 계산서영수증 】")
+                PrintLine(j, "  【 입원(퇴원)진료비 계산서영수증 】")
             Else
-                Print(j, "  【 입원(중간)진료비 계산서영수증 】")
+                PrintLine(j, "  【 입원(중간)진료비 계산서영수증 】")
             End If
         End If
         ' The payment-copy label takes priority: when napbuChecked is set, the cash
         ' income-deduction header is not printed even if cashAuthNum is present.
         If ypR.napbuChecked = True Then
-            Print(j, "                           < 납 부 용 >")
+            PrintLine(j, "                           < 납 부 용 >")
         Else
             If Trim(ypR.cashAuthNum) <> "" Then
-                Print(j, "          현금【소득공제】")
+                PrintLine(j, "          현금【소득공제】")
             Else
-                Print(j, "")
+                PrintLine(j, "")
             End If
         End If
         If Trim(ypR.cardAuthNum) <> "" Then
-            Print(j, "           카드 매출 전표")
+            PrintLine(j, "           카드 매출 전표")
         End If
-        Print(j, "환자등록번호   " & ypR.Chart & " - " & ypR.TreatmentType & "(" & ypR.yuhyungName & " " & ypR.jongblName & ")")
-        Print(j, "환 자  성 명   " & Trim(ypR.Suname))
-        Print(j, "진 료  기 간   " & Trim(ypR.Term))
+        PrintLine(j, "환자등록번호   " & ypR.Chart & " - " & ypR.TreatmentType & "(" & ypR.yuhyungName & " " & ypR.jongblName & ")")
+        PrintLine(j, "환 자  성 명   " & Trim(ypR.Suname))
+        PrintLine(j, "진 료  기 간   " & Trim(ypR.Term))
         Select Case Trim(ypR.Gonghyu)
             Case "1"
-                Print(j, "야간(공휴일) 공휴일")
+                PrintLine(j, "야간(공휴일) 공휴일")
             Case "2"
-                Print(j, "야간(공휴일) 야  간")
+                PrintLine(j, "야간(공휴일) 야  간")
             Case Else
-                Print(j, "야간(공휴일)")
+                PrintLine(j, "야간(공휴일)")
         End Select
-        Print(j, "진 료  과 목   " & Trim(ypR.kwaMyung))
-        Print(j, "질병군 (DRG)   " & Trim(ypR.drgCode))
-        Print(j, "병        실   " & Trim(ypR.bsCode))
+        PrintLine(j, "진 료  과 목   " & Trim(ypR.kwaMyung))
+        PrintLine(j, "질병군 (DRG)   " & Trim(ypR.drgCode))
+        PrintLine(j, "병        실   " & Trim(ypR.bsCode))
 
-        Print(j, "영수증 번 호   " & Trim(ypR.yNumber))
-        Print(j, "----------------------------------------")
-        Print(j, Chr(17))
-        Print(j, Chr(19))
-        Print(j, "항    목    요양급여(1+2)     비급여(3)")
-        Print(j, "----------------------------------------")
-        Print(j, "진 찰 료 " & ypR.bohumR(1) & ypR.bigupR(1))
-        Print(j, "입 원 료 " & ypR.bohumR(2) & ypR.bigupR(2))
-        Print(j, "식    대 " & ypR.bohumR(3) & ypR.bigupR(3))
-        Print(j, "투약조제 " & ypR.bohumR(4) & ypR.bigupR(4))
-        Print(j, "주 사 료 " & ypR.bohumR(5) & ypR.bigupR(5))
-        Print(j, "마 취 료 " & ypR.bohumR(6) & ypR.bigupR(6))
-        Print(j, "처치수술 " & ypR.bohumR(9) & ypR.bigupR(9))
-        Print(j, "검 사 료 " & ypR.bohumR(10) & ypR.bigupR(10))
-        Print(j, "방사선료 " & ypR.bohumR(11) & ypR.bigupR(11))
-        Print(j, "치료재료 " & ypR.bohumR(15) & ypR.bigupR(15))
-        Print(j, "전액본인 " & ypR.bohumR(18) & ypR.bigupR(18))
+        PrintLine(j, "영수증 번 호   " & Trim(ypR.yNumber))
+        PrintLine(j, "----------------------------------------")
+        PrintLine(j, Chr(17))
+        PrintLine(j, Chr(19))
+        PrintLine(j, "항    목    요양급여(1+2)     비급여(3)")
+        PrintLine(j, "----------------------------------------")
+        PrintLine(j, "진 찰 료 " & ypR.bohumR(1) & ypR.bigupR(1))
+        PrintLine(j, "입 원 료 " & ypR.bohumR(2) & ypR.bigupR(2))
+        PrintLine(j, "식    대 " & ypR.bohumR(3) & ypR.bigupR(3))
+        PrintLine(j, "투약조제 " & ypR.bohumR(4) & ypR.bigupR(4))
+        PrintLine(j, "주 사 료 " & ypR.bohumR(5) & ypR.bigupR(5))
+        PrintLine(j, "마 취 료 " & ypR.bohumR(6) & ypR.bigupR(6))
+        PrintLine(j, "처치수술 " & ypR.bohumR(9) & ypR.bigupR(9))
+        PrintLine(j, "검 사 료 " & ypR.bohumR(10) & ypR.bigupR(10))
+        PrintLine(j, "방사선료 " & ypR.bohumR(11) & ypR.bigupR(11))
+        PrintLine(j, "치료재료 " & ypR.bohumR(15) & ypR.bigupR(15))
+        PrintLine(j, "전액본인 " & ypR.bohumR(18) & ypR.bigupR(18))
         ' Items 7, 8, 12, 13, 14, 16 and 17 print only when either column has text, while the
         ' items above always print, even when blank.
         If Trim(ypR.bohumR(7)) <> "" Or Trim(ypR.bigupR(7)) <> "" Then
-            Print(j, "이학요법 " & ypR.bohumR(7) & ypR.bigupR(7))
+            PrintLine(j, "이학요법 " & ypR.bohumR(7) & ypR.bigupR(7))
         End If
         If Trim(ypR.bohumR(8)) <> "" Or Trim(ypR.bigupR(8)) <> "" Then
-            Print(j, "정신요법 " & ypR.bohumR(8) & ypR.bigupR(8))
+            PrintLine(j, "정신요법 " & ypR.bohumR(8) & ypR.bigupR(8))
         End If
         If Trim(ypR.bohumR(12)) <> "" Or Trim(ypR.bigupR(12)) <> "" Then
-            Print(j, "CT진단료 " & ypR.bohumR(12) & ypR.bigupR(12))
+            PrintLine(j, "CT진단료 " & ypR.bohumR(12) & ypR.bigupR(12))
         End If
         If Trim(ypR.bohumR(13)) <> "" Or Trim(ypR.bigupR(13)) <> "" Then
-            Print(j, "MRI진단료" & ypR.bohumR(13) & ypR.bigupR(13))
+            PrintLine(j, "MRI진단료" & ypR.bohumR(13) & ypR.bigupR(13))
         End If
         If Trim(ypR.bohumR(14)) <> "" Or Trim(ypR.bigupR(14)) <> "" Then
-            Print(j, "초 음 파 " & ypR.bohumR(14) & ypR.bigupR(14))
+            PrintLine(j, "초 음 파 " & ypR.bohumR(14) & ypR.bigupR(14))
         End If
         If Trim(ypR.bohumR(16)) <> "" Or Trim(ypR.bigupR(16)) <> "" Then
-            Print(j, "보철교정 " & ypR.bohumR(16) & ypR.bigupR(16))
+            PrintLine(j, "보철교정 " & ypR.bohumR(16) & ypR.bigupR(16))
         End If
         If Trim(ypR.bohumR(17)) <> "" Or Trim(ypR.bigupR(17)) <> "" Then
-            Print(j, "수 혈 료 " & ypR.bohumR(17) & ypR.bigupR(17))
+            PrintLine(j, "수 혈 료 " & ypR.bohumR(17) & ypR.bigupR(17))
         End If
 
         ' The label for item 20 follows two setup flags: both "Y" gives the combined label, only
@@ -135,112 +135,112 @@ Partial Module modYoungsuPrint
 
             '2022-03-22
             If UCase(WSREC.Setup238) = "Y" And UCase(WSREC.Setup104) = "Y" Then
-                Print(j, "장기/완화 " & ypR.bohumR(20) & ypR.bigupR(20))
+                PrintLine(j, "장기/완화 " & ypR.bohumR(20) & ypR.bigupR(20))
             Else
                 '완화의료-------------------------------
                 If UCase(WSREC.Setup238) = "Y" Then
-                    Print(j, "완화의료 " & ypR.bohumR(20) & ypR.bigupR(20))
+                    PrintLine(j, "완화의료 " & ypR.bohumR(20) & ypR.bigupR(20))
                     '장기요양-------------------------------
                 Else
-                    Print(j, "장기요양 " & ypR.bohumR(20) & ypR.bigupR(20))
+                    PrintLine(j, "장기요양 " & ypR.bohumR(20) & ypR.bigupR(20))
                 End If
             End If
         End If
 
         ' Items 21 and 22 print only when yongsuType is 4 and the bill is inpatient ("1").
         If yongsuType = 4 And ypR.InsuranceType = "1" Then
-            Print(j, "한)시술료 " & ypR.bohumR(21) & ypR.bigupR(21))
-            Print(j, "한)물리치료 " & ypR.bohumR(22) & ypR.bigupR(22))
+            PrintLine(j, "한)시술료 " & ypR.bohumR(21) & ypR.bigupR(21))
+            PrintLine(j, "한)물리치료 " & ypR.bohumR(22) & ypR.bigupR(22))
         End If
 
-        Print(j, "----------------------------------------")
-        Print(j, Chr(17))
-        Print(j, Chr(19))
-        Print(j, "    계   " & ypR.bohumR(24) & ypR.bigupR(24))
-        Print(j, "----------------------------------------")
-        Print(j, "본인부담1" & ypR.bohumR(25) & ypR.bigupR(25))
-        Print(j, "보험부담2" & ypR.bohumR(27) & ypR.bigupR(27))
-        Print(j, "진료 총액" & ypR.ChongKumak)
-        Print(j, "환자 부담" & ypR.bonKumak)
-        Print(j, "기납 금액" & ypR.kiTotal)
-        Print(j, "----------------------------------------")
-        Print(j, Chr(17))
-        Print(j, Chr(19))
+        PrintLine(j, "----------------------------------------")
+        PrintLine(j, Chr(17))
+        PrintLine(j, Chr(19))
+        PrintLine(j, "    계   " & ypR.bohumR(24) & ypR.bigupR(24))
+        PrintLine(j, "----------------------------------------")
+        PrintLine(j, "본인부담1" & ypR.bohumR(25) & ypR.bigupR(25))
+        PrintLine(j, "보험부담2" & ypR.bohumR(27) & ypR.bigupR(27))
+        PrintLine(j, "진료 총액" & ypR.ChongKumak)
+        PrintLine(j, "환자 부담" & ypR.bonKumak)
+        PrintLine(j, "기납 금액" & ypR.kiTotal)
+        PrintLine(j, "----------------------------------------")
+        PrintLine(j, Chr(17))
+        PrintLine(j, Chr(19))
 
-        Print(j, Chr(17))
+        PrintLine(j, Chr(17))
 
-        Print(j, Chr(19))
-        Print(j, "카드 금액" & ypR.cardKumak)
-        Print(j, "현금 영수" & ypR.CashYongKumak)
-        Print(j, "현금 금액" & ypR.cashKumak)
-        Print(j, "합     계" & ypR.sunapKumak)
+        PrintLine(j, Chr(19))
+        PrintLine(j, "카드 금액" & ypR.cardKumak)
+        PrintLine(j, "현금 영수" & ypR.CashYongKumak)
+        PrintLine(j, "현금 금액" & ypR.cashKumak)
+        PrintLine(j, "합     계" & ypR.sunapKumak)
         ' A cashYongGubun other than "1" or "0" prints no cash-receipt approval line, but the
         ' identity line below still prints.
         If Trim(ypR.cashAuthNum) <> "" And Trim(ypR.cashYongGubun) = "1" Then
-            Print(j, "현금영수증  (지출증빙)승인번호) " & ypR.cashAuthNum)
+            PrintLine(j, "현금영수증  (지출증빙)승인번호) " & ypR.cashAuthNum)
         ElseIf Trim(ypR.cashAuthNum) <> "" And Trim(ypR.cashYongGubun) = "0" Then
-            Print(j, "현금영수증  (소득공제)승인번호) " & ypR.cashAuthNum)
+            PrintLine(j, "현금영수증  (소득공제)승인번호) " & ypR.cashAuthNum)
         End If
         If Trim(ypR.cashAuthNum) <> "" Then
-            Print(j, "신분확인 ) " & Trim(ypR.sinbunNum))
+            PrintLine(j, "신분확인 ) " & Trim(ypR.sinbunNum))
         End If
         If Trim(ypR.cardAuthNum) <> "" Then
-            Print(j, "----------------------------------------")
-            Print(j, "카 드 번 호)  " & Trim(ypR.cardNO))
-            Print(j, "승 인 번 호)  [" & ypR.cardAuthNum & "] ")
-            Print(j, "할 부 개 월) " & Trim(ypR.cardMonthMessage))
+            PrintLine(j, "----------------------------------------")
+            PrintLine(j, "카 드 번 호)  " & Trim(ypR.cardNO))
+            PrintLine(j, "승 인 번 호)  [" & ypR.cardAuthNum & "] ")
+            PrintLine(j, "할 부 개 월) " & Trim(ypR.cardMonthMessage))
         End If
 
         If Trim(ypR.Chamgo) <> "" Then
-            Print(j, "----------------------------------------")
-            Print(j, "*요양기관 임의활용공간 ☞")
+            PrintLine(j, "----------------------------------------")
+            PrintLine(j, "*요양기관 임의활용공간 ☞")
 
             ' Entries print only when the upper bound is above 0, so a one-element Chamgos array
             ' gets the header but not its entry.
             If UBound(ypR.Chamgos) > 0 Then
                 For i = 0 To UBound(ypR.Chamgos)
                     If Trim(ypR.Chamgos(i)) <> "" Then
-                        Print(j, " " & ypR.Chamgos(i))
+                        PrintLine(j, " " & ypR.Chamgos(i))
                     End If
                 Next
             End If
         End If
-        Print(j, "----------------------------------------")
-        Print(j, "사업번호 " & Trim(ypR.saupNO))
+        PrintLine(j, "----------------------------------------")
+        PrintLine(j, "사업번호 " & Trim(ypR.saupNO))
         ' Only the first 30 characters of the address are printed.
-        Print(j, "사업소재 " & Trim(Mid(ypR.hosJuso, 1, 30)))
-        Print(j, "상    호 " & Trim(ypR.hosName))
-        Print(j, "성    명 " & Trim(ypR.HospitalRepresentative) & "       (서명)")
+        PrintLine(j, "사업소재 " & Trim(Mid(ypR.hosJuso, 1, 30)))
+        PrintLine(j, "상    호 " & Trim(ypR.hosName))
+        PrintLine(j, "성    명 " & Trim(ypR.HospitalRepresentative) & "       (서명)")
         ' The pattern assumes an eight-digit year, month and day value.
-        Print(j, "발 행 일 " & Format(Val(ypR.PaymentDate), "0000년 00월 00일"))
-        Print(j, "")
-        Print(j, "* 이 계산서·영수증은 소득세법상 의료비")
-        Print(j, "  또는 조세특례제한법상 현금영수증(현금")
-        Print(j, "  영수증 승인번호가 기재된 경우 )공제신")
-        Print(j, "  청에 사용할 수 있습니다.다만,지출증빙")
-        Print(j, "  용으로 발급된 현금영수증(지출증빙)은")
-        Print(j, "  공제신청에 사용할 수 없습니다.")
-        Print(j, "* 이 계산서·영수증에 대한 세부내역을 ")
-        Print(j, "  요구할 수 있습니다.")
-        Print(j, "* 전액본인부담금이란 국민건강보험법시행")
-        Print(j, "  규칙 별표 5의 규정에 의한 요양급여비용")
-        Print(j, "  의 본인전액부담항목비용을 말합니다.")
-        Print(j, "")
-        Print(j, "알림-현금영수증 문의 ☎ 1544-2020")
-        Print(j, "   인터넷홈페이지 http://현금영수증.kr")
-        Print(j, Chr(17))
-        Print(j, Chr(19))
-        Print(j, "★ 이 영수증은 재발행되지 않습니다.")
-        Print(j, "----------------------------------------")
+        PrintLine(j, "발 행 일 " & Format(Val(ypR.PaymentDate), "0000년 00월 00일"))
+        PrintLine(j, "")
+        PrintLine(j, "* 이 계산서·영수증은 소득세법상 의료비")
+        PrintLine(j, "  또는 조세특례제한법상 현금영수증(현금")
+        PrintLine(j, "  영수증 승인번호가 기재된 경우 )공제신")
+        PrintLine(j, "  청에 사용할 수 있습니다.다만,지출증빙")
+        PrintLine(j, "  용으로 발급된 현금영수증(지출증빙)은")
+        PrintLine(j, "  공제신청에 사용할 수 없습니다.")
+        PrintLine(j, "* 이 계산서·영수증에 대한 세부내역을 ")
+        PrintLine(j, "  요구할 수 있습니다.")
+        PrintLine(j, "* 전액본인부담금이란 국민건강보험법시행")
+        PrintLine(j, "  규칙 별표 5의 규정에 의한 요양급여비용")
+        PrintLine(j, "  의 본인전액부담항목비용을 말합니다.")
+        PrintLine(j, "")
+        PrintLine(j, "알림-현금영수증 문의 ☎ 1544-2020")
+        PrintLine(j, "   인터넷홈페이지 http://현금영수증.kr")
+        PrintLine(j, Chr(17))
+        PrintLine(j, Chr(19))
+        PrintLine(j, "★ 이 영수증은 재발행되지 않습니다.")
+        PrintLine(j, "----------------------------------------")
         ' The blank lines and the closing escape sequence are written before the file is closed.
         ' Keep them last.
-        Print(j, "")
-        Print(j, "")
-        Print(j, "")
-        Print(j, "")
-        Print(j, "")
-        Print(j, "")
-        Print(j, Chr(27) & "P" & Chr(0))
+        PrintLine(j, "")
+        PrintLine(j, "")
+        PrintLine(j, "")
+        PrintLine(j, "")
+        PrintLine(j, "")
+        PrintLine(j, "")
+        PrintLine(j, Chr(27) & "P" & Chr(0))
 
         FileClose(j)
 

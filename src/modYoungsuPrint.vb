@@ -160,6 +160,10 @@ Partial Friend Module modYoungsuPrint
         ypR.bigupR(25) = Format(osnR.All100 + osnR.bigupKumak, "#,###")
         ypR.bohumR(27) = Format(osnR.chungKumak, "#,###")
         sub2RecordSetting(ypR.bohumR(28), ypR.bigupR(28), osnR.Str.certR, ostR2)
+        ' The text receipts print the label and the two amounts joined: right-aligned columns.
+        For i As Integer = 1 To 28
+            ypR.bohumR(i) = RSet(ypR.bohumR(i), 16) : ypR.bigupR(i) = RSet(ypR.bigupR(i), 14)
+        Next
 
         ypR.ChongKumak = Format(osnR.ChongKumak, "#,###") '총진료비 금액
         ' The insurer amount includes sanghanKumak.
