@@ -147,9 +147,8 @@ Partial Module modYoungsuPrint
             SerialPort.WriteLine("------------------------------------------------")
             SerialPort.WriteLine("*요양기관 임의활용공간 ☞")
             If UBound(ypR.Chamgos) > 0 Then
-                ' Reference lines start at index 1, so element 0 of Chamgos is never printed. None
-                ' of them print when Chamgo is blank.
-                For aa = 1 To UBound(ypR.Chamgos)
+                ' None of the note lines print when Chamgo is blank.
+                For aa = 0 To UBound(ypR.Chamgos)
                     If Trim(ypR.Chamgos(aa)) <> "" Then SerialPort.WriteLine(" " & Trim(ypR.Chamgos(aa)))
                 Next
             End If
