@@ -231,7 +231,7 @@ Partial Friend Module modYoungsuPrint
     ''' Prints the receipt of osnR on this workstation's form ([영수증] 양식 in clientsetup.ini, "1" when
     ''' unset) to its printer or port ([영수증] 출력장치, the default printer when unset), as many sheets as
     ''' the first character of WSREC.Setup118 (2 when unset: the recipient's and the supplier's copy).
-    ''' With a UBcare site (WSREC.Setup170) the receipt carries the 2D barcode, logged in civilasslist.
+    ''' With a UBcare site code in WSREC.Setup170 (not blank or N) it carries the 2D barcode, logged in civilasslist.
     ''' pRow, pCol, pTop and pLeft are the page setup values of pageSetupRead; every caller passes 0.
     ''' </summary>
     Public Sub printSet(ByVal osnR As pelnodexCalculateStructure.clsCalculateStructure.snRecord, ByVal pRow As Integer, ByVal pCol As Integer, ByVal pTop As Integer, ByVal pLeft As Integer, Optional ByVal prtImg As Boolean = False, Optional ByVal PrinterName As String = "", Optional ByVal examTitle As Boolean = False)
