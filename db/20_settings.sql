@@ -74,7 +74,7 @@ REPLACE INTO wsrec (ws_key, ws_value) VALUES
  ('JusasilYn', 'Y'), ('GumsasilYn', 'Y'), ('IhakYn', 'Y'), ('XrayYn', 'Y'), ('PandokYn', 'N'),
  ('Setup3', 'N'), ('Setup18', 'N'), ('Setup60', 'N'), ('Setup61', 'N'), ('Setup62', 'N'), ('Setup63', 'N'),
  ('Setup72', 'N'), ('Setup84', 'N'), ('Setup95', '5'), ('Setup96', 'N'), ('Setup99', 'NNN'), ('Setup100', 'H'),
- ('Setup104', 'N'), ('Setup118', 'N'), ('Setup122', 'N'), ('Setup158', 'N'), ('Setup159', 'N'), ('Setup160', 'N'),
+ ('Setup104', 'N'), ('Setup118', '2'), ('Setup122', 'N'), ('Setup158', 'N'), ('Setup159', 'N'), ('Setup160', 'N'),
  ('Setup162', 'N'), ('Setup170', 'N'), ('Setup173', 'N'), ('Setup189', 'N'), ('Setup199', 'N'),
  ('Setup219', ''), ('Setup220', ''), ('Setup221', ''), ('Setup222', ''),
  ('Setup230', 'N'), ('Setup234', '5'), ('Setup237', 'AES1'), ('Setup238', 'N'), ('Setup242', 'N'), ('Setup251', 'N');
