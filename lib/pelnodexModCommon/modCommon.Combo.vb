@@ -34,7 +34,8 @@ Namespace pelnodexModCommon
         ''' 통합사업소) lists the rooms of the integrated units, otherwise those of the other units.
         ''' </summary>
         Public Sub jinchalComboSet1(ymd As String, cmb As ComboBox, allItem As Boolean, integrated As Boolean)
-            Dim dt = DpTable(myCon, "SELECT doctor_code, doctor_myung, doctor_saup FROM doctor WHERE" & DoctorOnDay & "ORDER BY doctor_code, doctor_ymd DESC", New With {ymd}, WSREC.DBDir)
+            ' The whole key (code, ymd) is read: DpTable's DataTable.Load merges rows that share the key it sees.
+            Dim dt = DpTable(myCon, "SELECT doctor_code, doctor_ymd, doctor_myung, doctor_saup FROM doctor WHERE" & DoctorOnDay & "ORDER BY doctor_code, doctor_ymd DESC", New With {ymd}, WSREC.DBDir)
             cmb.Items.Clear()
             If allItem Then cmb.Items.Add("   전체")
             Dim last As String = Nothing
