@@ -80,9 +80,9 @@ REPLACE INTO wsrec (ws_key, ws_value) VALUES
  ('Setup230', 'N'), ('Setup234', '5'), ('Setup237', 'AES1'), ('Setup238', 'N'), ('Setup242', 'N'), ('Setup251', 'N');
 
 REPLACE INTO wksrec (wk_saup, wk_key, wk_value) VALUES
- ('1', 'Yoyangno', '12345678'), ('1', 'SangHo', '프리베요양병원'), ('1', 'Daepyo', '홍길동'),
- ('1', 'SaupNo', '123-45-67890'), ('1', 'Address', '서울특별시 중구 세종대로 1'), ('1', 'TelNo', '02-123-4567'),
- ('1', 'kSetup4', 'N'), ('1', 'kSetup10', ''), ('1', 'kSetup11', 'N'), ('1', 'kSetup28', 'N');
+ ('01', 'Yoyangno', '12345678'), ('01', 'SangHo', '프리베요양병원'), ('01', 'Daepyo', '홍길동'),
+ ('01', 'SaupNo', '123-45-67890'), ('01', 'Address', '서울특별시 중구 세종대로 1'), ('01', 'TelNo', '02-123-4567'),
+ ('01', 'kSetup4', 'N'), ('01', 'kSetup10', ''), ('01', 'kSetup11', 'N'), ('01', 'kSetup28', 'N');
 
 REPLACE INTO baselist (bl_group, bl_item, bl_value) VALUES
  ('수납마감', '사용', '1'), ('consultDB', '사용', '1');

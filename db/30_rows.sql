@@ -29,4 +29,4 @@ REPLACE INTO dp (dp_gubun, dp_code, dp_myung, dp_yoyangkiho, dp_chamgo) VALUES
 
 -- doctor: room/doctor code -> business unit and department, active from doctor_ymd while doctor_jungji is ''.
 REPLACE INTO doctor (doctor_code, doctor_ymd, doctor_myung, doctor_saup, doctor_kwamok, doctor_jungji) VALUES
- ('01', '20200101', '내과1', '1', '01', ''), ('02', '20200101', '가정의학과', '1', '23', '');
+ ('01', '20200101', '내과1', '01', '01', ''), ('02', '20200101', '가정의학과', '01', '23', '');

@@ -47,8 +47,15 @@ Namespace pelnodexModCommon
         Friend Function DpTable(con As MySqlConnection, sql As String, prm As Object, db As String) As DataTable
             UseDb(con, db)
             Dim dt As New DataTable
+            ' Row by row: DataTable.Load would make the key columns it sees a primary key and merge rows sharing it.
             Using rd = con.ExecuteReader(sql, prm)
-                dt.Load(rd)
+                For i As Integer = 0 To rd.FieldCount - 1
+                    dt.Columns.Add(If(dt.Columns.Contains(rd.GetName(i)), rd.GetName(i) & i, rd.GetName(i)), rd.GetFieldType(i))
+                Next
+                Dim v(rd.FieldCount - 1) As Object
+                While rd.Read()
+                    rd.GetValues(v) : dt.Rows.Add(v)
+                End While
             End Using
             Return dt
         End Function
