@@ -50,7 +50,6 @@ Namespace FarPoint.Win.Spread
         Public Property ActiveSkin As SheetSkin
         Public Property DisplayZero As Boolean = True
         Public Property FrozenColumnCount As Integer
-        Public Property FrozenRowCount As Integer
         Public Property GrayAreaBackColor As Color = SystemColors.ControlDark
         Public Property HorizontalGridLine As New GridLine(GridLineType.Flat)
         Public Property VerticalGridLine As New GridLine(GridLineType.Flat)
@@ -244,7 +243,8 @@ Namespace FarPoint.Win.Spread
 
         ' Whether the user may change the cell.
         Friend Function CanEdit(r As Integer, c As Integer) As Boolean
-            If OperationMode = OperationMode.ReadOnly OrElse OperationMode = OperationMode.RowMode OrElse OperationMode = OperationMode.SingleSelect OrElse OperationMode = OperationMode.MultiSelect OrElse OperationMode = OperationMode.ExtendedSelect Then Return False
+            ' Only Normal and RowMode sheets take edits.
+            If OperationMode <> OperationMode.Normal AndAlso OperationMode <> OperationMode.RowMode Then Return False
             If Protect AndAlso IsLocked(Area.Data, r, c) Then Return False
             Dim ct = GetCellType(Area.Data, r, c)
             Return ct Is Nothing OrElse Not ct.IsReadOnly OrElse TypeOf ct Is ButtonCellType
@@ -416,25 +416,9 @@ Namespace FarPoint.Win.Spread
         Public Function IsSelected(row As Integer, column As Integer) As Boolean
             Return Sel.Any(Function(s) s.Contains(row, column))
         End Function
-        Public ReadOnly Property SelectionCount As Integer
-            Get
-                Return Sel.Count
-            End Get
-        End Property
-        Public Function GetSelection(index As Integer) As CellRange
-            Return Sel(index)
-        End Function
         Public Function GetSelections() As CellRange()
             Return Sel.ToArray()
         End Function
-        Public Sub AddSelection(row As Integer, column As Integer, rowCount As Integer, columnCount As Integer)
-            Sel.Add(New CellRange(row, column, rowCount, columnCount))
-            Changed()
-        End Sub
-        Public Sub ClearSelection()
-            Sel.Clear()
-            Changed()
-        End Sub
 
         Public Function Clone() As SheetView
             Dim s = DirectCast(MemberwiseClone(), SheetView)
