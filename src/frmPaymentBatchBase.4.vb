@@ -494,11 +494,4 @@ Partial Public Class frmPaymentBatchBase
         End With
     End Sub
 
-    Private Function SqlText(ByVal value As String) As String
-        ' Nothing becomes an empty string. The escaped result still needs the surrounding quotes
-        ' that the callers add.
-        If value Is Nothing Then Return ""
-        Return MySqlHelper.EscapeString(value)
-    End Function
-
 End Class

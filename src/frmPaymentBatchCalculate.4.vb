@@ -256,13 +256,6 @@ Partial Public Class frmPaymentBatchCalculate
         Return snbR
     End Function
 
-    ''' <summary>
-    ''' Doubles single quotes so values stay inside the SQL string literals.
-    ''' </summary>
-    Private Shared Function SqlText(value As String) As String
-        Return Replace(value, "'", "''")
-    End Function
-
     Private Function snBatchQuery(itAuto As Integer,
                                   Chart As String,
                                   Ibymd As String,

@@ -157,14 +157,6 @@ Partial Public Class frmPaymentBatchChart
         End Try
     End Function
 
-    ''' <summary>
-    ''' Concatenating "" turns Nothing into an empty string. The result is only fit inside
-    ''' single-quoted SQL literals.
-    ''' </summary>
-    Private Function SqlText(ByVal value As String) As String
-        Return MySqlHelper.EscapeString(value & "")
-    End Function
-
 
     Private Sub yongsuDelete(ByVal Saup As String, ByVal Weibgu As String, ByVal Chart As String, ByVal Yuhyung As String, ByVal Jinchal As String, ByVal Snymd As String, ByVal snAuto As Double,
                              ByVal yNumber As Double, ByVal snTbl As String, ByVal stTbl As String, ByVal slTbl As String, ByVal Fymd As String, ByVal Lymd As String)

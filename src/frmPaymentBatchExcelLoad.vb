@@ -3,6 +3,9 @@ Imports FarPoint.Win.Spread
 Imports pelnodexModCommon.modCommon
 
 Public Class frmPaymentBatchExcelLoad
+    ''' <summary>Gives the value of a row of sprField chosen by its row Tag.</summary>
+    Private Delegate Function RowHeaderSelector(Of T, TResult)(arg As T) As TResult
+
     ''' <summary>
     ''' This stays False until Load, so change handlers that fire while the designer sets initial
     ''' values do nothing.

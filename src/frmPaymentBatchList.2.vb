@@ -204,7 +204,7 @@ Partial Public Class frmPaymentBatchList
 
                     Call u()
                     '전년도 합계
-                    If Left(snbR.Ibymd, 4) < strYY Then
+                    If Strings.Left(snbR.Ibymd, 4) < strYY Then
                         restPrevYAmt = restKumakSeek(snbR.Chart, prevOverAmt, strYY, 0, False, 0, 0, "")
 
                         .Cells(cnt, .Columns("진료비(전년도미납)").Index).Value = Format(restPrevYAmt, "#,###")
@@ -257,7 +257,7 @@ Partial Public Class frmPaymentBatchList
             End If
 
             '같은 년도인 경우에만 월별 자료 표시
-            If Left(snbR.Ym, 4) = strYY Then
+            If Strings.Left(snbR.Ym, 4) = strYY Then
                 '해당년도 해당월
                 Dim nMonth As Integer = Val(Mid(snbR.Ym, 5, 2))   '01월, 01월케어, 02월, 02월케어 등에 다음 자료 넣을 곳을 알려준다
 
@@ -345,7 +345,7 @@ Partial Public Class frmPaymentBatchList
                 statModel.Doctor = Trim(If(statModel.Doctor, ""))
                 ' The first three characters of bsCode go to Dong, and characters 4 to 7 go to
                 ' Sil.
-                statModel.Dong = Left(rowData.bsCode, 3)
+                statModel.Dong = Strings.Left(rowData.bsCode, 3)
                 statModel.Sil = Mid(rowData.bsCode, 4, 4)
                 statModel.Ibymd = rowData.Ibymd
                 statModel.Teymd = rowData.Teymd

@@ -319,7 +319,7 @@ Partial Public Class frmPaymentBatchWork
     ''' This is the form's default indexed property. Each access builds a new array, so the index
     ''' must be 0 to 3.
     ''' </summary>
-    Default Private ReadOnly Property txtCareKumak(index As Integer) As TextBoxX
+    Default Friend ReadOnly Property txtCareKumak(index As Integer) As TextBoxX
         Get
             Return (New TextBoxX() {txtCareKumak0, txtCareKumak1, txtCareKumak2, txtCareKumak3})(index)
         End Get
@@ -503,6 +503,22 @@ Partial Public Class frmPaymentBatchWork
             End With
 
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Reloads the list and loads the patient of that chart again, as a left click on its row does.
+    ''' </summary>
+    Private Sub ReCellClickOnList(Chart As String)
+        listLoad()
+        With sprList.ActiveSheet
+            For r As Integer = 0 To .RowCount - 1
+                If TypeOf .Cells(r, 0).Tag Is snbRecord AndAlso CType(.Cells(r, 0).Tag, snbRecord).Chart = Chart Then
+                    .SetActiveCell(r, 0)
+                    sprList_CellClick(sprList, New FarPoint.Win.Spread.CellClickEventArgs(r, 0, 0, 0, MouseButtons.Left, False, False))
+                    Exit For
+                End If
+            Next
+        End With
     End Sub
 
 End Class

@@ -46,7 +46,7 @@ Partial Public Class frmPaymentBatchWork
 
         sn.Ymd = Format(SettlementDateInput.Value, "yyyyMMdd")
         sn.Gonghyu = ""
-        sn.sunapGu = Left(cmbSunapgu.Text, 1)
+        sn.sunapGu = Strings.Left(cmbSunapgu.Text, 1)
 
         Select Case Trim(sn.sunapGu)
             Case "2", "3", "4", "5", "7"
@@ -55,7 +55,7 @@ Partial Public Class frmPaymentBatchWork
                 Return False
         End Select
 
-        sn.magamGu = Left(cmbMagamgu.Text, 1)
+        sn.magamGu = Strings.Left(cmbMagamgu.Text, 1)
 
         Select Case Trim(sn.magamGu)
             Case "1", "2", "3"
@@ -72,7 +72,7 @@ Partial Public Class frmPaymentBatchWork
         sn.Card = tVal(txtCardKumak.Text)
 
         sn.dcKumak = tVal(txtDcKumak.Text)
-        sn.DcSayu = Left(DiscountReasonCombo.Text, 2)
+        sn.DcSayu = Strings.Left(DiscountReasonCombo.Text, 2)
 
         cashDcKumak = tVal(txtSDcKumak.Text)
 
