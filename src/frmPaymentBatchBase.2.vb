@@ -266,4 +266,28 @@ Partial Public Class frmPaymentBatchBase
             PrevBaseInfoLoad = False
         End If
     End Function
+
+    ''' <summary>
+    ''' Loads the right-clicked patient as a double click on tab 0 does, then puts the terms of the
+    ''' patient's previous admission into the inputs, dated from this admission. 저장 saves them.
+    ''' </summary>
+    Private Sub 이전입원수납_Click(sender As Object, e As EventArgs) Handles 이전입원수납.Click
+        Dim iR As ibwonRecord = GetIbwonStruct_FromSpread(sprList.Sheets(0), sprList.Sheets(0).ActiveRowIndex)
+        If tabBase.SelectedTabIndex <> 0 Or iR.itAuto = 0 Then Exit Sub
+        Dim siR As New snBaseInfoRecord(True)
+        If PrevBaseInfoLoad(iR, siR) = False Then
+            Msg("이전 입원정보가 없습니다.", MessageBoxButtons.OK, 1, "")
+            Exit Sub
+        End If
+        Call baseClear(True)
+        Call ChartSpreadADD(iR, True)
+        txtChart.Text = iR.Chart
+        txtIbYmd.Text = Format(Val(iR.AdmitDate), "0000-00-00")
+        txtSuname.Text = iR.Suname
+        txtSex.Text = iR.Sex & "/" & iR.Age
+        txtBsCode.Text = BscodeStr(iR.bsCode)
+        Call BohojaDisplay(iR.Chart)
+        siR.Ymd = iR.AdmitDate
+        Call MainDataLoad(siR)
+    End Sub
 End Class

@@ -197,8 +197,8 @@ Partial Public Class frmPaymentBatchCalculate
         Else
             ' The closing-day window applies only in single-month mode.
             If chkAll.Checked = False And chkYear.Checked = False Then
-                sQry &= " AND sinfo_calday >= '" + SqlLiteral(scalDay) + "' "
-                sQry &= " AND sinfo_calday <= '" + SqlLiteral(ecalDay) + "' "
+                sQry &= " AND sinfo_calday >= '" + Format(Val(scalDay), "00") + "' "
+                sQry &= " AND sinfo_calday <= '" + Format(Val(ecalDay), "00") + "' "
             End If
         End If
         ' Keeps base info whose valid range overlaps the period.
@@ -312,7 +312,8 @@ Partial Public Class frmPaymentBatchCalculate
 
             If dt.Rows.Count = 0 Then
                 dt = Nothing
-                Exit Sub
+                nDt = nDt.AddMonths(1)
+                Continue Do
             End If
 
             nEnd = dt.Rows.Count
@@ -367,7 +368,7 @@ Partial Public Class frmPaymentBatchCalculate
                                     exeDays = If(Val(baseinfo.calDay) > exeDays, exeDays, Format(Val(baseinfo.calDay), "00"))
                                 End If
 
-                                baseinfoTe.Eymd = Format(exitDt, "yyyyMM") & exeDays
+                                baseinfoTe.Eymd = Format(exitDt, "yyyyMM") & Format(exeDays, "00")
                                 ' Capped at lastYmd only when lastYmd is a full eight-character
                                 ' date.
                                 If Len(baseinfoTe.lastYmd) = 8 Then

@@ -480,7 +480,7 @@ Partial Public Class frmPaymentBatchWork
                 snR.drugMargin = snR.drugMargin + snbR.drugMargin
                 snR.Schong = snR.Schong + snbR.sChong
                 If Trim(snbR.Kind) = "1" Then
-                    snR.addBigup = snR.addBigup + snbR.addBigup
+                    snR.addBigup = snR.addBigup + snbR.addKumak
                 End If
                 snR.notPayKumak += snbR.notPayKumak
         End Select
