@@ -26,7 +26,7 @@ Public Class frmPaymentBatchAdd
     End Sub
     Sub firstSetting(orestKumak As Double, advanceMinus As Boolean, advanceRest As Double)
         txtORestKumak.Text = orestKumak
-        txtRestKumak.Text = restKumak
+        txtRestKumak.Text = orestKumak
         If advanceMinus Then
             chkAdvanceMinus.Checked = True
             txtCashYongKumak.ReadOnly = True

@@ -348,12 +348,12 @@ Public Class frmPaymentBatchExcelLoad
             ' REPLACE first removes any existing row that clashes on a primary or unique key, so
             ' importing the same patient again overwrites the earlier row.
             sSql = " REPLACE INTO snbaseinfo "
-            sSql = sSql & " ( sinfo_itauto, sinfo_chart, sinfo_ibymd, sinfo_ymd, sinfo_kind, sinfo_engagekumak, sinfo_engagedaykumak, sinfo_calmethod, sinfo_calday, sinfo_snday, "
+            sSql = sSql & " ( sinfo_itauto, sinfo_chart, sinfo_ibymd, sinfo_ymd, sinfo_lastymd, sinfo_kind, sinfo_engagekumak, sinfo_engagedaykumak, sinfo_calmethod, sinfo_calday, sinfo_snday, "
             sSql = sSql & " sinfo_notcalculate, sinfo_addbigup, sinfo_carekumak, sinfo_caredaykumak, sinfo_daiperkumak, sinfo_daiperdaykumak, sinfo_etckumak, sinfo_etcdaykumak, "
             sSql = sSql & " sinfo_guardianname, sinfo_guardiantel, sinfo_guardianname2, sinfo_guardiantel2, sinfo_dcper, sinfo_dcbigupper, sinfo_chamgo, sinfo_etc1, sinfo_etc2, "
             sSql = sSql & " sinfo_etc3, sinfo_etc4, sinfo_etc5 ) "
             sSql = sSql & " VALUES ( "
-            sSql = sSql & " " & mRec.itAuto & ", '" & SqlEsc(mRec.Chart) & "', '" & SqlEsc(mRec.Ibymd) & "', '" & SqlEsc(mRec.Ymd) & "', '" & SqlEsc(mRec.Kind) & "', " & mRec.engageKumak & ", " & mRec.engageDayKumak & ", '" & SqlEsc(mRec.calMethod) & "', "
+            sSql = sSql & " " & mRec.itAuto & ", '" & SqlEsc(mRec.Chart) & "', '" & SqlEsc(mRec.Ibymd) & "', '" & SqlEsc(mRec.Ymd) & "', '99991231', '" & SqlEsc(mRec.Kind) & "', " & mRec.engageKumak & ", " & mRec.engageDayKumak & ", '" & SqlEsc(mRec.calMethod) & "', "
             sSql = sSql & " '" & SqlEsc(mRec.calDay) & "', '" & SqlEsc(mRec.snDay) & "', '" & SqlEsc(mRec.notCalculate) & "', '" & SqlEsc(mRec.addBigup) & "', " & mRec.careKumak & ", " & mRec.careDayKumak & ", " & mRec.daiperKumak & ", "
             sSql = sSql & " " & mRec.daiperDayKumak & ", " & mRec.etcKumak & ", " & mRec.etcDayKumak & ", '" & SqlEsc(mRec.guardianName) & "', '" & SqlEsc(mRec.guardianTel) & "', '" & SqlEsc(mRec.guardianName2) & "', "
             sSql = sSql & " '" & SqlEsc(mRec.guardianTel2) & "', " & mRec.dcPer & ", " & mRec.dcBigupPer & ", '" & SqlEsc(mRec.Chamgo) & "', '" & SqlEsc(mRec.Etc1) & "', '" & SqlEsc(mRec.Etc2) & "', '" & SqlEsc(mRec.Etc3) & "', '" & SqlEsc(mRec.Etc4) & "', '" & SqlEsc(mRec.Etc5) & "' ) "

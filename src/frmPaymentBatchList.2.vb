@@ -384,10 +384,12 @@ Partial Public Class frmPaymentBatchList
 
                     ' Property names are built as Symd1 to Symd12 and so on. A name the model
                     ' lacks is silently ignored.
-                    SetPropertyValueByName(statModel, $"Symd{j}", rowData.Fymd)
-                    SetPropertyValueByName(statModel, $"Eymd{j}", rowData.Lymd)
-                    SetPropertyValueByName(statModel, $"Cost{j}", CDec(rowData.snKumak))
-                    SetPropertyValueByName(statModel, $"Chamgo{j}", rowData.Chamgo)
+                    Dim cost As Decimal
+                    Decimal.TryParse(CellX(sprList.Sheets(0), i, $"진료비(대상){j}").Value, cost)
+                    SetPropertyValueByName(statModel, $"Symd{j}", Trim(CellX(sprList.Sheets(0), i, $"시작일자(대상){j}").Value).Replace("-", ""))
+                    SetPropertyValueByName(statModel, $"Eymd{j}", Trim(CellX(sprList.Sheets(0), i, $"종료일자(대상){j}").Value).Replace("-", ""))
+                    SetPropertyValueByName(statModel, $"Cost{j}", cost)
+                    SetPropertyValueByName(statModel, $"Chamgo{j}", Trim(CellX(sprList.Sheets(0), i, $"참고사항(대상){j}").Value))
                     SetPropertyValueByName(statModel, $"Snymd{j}", sunap)
                     SetPropertyValueByName(statModel, $"Snkumak{j}", sunapKumak)
                     SetPropertyValueByName(statModel, $"Dckumak{j}", dcKumak)

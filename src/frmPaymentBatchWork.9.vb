@@ -81,8 +81,8 @@ Partial Public Class frmPaymentBatchWork
         dp.myDrawBox(X + 7, Y + 33.6, X + 36, Y + 33.6)
 
         dp.myCelText_ForVB("발 행 일 자 :", Y + 34, Y + 35.5, X + 8, X + 20, "C", 0, 0, Nothing, -1, False, 0.45)
-        ' The issue date comes from the date picker, not from the current clock.
-        dp.myCelText_ForVB(Format(dtiYmd.Value, "yyyy년 MM월 dd일"), Y + 34, Y + 35.5, X + 18, X + 36, "L", 0, 0, Nothing, -1, False, 0.45)
+        ' The issue date is the payment date, as posted on the gb row.
+        dp.myCelText_ForVB(Format(SettlementDateInput.Value, "yyyy년 MM월 dd일"), Y + 34, Y + 35.5, X + 18, X + 36, "L", 0, 0, Nothing, -1, False, 0.45)
         dp.myCelText_ForVB("영수인·환수인이 없는 영수증은 인정되지 않습니다.", Y + 36.2, Y + 38.8, X + 7, X + 36, "C", 0, 0, Nothing, 0, False, 0.45)
         dp.myDrawBox(X + 17, Y + 8, X + 17, Y + 33.6)
         dp.myDrawBox(X + 28, Y + 14, X + 28, Y + 18)
