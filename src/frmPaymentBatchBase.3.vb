@@ -340,7 +340,7 @@ Partial Public Class frmPaymentBatchBase
             For i = 0 To c
                 TT = Trim(CType(ab.Cells(i, ab.Columns("이름").Index).Value, String))
                 t = Trim(CType(ab.Cells(i, ab.Columns("전화번호").Index).Value, String))
-                If TT = "" Then Continue For
+                If TT = "" Or Not ab.Rows(i).Visible Then Continue For
                 E += 1
                 Select Case E
                     Case 1 : sR.guardianName = TT

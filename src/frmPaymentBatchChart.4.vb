@@ -55,7 +55,7 @@ Partial Public Class frmPaymentBatchChart
                 .Saup = Trim(cardDR!ca_saup & "")
                 Bon = "2"
                 .Amount = cardDR!ca_amount
-                .Tax = Trim(cardDR!ca_vat & "")
+                .Vat = Trim(cardDR!ca_vat & "")
                 .Halbu = Trim(cardDR!ca_halbu & "")
                 .prevAuthNum = Trim(cardDR!ca_authnum & "")
                 .prevOkymd = Trim(cardDR!ca_authdate & "")

@@ -143,6 +143,8 @@ Partial Public Class frmPaymentBatchChartCalculate
         snbR.Chart = osinfoR.Chart
         snbR.Yuhyung = osinfoR.Yuhyung
         snbR.Jinchal = osinfoR.Jinchal
+        snbR.Jabo = osinfoR.Jabo
+        snbR.Jongbl = osinfoR.Jongbl
 
         ' Only a period ending on the registration end date takes the settlement date. Any
         ' other period is dated by its own end.

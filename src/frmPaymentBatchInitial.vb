@@ -322,7 +322,7 @@ Public Class frmPaymentBatchInitial
                 If snbR.Ibymd > Ymd Then
                     showMsg(snbR.Suname & "님의 입원일자(" & Format(Val(snbR.Ibymd), "0000년 00월 00일") & ") 가" & vbCrLf &
                             " 등록일자(" & Format(Val(Ymd), "0000년 00월 00일") & ")보다 더 큽니다.!!" & vbCrLf & vbCrLf &
-                            "입원일자(" & Format(snbR.Ibymd, "0000년 00월 00일") & ") 이후로 입력하셔야합니다.!!")
+                            "입원일자(" & Format(Val(snbR.Ibymd), "0000년 00월 00일") & ") 이후로 입력하셔야합니다.!!")
                     Exit Sub
                 End If
 
@@ -423,7 +423,7 @@ Public Class frmPaymentBatchInitial
                 End If
 
                 If Trim(snbR.Fymd) > Trim(snbR.Lymd) Then
-                    Msg((Row + 1) & "줄 " & snbR.Suname & "님의 시작일자가 종료일자보다 작습니다.!!", MessageBoxButtons.OK, 1, "")
+                    Msg((Row + 1) & "줄 " & snbR.Suname & "님의 시작일자가 종료일자보다 큽니다.!!", MessageBoxButtons.OK, 1, "")
                     Exit Sub
                 End If
 

@@ -231,6 +231,8 @@ Partial Public Class frmPaymentBatchWork
                 ' snblR(0) stays empty. Checked rows fill slots from 1 in bottom-to-top grid
                 ' order.
                 ReDim snblR(0)
+                ' The deduction entered is shared by the rows, not taken again by each one.
+                Dim advanceLeft As Double = sn.advanceMinusKumak
 
                 With sprBatch0.Sheets(0)
 
@@ -277,7 +279,9 @@ Partial Public Class frmPaymentBatchWork
 
                         ReDim Preserve snblR(spreadIndex)
 
-                        spreadToSnbl(ii, snblR(spreadIndex), sn, snbR.Auto, restKumak, advanceMinusGubun)
+                        Dim snRow = sn : snRow.advanceMinusKumak = advanceLeft
+                        spreadToSnbl(ii, snblR(spreadIndex), snRow, snbR.Auto, restKumak, advanceMinusGubun)
+                        advanceLeft -= snblR(spreadIndex).depositKumak
 
                         sn.kiCash += snblR(spreadIndex).prevCashKumak
                         sn.kiCashYong += snblR(spreadIndex).prevCashYongKumak
