@@ -359,6 +359,9 @@ Public Class frmPaymentBatchExcelLoad
             sSql = sSql & " '" & SqlEsc(mRec.guardianTel2) & "', " & mRec.dcPer & ", " & mRec.dcBigupPer & ", '" & SqlEsc(mRec.Chamgo) & "', '" & SqlEsc(mRec.Etc1) & "', '" & SqlEsc(mRec.Etc2) & "', '" & SqlEsc(mRec.Etc3) & "', '" & SqlEsc(mRec.Etc4) & "', '" & SqlEsc(mRec.Etc5) & "' ) "
 
             My_EXECUTE(myCon, sSql, WSREC.DBDir)
+            ' The admission's earlier terms end the day before these start, as 환자별기본정보 saves them.
+            DpExecute(myCon, "UPDATE snbaseinfo SET sinfo_lastymd = @prevYmd WHERE sinfo_itauto = @itAuto AND sinfo_chart = @Chart AND sinfo_ibymd = @Ibymd AND sinfo_ymd < @Ymd AND sinfo_lastymd >= @Ymd",
+                      New With {.prevYmd = Format(DateAdd("d", -1, Format(Val(mRec.Ymd), "0000-00-00")), "yyyyMMdd"), mRec.itAuto, mRec.Chart, mRec.Ibymd, mRec.Ymd}, WSREC.DBDir)
 
             bar.Value = Int((ii + 1) / (eRow) * 100)
             bar.Text = "데이터를 저장중 입니다. " & bar.Value & "%"
