@@ -99,8 +99,8 @@ Public Class frmPaymentBatchMHsmsList
         SqlStr = " SELECT a.snb_auto, a.snb_ymd, a.snb_snday, a.snb_ibymd, b.wj_suname, b.wj_birthday, b.wj_chart, B.wj_hptel, b.wj_sex, c.it_bscode, c.it_gubun, d.sinfo_snday       
                  FROM snbatch A 
                  LEFT JOIN wj B ON A.snb_chart = B.wj_chart 
-                 LEFT JOIN it C on A.snb_chart = C.it_chart 
-                 LEFT JOIN snbaseinfo D on A.snb_chart = d.sinfo_chart
+                 LEFT JOIN it C on A.snb_itauto = C.it_auto 
+                 LEFT JOIN snbaseinfo D on A.snb_itauto = d.sinfo_itauto
                  WHERE a.snb_check <> '2'
                  AND a.snb_restkumak <> 0
                  AND a.snb_dc <> '1'"
@@ -435,6 +435,7 @@ Public Class frmPaymentBatchMHsmsList
             ' Every checked row carries the snb_auto key read from the "auto" column.
             If MidSunap(i).Auto > 0 Then
                 modCommon.Ref.PelnodexEMRJupsu.MHMiddleSunapSMS("MHMidSunapSMSsend", MidSunap(i).Chart, MidSunap(i).SuName, MidSunap(i).YoyangNo, MidSunap(i).LinkArgs, MidSunap(i).SunapGubun, MidSunap(i).DeptCode, MidSunap(i).DrName, MidSunap(i).MisuGigan, MidSunap(i).SunapKumak, MidSunap(i).QRurl, MidSunap(i).HPnums, MidSunap(i).Auto)
+                SendCountAdd(MidSunap(i).Auto)
             End If
         Next
     End Sub
