@@ -24,6 +24,25 @@ Public Class frmAccRefund
         Return True
     End Function
 
+    Private Sub kumakDisplay(osnR As pelnodexCalculateStructure.clsCalculateStructure.snRecord)
+        Dim rfKumak As Double
+        Dim cashYongGubun As String = "", spinYn As String = ""
+
+        ' The refund is what the recalculation owes back, at most the card amount. The Tag holds
+        ' it as the upper bound that txtRefundKumak_Leave checks.
+        rfKumak = -NewSunapRecord.snKumak
+        If rfKumak > osnR.Card Then rfKumak = osnR.Card
+        txtPrevKumak.Text = Format(osnR.Card, "#,###")
+        txtRefundKumak.Text = Format(rfKumak, "#,###")
+        txtRefundKumak.Tag = rfKumak
+        txtSnKumak.Text = Format(osnR.Card - rfKumak, "#,###")
+
+        ' The patient's stored ID and options, mapped as checkNOInjukUpdate maps them back.
+        txtCheckNO.Text = wjCheckNoSeek(osnR.Chart, cashYongGubun, spinYn)
+        If Val(cashYongGubun) = 1 Then optCashGubun1_2.Checked = True Else optCashGubun1_1.Checked = True
+        If Val(spinYn) = 1 Then optCashGubun2_1.Checked = True Else optCashGubun2_2.Checked = True
+    End Sub
+
     Private Sub comboSet()
         MagamComboSet(cmbMagamgu)
 
