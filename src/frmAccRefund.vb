@@ -274,8 +274,9 @@ Public Class frmAccRefund
             .cashAuth = cashAuth
             If .cashAuth > 0 Then
                 .sinbunNum = sinbunNum
-                .cashYongGubun = "0"
-                .spinYn = "1"
+                ' The type and kind worked out from the options above (they were saved fixed as "0"/"1").
+                .cashYongGubun = CashType
+                .spinYn = CashGubun
                 cashRecordSetting(nsdR)
             End If
             .cardAuth = False

@@ -94,7 +94,8 @@ Public Class frmReceipInjuk
         If rs_doctor.Rows.Count > 0 Then
             For Each reader As DataRow In rs_doctor.Rows
                 With Me.cmbJinchal
-                    .Items.Add(reader("doctor_code") & "  " & reader("doctor_myung"))
+                    ' A room with several dated rows is listed once, by its newest row.
+                    If .FindString(reader("doctor_code") & "  ") < 0 Then .Items.Add(reader("doctor_code") & "  " & reader("doctor_myung"))
                 End With
             Next
         End If

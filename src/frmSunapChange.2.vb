@@ -50,7 +50,8 @@ Partial Public Class frmSunapChange
         txtChart.Text = osnR.Chart
         txtYuhyung.Text = osnR.Yuhyung
         txtSuname.Text = osnR.Suname
-        ' Sex and age come from billR, so billR must be assigned before firstSetting runs.
+        ' Sex and age come from billR, which sunapChange doesn't hand over: read from the patient.
+        billR.Sex = sexSeek(wjJuminSeek(osnR.Chart)) : billR.Age = myVal(Strings.Left(NaiGaesan(osnR.Ymd, wjJuminSeek(osnR.Chart)), 3))
         txtSex.Text = billR.Sex & "/" & billR.Age
         txtSaup.Text = osnR.Saup & " 사업자"
         ' Any Weibgu other than "1", including blank, selects optWe.
@@ -59,7 +60,7 @@ Partial Public Class frmSunapChange
         Else
             optWe.Checked = True
         End If
-        txtJinchal.Text = osnR.Jinchal & " " & DoctorSaupSeek(osnR.Ymd)
+        txtJinchal.Text = osnR.Jinchal & " " & doctorNameSeek(osnR.Jinchal, osnR.Ymd)
         txtNumber.Text = osnR.Number
         ' An eight-digit yyyymmdd value is split 4-2-2, for example 12345678 becomes "1234-56-78".
         txtTerm.Text = Format(myVal(osnR.Fymd), "0000-00-00") & " ~ " & Format(myVal(osnR.Lymd), "0000-00-00")

@@ -212,7 +212,7 @@ Partial Public Class frmSunapChange
             misuRecordSetting(osnR)
         End If
 
-        textBoxAutoReturn(txtChamgoB)
+        textBoxAutoReturn(txtChamgoA)
         osnR.Chamgo = Trim(txtChamgoA.Text)
 
         ' Amounts, reasons, date, codes, bank flag and memo are compared after Trim or UCase, so
@@ -293,7 +293,7 @@ Partial Public Class frmSunapChange
                        " 카드 수기전표를 삭제하시겠습니까?", MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, "가 나 시 스 템 (주)") = MsgBoxResult.No Then
                         Return False
                     End If
-                    cardManualCancel(osnR, saveTableName, True)
+                    cardManualCancel(_originalRecord, saveTableName, True)
                 Else
                     '기존 카드승인 취소할때
                     If MsgBox("해당 수납건에 대한 카드 승인내역이 존재합니다.!!" & vbCrLf & vbCrLf &
@@ -470,7 +470,7 @@ Partial Public Class frmSunapChange
                     selectQuery &= " WHERE ca_gubun = '" & MySqlHelper.EscapeString(_originalRecord.cashR.Gubun) & "' "
                     selectQuery &= " AND ca_ymd = '" & MySqlHelper.EscapeString(_originalRecord.cashR.Ymd) & "' "
                     selectQuery &= " AND ca_number = " & _originalRecord.cashR.Number & " "
-                    selectQuery &= " AND ca_cancel = '" & _originalRecord.cashR.Number & "' "
+                    selectQuery &= " AND ca_cancel = '0' "
                     selectQuery &= " AND ca_sunapgu = '" & MySqlHelper.EscapeString(_originalRecord.cashR.sunapGu) & "' "
                     selectQuery &= " AND ca_authnum = '" & MySqlHelper.EscapeString(_originalRecord.cashR.AuthNum) & "' "
                     My_EXECUTE(myCon, selectQuery, WSREC.DBDir)
@@ -483,11 +483,11 @@ Partial Public Class frmSunapChange
                 If Trim(_originalRecord.cardR.AuthNum) <> "" Then
                     selectQuery = " UPDATE card SET "
                     selectQuery &= " ca_ymd = '" & MySqlHelper.EscapeString(osnR.Ymd) & "' "
-                    selectQuery &= " WHERE ca_ymd = '" & MySqlHelper.EscapeString(_originalRecord.cashR.Ymd) & "' "
-                    selectQuery &= " AND ca_number = " & _originalRecord.cashR.Number & " "
-                    selectQuery &= " AND ca_cancel = '" & _originalRecord.cashR.Number & "' "
-                    selectQuery &= " AND ca_sunapgu = '" & MySqlHelper.EscapeString(_originalRecord.cashR.sunapGu) & "' "
-                    selectQuery &= " AND ca_authnum = '" & MySqlHelper.EscapeString(_originalRecord.cashR.AuthNum) & "' "
+                    selectQuery &= " WHERE ca_ymd = '" & MySqlHelper.EscapeString(_originalRecord.cardR.Ymd) & "' "
+                    selectQuery &= " AND ca_number = " & _originalRecord.cardR.Number & " "
+                    selectQuery &= " AND ca_cancel = '0' "
+                    selectQuery &= " AND ca_sunapgu = '" & MySqlHelper.EscapeString(_originalRecord.cardR.sunapGu) & "' "
+                    selectQuery &= " AND ca_authnum = '" & MySqlHelper.EscapeString(_originalRecord.cardR.AuthNum) & "' "
                     My_EXECUTE(myCon, selectQuery, WSREC.DBDir)
                 End If
             End If          '카드일때

@@ -30,7 +30,7 @@ Partial Public Class frmSunapChange
         '첫번째 미수감액은 받은 금액대로 처리
         '첫번째 미수가 마지막 미수가 되는 경우
 
-        ndcKumak = osnR.dcKumak
+        sdcKumak = osnR.dcKumak
 
         ' The SELECT keys on ms_snymd but the UPDATE keys on ms_ymd, ms_prevauto and ms_prevymd.
         ' Each UPDATE hits only the row just read.
@@ -130,12 +130,12 @@ Partial Public Class frmSunapChange
         If sdcKumak > 0 Then
             If sdcKumak > needKumak Then
                 dcKumak = dcKumak + needKumak
-                dcKumak = sdcKumak - needKumak
+                sdcKumak = sdcKumak - needKumak
                 Exit Sub
             Else
                 dcKumak = dcKumak + sdcKumak
                 needKumak = needKumak - sdcKumak
-                scardKumak = 0
+                sdcKumak = 0
             End If
         End If
 

@@ -157,7 +157,7 @@ Public Class frmSunapConversion
 
         strTable = "sn" & Strings.Left(Ym, 4)
         With sheet
-            strSql = " SELECT *, SUM(sn_cash + sn_card + sn_cashyongkumak) AS snkumak, SUM(sl_kumak) AS notpaykumak FROM " & strTable & ", " & "sl" & Strings.Left(Ym, 4) & " "
+            strSql = " SELECT *, (sn_cash + sn_card + sn_cashyongkumak) AS snkumak, SUM(sl_kumak) AS notpaykumak FROM " & strTable & ", " & "sl" & Strings.Left(Ym, 4) & " "
             strSql = strSql & " WHERE sn_auto = sl_snauto "
             strSql = strSql & " AND sn_ymd >= '" & Symd & "' "
             strSql = strSql & " AND sn_ymd <= '" & Eymd & "' "

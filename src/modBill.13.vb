@@ -176,7 +176,7 @@ Partial Module modBill
         osnR.kiDc = Val(itm(54))
         osnR.kiHb = Val(itm(55))
         osnR.kiCashYong = Val(itm(56))
-        osnR.kiTotal = osnR.kiCash + osnR.kiCard + osnR.kiCashYong + osnR.kiDc - osnR.kiHb
+        osnR.kiTotal = osnR.kiCash + osnR.kiCard + osnR.kiCashYong + osnR.kiDc + osnR.kiMisu - osnR.kiHb
 
         osnR.JangKumak = Val(itm(57))
         osnR.DaebulKumak = Val(itm(58))

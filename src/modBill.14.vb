@@ -117,7 +117,7 @@ Partial Module modBill
             osnR.All100 = osnR.Str.allKumak
             osnR.Chong = osnR.Str.AllChongKumak
             osnR.BChung = osnR.Str.bChungKumak
-            osnR.AChong = osnR.Str.BChongKumak
+            osnR.AChong = osnR.Str.AChongKumak
             osnR.BChong = osnR.Str.BChongKumak
             osnR.jiwonKumak = osnR.Str.jiwonKumak
             osnR.pregKumak = osnR.Str.pregKumak

@@ -214,7 +214,7 @@ Partial Module modBill
         sql = sql & ControlChars.CrLf & " FROM br "
         sql = sql & ControlChars.CrLf & " WHERE LEFT(br_code, 2) = '50' "
         sql = sql & ControlChars.CrLf & " ORDER BY br_code ASC "
-        Dt = My_SELECT(myCon, sql, "")
+        Dt = My_SELECT(myCon, sql, WSREC.DBDir)
         ' With no bank rows, the combo keeps its previous data source.
         If Dt.Rows.Count = 0 Then
             Dt = Nothing
