@@ -64,7 +64,8 @@ Partial Public Class frmSunapChange
         txtNumber.Text = osnR.Number
         ' An eight-digit yyyymmdd value is split 4-2-2, for example 12345678 becomes "1234-56-78".
         txtTerm.Text = Format(myVal(osnR.Fymd), "0000-00-00") & " ~ " & Format(myVal(osnR.Lymd), "0000-00-00")
-        SunapDatePicker.Text = Format(myVal(osnR.Ymd), "0000/00/00")
+        ' The pickers take text in their own short-date form (ko-KR yyyy-MM-dd), as Mono parses it exactly.
+        SunapDatePicker.Text = Format(myVal(osnR.Ymd), "0000-00-00")
         Dim lngFind As Integer = cmbSunapgu.FindString(osnR.sunapGu)
         If lngFind >= 0 Then
             cmbSunapgu.SelectedIndex = lngFind
@@ -87,10 +88,10 @@ Partial Public Class frmSunapChange
             ' Checking this also enables grpBank through chkBank_CheckedChanged.
             chkBank.Checked = True
             cmbBank.Text = bankNameSeek(osnR.Tongjang)
-            dtpBankDate.Text = Format(myVal(osnR.tjR.inDate), "0000/00/00")
+            dtpBankDate.Text = Format(myVal(osnR.tjR.inDate), "0000-00-00")
             txtPerson.Text = osnR.tjR.inName
         Else
-            dtpBankDate.Text = Format(myVal(osnR.Ymd), "0000/00/00")
+            dtpBankDate.Text = Format(myVal(osnR.Ymd), "0000-00-00")
         End If
         ' An issued cash receipt keeps its stored ID and flags; without one, the values are looked
         ' up by chart number.

@@ -417,7 +417,7 @@ Namespace pelnodexModCommon
 
         ''' <summary>The full age on ymd of the holder of an ID number (yyMMdd-Gnnnnnn).</summary>
         Public Function NaiGaesan(ymd As String, jumin As String) As String
-            Dim j As String = Replace(Trim(jumin & ""), "-", "")
+            Dim j As String = Replace(Trim(jumin & ""), "-", "") & ""
             If j.Length < 7 Then Return ""
             Dim century As String = "19"
             Select Case j.Substring(6, 1)
@@ -429,7 +429,7 @@ Namespace pelnodexModCommon
 
         ''' <summary>"M" or "F" from an ID number's 7th digit.</summary>
         Public Function sexSeek(jumin As String) As String
-            Dim j As String = Replace(Trim(jumin & ""), "-", "")
+            Dim j As String = Replace(Trim(jumin & ""), "-", "") & ""
             If j.Length < 7 Then Return ""
             Return If(Val(j.Substring(6, 1)) Mod 2 = 1, "M", "F")
         End Function
