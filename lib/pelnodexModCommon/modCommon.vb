@@ -63,6 +63,7 @@ Namespace pelnodexModCommon
         ''' <summary>A query with @name parameters from prm (extra properties are ignored), rows as T.</summary>
         Public Function DpQuery(Of T)(con As MySqlConnection, sql As String, prm As Object, db As String) As IEnumerable(Of T)
             UseDb(con, db)
+            Dapper.DefaultTypeMap.MatchNamesWithUnderscores = True   ' column sn_kumak5 fills property snKumak5 (modBill.snchkRecord)
             Return con.Query(Of T)(sql, prm)
         End Function
 
