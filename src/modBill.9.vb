@@ -235,7 +235,8 @@ Partial Module modBill
     End Sub
 
     ''' <summary>
-    ''' Sends a cancel request for the cash receipt in osnR through the service chosen by Setup95.
+    ''' Requests approval of the cash receipt in osnR through the service chosen by Setup95 (the VAN call is named
+    ''' ...Cancel; code "1"/"3" approves, cashAuthCancel sends "2"/"4").
     ''' On success it copies the returned approval number into osnR.cashYongNum and returns True.
     ''' </summary>
     Public Function cashAuthSend(ByRef osnR As clsCalculateStructure.snRecord, Optional NotMsg As Boolean = False) As Boolean
