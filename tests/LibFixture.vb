@@ -9,12 +9,18 @@ Friend Module LibFixture
         BasePath = IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "src", "bin", "Debug", "net48"))
     End Sub
 
-    ' Runs act while answer is handed each modal form it opens (from a timer on the dialog's message loop).
+    ' Runs act while answer is handed each modal form it opens (from a timer on the dialog's message loop);
+    ' a failed answer closes the form and fails the test.
     Sub Answering(answer As Action(Of Form), act As Action)
-        Dim t As New Timer With {.Interval = 300}
+        Dim t As New Timer With {.Interval = 300}, err As Exception = Nothing
         AddHandler t.Tick, Sub()
                                For Each f In Application.OpenForms.Cast(Of Form).ToList()
-                                   If f.Modal AndAlso f.Visible Then answer(f)
+                                   If Not (f.Modal AndAlso f.Visible) Then Continue For
+                                   Try
+                                       answer(f)
+                                   Catch ex As Exception
+                                       err = ex : f.Close()
+                                   End Try
                                Next
                            End Sub
         t.Start()
@@ -23,6 +29,7 @@ Friend Module LibFixture
         Finally
             t.Dispose()
         End Try
+        If err IsNot Nothing Then Throw New Exception("answer failed", err)
     End Sub
 
     Function Find(Of T As Control)(parent As Control) As List(Of T)
