@@ -119,4 +119,32 @@ Public Class PluginTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub TheStatementOfChargesListsThePatientsItemsOfThePeriodWithTheirTotals()
+        Start()
+        Dim db As String = WSREC.DBDir, p = New With {.chart = "T12AD", .name = "내역환자"}
+        TableExist(myCon, "", db, "sn2098", True) : TableExist(myCon, "", db, "sl2098", True)
+        Dim frm As Form = Nothing
+        Try
+            DpExecute(myCon, "INSERT INTO wj (wj_chart, wj_suname) VALUES (@chart, @name)", p, db)
+            ' A payment with two items, and a cancelled one (sn_etc6 '1') that is left out.
+            For Each etc6 In {"", "1"}
+                DpExecute(myCon, "INSERT INTO sn2098 (sn_saup, sn_weibgu, sn_chart, sn_yuhyung, sn_ymd, sn_etc6) VALUES ('1', '0', @chart, '04', '20980105', @etc6)", New With {p.chart, etc6}, db)
+                DpExecute(myCon, "INSERT INTO sl2098 (sl_snauto, sl_seq, sl_yscode, sl_kumak, sl_bonkumak) VALUES (LAST_INSERT_ID(), 1, 'AA157', 10000, 3000), (LAST_INSERT_ID(), 2, 'AA254', 5000, 1500)", Nothing, db)
+            Next
+            DllReflection("cspAccountDetail.dll", "clsAccountDetail").accountDetailLoad(myCon, WSREC, WKSREC, New userRecord,
+                "1", "0", "T12AD", "04", "20980105", BasePath, False, "0", "", "", "")
+            frm = Application.OpenForms.Cast(Of Form).Single(Function(f) f.Text = "진료비내역서")
+            Assert.Equal(2, Find(Of DataGridView)(frm).Single().Rows.Count)
+            Dim head As String = Find(Of Label)(frm).Single().Text
+            Assert.Contains("프리베요양병원", head)
+            Assert.Contains("T12AD 내역환자", head)
+            Assert.Contains("합계 15,000 (본인부담 4,500", head)
+        Finally
+            frm?.Close()
+            DpExecute(myCon, "DELETE FROM wj WHERE wj_chart = @chart", p, db)
+            DpExecute(myCon, "DROP TABLE IF EXISTS sn2098, sl2098", Nothing, db)
+        End Try
+    End Sub
+
 End Class
