@@ -33,6 +33,28 @@ Public Class PluginTests
     End Sub
 
     <Fact>
+    Public Sub ACardPaymentIsApprovedAndCancelledThroughEitherService()
+        Start()
+        Dim usr As New userRecord, r As String = ""
+        ' KOCES (modBill): "|" fields 0 result, 3 date yyMMdd, 4 approval number, 5 instalments.
+        Dim card = DllReflection("pelnodexCardAuth.dll", "clsCardAuth")
+        card.KOCES_cardSet(usr, "1", 30000, r, 0, "03")
+        Dim f = Split(r, "|")
+        Assert.Equal({"0000", Format(Now, "yyMMdd"), "03"}, {f(0), f(3), f(5)})
+        card.KOCES_CardCancelSet(usr, "1", "03", Format(Now, "yyyyMMdd"), f(4), 30000, "", r)
+        Assert.Equal("0000", Split(r, "|")(0))
+        ' NP through Ref: "1" approves (field 4 the number), "2" cancels, refused without the number it cancels.
+        Ref.PelnodexCardAuth.NP_CardSet(usr, "1", "1", 30000, r, 0, "00", False, "0", "")
+        f = Split(r, "|")
+        Assert.Equal("1", f(0))
+        Assert.NotEqual("", f(4))
+        Ref.PelnodexCardAuth.NP_CardSet(usr, "1", "2", 30000, r, 0, "00", False, "0", "")
+        Assert.Equal("0", Split(r, "|")(0))
+        Ref.PelnodexCardAuth.NP_CardSet(usr, "1", "2", 30000, r, 0, "00", False, "0", f(4))
+        Assert.Equal("1", Split(r, "|")(0))
+    End Sub
+
+    <Fact>
     Public Sub CashListShowsTheDaysCardAndCashReceiptRows()
         Start()
         Dim p = New With {.ymd = Format(Now, "yyyyMMdd"), .chart = "T12CL"}
