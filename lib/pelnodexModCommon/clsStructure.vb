@@ -1,7 +1,7 @@
 Namespace pelnodexModCommon
 
     ''' <summary>Records of the price lists (suga, yakga, jaeryo) and of the local charge codes (ys, jk).</summary>
-    Public Class clsStructure
+    Public Module clsStructure
 
         ''' <summary>A row of suga (HIRA fee list).</summary>
         Public Structure sugaStructure
@@ -64,7 +64,7 @@ Namespace pelnodexModCommon
             End Sub
         End Structure
 
-        Public Shared Function suReadFromDr(dr As DataRow) As sugaStructure
+        Public Function suReadFromDr(dr As DataRow) As sugaStructure
             Dim r As New sugaStructure
             r.Code = Trim(dr("su_code") & "") : r.Ymd = Trim(dr("su_ymd") & "")
             r.korMyung = Trim(dr("su_kormyung") & "") : r.engMyung = Trim(dr("su_engmyung") & "") : r.Sanmyung = Trim(dr("su_sanmyung") & "")
@@ -80,7 +80,7 @@ Namespace pelnodexModCommon
             Return r
         End Function
 
-        Public Shared Function yaReadFromDr(dr As DataRow) As yakgaStructure
+        Public Function yaReadFromDr(dr As DataRow) As yakgaStructure
             Dim r As New yakgaStructure
             r.Code = Trim(dr("ya_code") & "") : r.Ymd = Trim(dr("ya_ymd") & "") : r.Myung = Trim(dr("ya_myung") & "")
             r.Danga = Val(dr("ya_danga") & "") : r.Tejang = Val(dr("ya_tejang") & "") : r.Sungbun = Trim(dr("ya_sungbun") & "")
@@ -89,13 +89,13 @@ Namespace pelnodexModCommon
             Return r
         End Function
 
-        Public Shared Function jaReadFromDr(dr As DataRow) As jaeryoStructure
+        Public Function jaReadFromDr(dr As DataRow) As jaeryoStructure
             Dim r As New jaeryoStructure
             r.Code = Trim(dr("ij_code") & "") : r.Ymd = Trim(dr("ij_ymd") & "") : r.Myung = Trim(dr("ij_myung") & "")
             r.Danga = Val(dr("ij_danga") & "") : r.Gupyeo = Trim(dr("ij_gupyeo") & "") : r.Multiple = Trim(dr("ij_multiple") & "")
             Return r
         End Function
 
-    End Class
+    End Module
 
 End Namespace
