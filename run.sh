@@ -27,7 +27,10 @@ database() {   # $1 = fresh: drop and reload the databases
     service mariadb start >/dev/null 2>&1 || service mysql start >/dev/null
     for _ in $(seq 50); do mysqladmin ping >/dev/null 2>&1 && break; sleep 0.2; done
   fi
-  mysql -e "SET GLOBAL sql_mode='ERROR_FOR_DIVISION_BY_ZERO,NO_ENGINE_SUBSTITUTION'"
+  if [ "$(mysql -N -e 'SELECT @@lower_case_table_names')" != 1 ]; then   # started before the settings were in place
+    service mariadb restart >/dev/null 2>&1 || service mysql restart >/dev/null
+    for _ in $(seq 50); do mysqladmin ping >/dev/null 2>&1 && break; sleep 0.2; done
+  fi
   if [ "${1:-}" = fresh ] || ! mysql -e "USE cs2002" 2>/dev/null; then
     for d in cs2002 cs2002log consultdb jinryo01 hjinryo01 pvtemplate; do mysql -e "DROP DATABASE IF EXISTS $d"; done
     for f in db/*.sql; do mysql < "$f"; done
