@@ -295,8 +295,6 @@ CREATE TABLE IF NOT EXISTS medisunap (
   mh_halbu VARCHAR(100) DEFAULT '', mh_payid VARCHAR(100) DEFAULT '', mh_retcd VARCHAR(100) DEFAULT '',
   mh_snauto INT DEFAULT 0, PRIMARY KEY (mh_auto), KEY (mh_snauto)
 );
--- modBill.6 checks it as MediSunap, the SQL names medisunap: with lower_case_table_names=1 this is a no-op.
-CREATE TABLE IF NOT EXISTS MediSunap LIKE medisunap;
 CREATE TABLE IF NOT EXISTS jsd (
   jsd_chart VARCHAR(100) DEFAULT '', jsd_chk VARCHAR(100) DEFAULT '', jsd_etc1 VARCHAR(100) DEFAULT '',
   jsd_gubun VARCHAR(100) DEFAULT '', jsd_ymd VARCHAR(100) DEFAULT '', KEY (jsd_chart, jsd_ymd)
