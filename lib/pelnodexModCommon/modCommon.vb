@@ -63,6 +63,7 @@ Namespace pelnodexModCommon
         ''' <summary>A query with @name parameters from prm (extra properties are ignored), rows as T.</summary>
         Public Function DpQuery(Of T)(con As MySqlConnection, sql As String, prm As Object, db As String) As IEnumerable(Of T)
             UseDb(con, db)
+            Dapper.DefaultTypeMap.MatchNamesWithUnderscores = True   ' column sn_kumak5 fills property snKumak5 (modBill.snchkRecord)
             Return con.Query(Of T)(sql, prm)
         End Function
 
@@ -417,7 +418,7 @@ Namespace pelnodexModCommon
 
         ''' <summary>The full age on ymd of the holder of an ID number (yyMMdd-Gnnnnnn).</summary>
         Public Function NaiGaesan(ymd As String, jumin As String) As String
-            Dim j As String = Replace(Trim(jumin & ""), "-", "")
+            Dim j As String = Replace(Trim(jumin & ""), "-", "") & ""
             If j.Length < 7 Then Return ""
             Dim century As String = "19"
             Select Case j.Substring(6, 1)
@@ -429,7 +430,7 @@ Namespace pelnodexModCommon
 
         ''' <summary>"M" or "F" from an ID number's 7th digit.</summary>
         Public Function sexSeek(jumin As String) As String
-            Dim j As String = Replace(Trim(jumin & ""), "-", "")
+            Dim j As String = Replace(Trim(jumin & ""), "-", "") & ""
             If j.Length < 7 Then Return ""
             Return If(Val(j.Substring(6, 1)) Mod 2 = 1, "M", "F")
         End Function
