@@ -73,6 +73,23 @@ Public Class PrintTests
         Assert.Contains("공급자보관용", text)
     End Sub
 
+    ' The private-insurance claim copy (실손보험, MediHub): the receipt as an image on the printer the
+    ' caller names, printed as the original, not as a reprint.
+    <Fact>
+    Public Sub TheInsuranceClaimCopyGoesToTheNamedPrinterAsTheOriginal()
+        FormLetter("1")
+        BaseListR.실손보험청구.CIcorpName = "T82보험"
+        Try
+            Assert.True(modBill.yongsuRePrint(snAuto, "20261201", False, False, True, "PDF"))
+        Finally
+            BaseListR.실손보험청구.CIcorpName = ""
+        End Try
+        Dim text = Printed()
+        Assert.Contains("진료비 계산서", text)
+        Assert.Contains("12,340", text)
+        Assert.DoesNotContain("재발행", text)
+    End Sub
+
     <Fact>
     Public Sub AHealthCheckReceiptHasItsOwnHeading()
         FormLetter("L")
