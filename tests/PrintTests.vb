@@ -100,6 +100,36 @@ Public Class PrintTests
         Assert.DoesNotContain("재발행", text)
     End Sub
 
+    ' Forms I, K and M are the data alone, for paper with the form printed on it.
+    <Fact>
+    Public Sub APrePrintedFormGetsTheDataWithoutTheForm()
+        FormLetter("M")
+        modYoungsuPrint.printSet(Receipt(), 0, 0, 0, 0, False, "", False)
+        Dim text = Printed()
+        Assert.Contains("2026-12-01 ~ 2026-12-01", text)
+        Assert.Contains("41,130", text)
+        Assert.DoesNotContain("진료비 계산서", text)
+    End Sub
+
+    ' A 한방 visit printed on its own (yongsuType 2) takes the 한방 form.
+    <Fact>
+    Public Sub AHanbangVisitPrintsTheHanbangForm()
+        FormLetter("1")
+        Dim r = Receipt(), hanbangYn = WSREC.HanbangYn
+        WSREC.HanbangYn = True
+        Try
+            r.Hanbang = True
+            modBill.baseYongsuTypeSetting(r.Weibgu, r.Hanbang, r.Lymd)
+            modYoungsuPrint.printSet(r, 0, 0, 0, 0, False, "", False)
+        Finally
+            WSREC.HanbangYn = hanbangYn
+            modBill.baseYongsuTypeSetting(r.Weibgu, False, r.Lymd)
+        End Try
+        Dim text = Printed()
+        Assert.Contains("한방진료비", text)
+        Assert.Contains("41,130", text)
+    End Sub
+
     <Fact>
     Public Sub TheTextReceiptDIsWrittenForTheLinePrinter()
         FormLetter("D")
