@@ -315,7 +315,7 @@ Partial Public Class frmYongsu
         Dim sDate As String = Format(dtpSymd.Value, "yyyyMMdd")
         Dim eDate As String = Format(dtpEymd.Value, "yyyyMMdd")
         Dim sIdx As String
-        sIdx = cmbIndex.SelectedValue(0)
+        sIdx = csCombo.SelectedValue(cmbIndex, 0)
         Select Case Trim(sIdx)
             ' Any index other than 1 or 2 is sent as 0.
             Case "1", "2"
