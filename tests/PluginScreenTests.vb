@@ -102,4 +102,95 @@ Public Class PluginScreenTests
         End Try
     End Sub
 
+    ' An admission of chart T83xx from the 1st of this month (it, ich, wj), for the screens that open one.
+    Private Shared Sub Admit(chart As String)
+        Dim p = New With {chart, .ibymd = Format(Now, "yyyyMM") & "01"}
+        Leave(chart)
+        DpExecute(myCon, "INSERT INTO it (it_chart, it_ibymd, it_fymd, it_suname, it_sex, it_birthday, it_bscode, it_jinchal, it_gubun) VALUES (@chart, @ibymd, @ibymd, '시험환자', '1', '19500101', '101', '01', '1')", p, WSREC.DBDir)
+        DpExecute(myCon, "INSERT INTO ich (ch_chart, ch_ibymd, ch_itauto, ch_saup, ch_yuhyung, ch_kwamok, ch_jabo, ch_startymd) VALUES (@chart, @ibymd, LAST_INSERT_ID(), '01', '04', '01', '0', @ibymd)", p, WSREC.DBDir)
+        DpExecute(myCon, "INSERT INTO wj (wj_chart, wj_suname, wj_sex, wj_birthday) VALUES (@chart, '시험환자', '1', '19500101')", p, WSREC.DBDir)
+    End Sub
+
+    Private Shared Sub Leave(chart As String)
+        For Each t In {"it WHERE it_chart", "ich WHERE ch_chart", "wj WHERE wj_chart"}
+            DpExecute(myCon, "DELETE FROM " & t & " = @chart", New With {chart}, WSREC.DBDir)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub TheInstitutionSearchOfTheTrustScreenFillsItsInstitution()
+        Start()
+        Dim p = New With {.code = "T83"}, ymd As String = Format(Now, "yyyyMMdd")
+        Admit("T83TR")
+        DpExecute(myCon, "DELETE FROM dp WHERE dp_gubun = '04' AND dp_code = @code", p, WSREC.DBDir)
+        DpExecute(myCon, "INSERT INTO dp (dp_gubun, dp_code, dp_myung, dp_yoyangkiho) VALUES ('04', @code, 'T83요양기관', '99998301')", p, WSREC.DBDir)
+        Dim usr As New userRecord, frm As frmTrustTreatment = Nothing
+        modStart.SignIn("admin", usr)
+        Try
+            frm = modStart.TrustScreen(usr, "T83TR", Format(Now, "yyyyMM") & "01", ymd)
+            frm.Show() : Application.DoEvents()
+            Answering(Sub(f)
+                          Find(Of TextBox)(f).Single().Text = "T83요양"
+                          Dim grd = Find(Of DataGridView)(f).Single()
+                          grd.CurrentCell = grd.Rows(0).Cells(0)
+                          Find(Of Button)(f).Single().PerformClick()
+                      End Sub, Sub() Click(frm, "btnDpCode_Click"))
+            Assert.Equal("T83", pelnodexModCommon.csCombo.SelectedValue(frm.cmbDpCode, 0))
+        Finally
+            frm?.Close()
+            Leave("T83TR")
+            DpExecute(myCon, "DELETE FROM dp WHERE dp_gubun = '04' AND dp_code = @code", p, WSREC.DBDir)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TheStatementOfChargesOpensFromTheReceiptScreen()
+        Start()
+        Dim db As String = WSREC.DBDir, ymd As String = Format(Now, "yyyyMMdd"), sn As String = "sn" & Now.Year, sl As String = "sl" & Now.Year
+        Admit("T83AD")
+        TableExist(myCon, "", db, sn, True) : TableExist(myCon, "", db, sl, True)
+        Dim usr As New userRecord, frm As Form = Nothing, detail As Form = Nothing
+        modStart.SignIn("admin", usr)
+        Try
+            DpExecute(myCon, "INSERT INTO " & sn & " (sn_saup, sn_weibgu, sn_chart, sn_yuhyung, sn_ymd, sn_etc6) VALUES ('01', '1', 'T83AD', '04', @ymd, '')", New With {ymd}, db)
+            DpExecute(myCon, "INSERT INTO " & sl & " (sl_snauto, sl_seq, sl_yscode, sl_kumak, sl_bonkumak) VALUES (LAST_INSERT_ID(), 1, 'AA157', 12000, 3600)", Nothing, db)
+            modPaymentBatchWork.callAccounting(usr, "01", "1", "T83AD", "04", "01", Format(Now, "yyyyMM") & "01", ymd)
+            frm = Application.OpenForms.OfType(Of frmYongsu).Single()
+            Application.DoEvents()
+            Click(frm, "btnAccountDetail_Click")
+            detail = Application.OpenForms.Cast(Of Form).Single(Function(f) f.Text = "진료비내역서")
+            Assert.Contains("T83AD 시험환자", Find(Of Label)(detail).Single().Text)
+            Assert.Contains("합계 12,000 (본인부담 3,600", Find(Of Label)(detail).Single().Text)
+        Finally
+            detail?.Close() : frm?.Close()
+            Leave("T83AD")
+            DpExecute(myCon, "DELETE " & sl & " FROM " & sl & " JOIN " & sn & " ON sl_snauto = sn_auto WHERE sn_chart = 'T83AD'", Nothing, db)
+            DpExecute(myCon, "DELETE FROM " & sn & " WHERE sn_chart = 'T83AD'", Nothing, db)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TheMediHomeListSendsThePaymentSMSOfTheRowsTicked()
+        Start()
+        Dim p = New With {.chart = "T83MH", .ymd = Format(Now, "yyyyMMdd"), .ibymd = Format(Now, "yyyyMM") & "01"}
+        Admit("T83MH")
+        DpExecute(myCon, "DELETE FROM mhmessage WHERE mm_chart = @chart", p, WSREC.DBDir)
+        DpExecute(myCon, "INSERT INTO snbatch (snb_chart, snb_suname, snb_jinchal, snb_ymd, snb_ibymd, snb_fymd, snb_lymd, snb_check, snb_dc, snb_restkumak) VALUES (@chart, '시험환자', '01', @ymd, @ibymd, @ibymd, @ymd, '0', '', 50000)", p, WSREC.DBDir)
+        Dim frm As New frmPaymentBatchMHsmsList
+        Try
+            frm.Show() : Application.DoEvents()
+            frm.chkQR.Checked = False
+            Dim sheet = frm.sprSnB.Sheets(0)
+            Dim row As Integer = Enumerable.Range(0, sheet.RowCount).Single(Function(r) pelnodexModComSpread.modComSpread.CellX(sheet, r, "차트번호").Value & "" = "T83MH")
+            pelnodexModComSpread.modComSpread.CellX(sheet, row, "C").Value = True
+            Click(frm, "btnSend_Click")
+            Assert.Equal("MHMidSunapSMSsend|시험환자|1|01|50000", Scalar("SELECT CONCAT(mm_kind, '|', SUBSTRING_INDEX(mm_text, '|', 3), '|', SUBSTRING_INDEX(SUBSTRING_INDEX(mm_text, '|', 6), '|', -1)) FROM mhmessage WHERE mm_chart = @chart", p))
+        Finally
+            frm.Close()
+            Leave("T83MH")
+            DpExecute(myCon, "DELETE FROM snbatch WHERE snb_chart = @chart", p, WSREC.DBDir)
+            DpExecute(myCon, "DELETE FROM mhmessage WHERE mm_chart = @chart", p, WSREC.DBDir)
+        End Try
+    End Sub
+
 End Class
