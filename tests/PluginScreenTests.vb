@@ -1,0 +1,196 @@
+Imports System.Reflection
+Imports FarPoint.Win.Spread
+Imports pelnodexCalculateStructure.clsCalculateStructure
+Imports pelnodexModCommon.modCommon
+Imports pelnodexVarSetup.clsVarSetup
+
+' The modules loaded by file name, reached as the screens and modBill reach them.
+Public Class PluginScreenTests
+
+    ' Runs the handler a screen's button or menu item runs on a click.
+    Private Shared Sub Click(frm As Form, handler As String)
+        frm.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, {Nothing, EventArgs.Empty})
+    End Sub
+
+    ' Answers a message box with its button text.
+    Private Shared Function Press(text As String) As Action(Of Form)
+        Return Sub(f) Find(Of Button)(f).First(Function(b) b.Text.Replace("&", "") = text).PerformClick()
+    End Function
+
+    <Fact>
+    Public Sub TheCardListMenuOfTheBatchScreenListsTheDaysCardAndCashReceiptRows()
+        Start()
+        Dim p = New With {.ymd = Format(Now, "yyyyMMdd"), .chart = "T83CL"}
+        DpExecute(myCon, "INSERT INTO card (ca_ymd, ca_number, ca_cancel, ca_chart, ca_suname, ca_amount, ca_authnum) VALUES (@ymd, 98301, '0', @chart, '카드', 15000, 'T83A1')", p, WSREC.DBDir)
+        DpExecute(myCon, "INSERT INTO cash (ca_gubun, ca_ymd, ca_number, ca_cancel, ca_chart, ca_suname, ca_kumak, ca_authnum) VALUES ('0', @ymd, 98301, '0', @chart, '현금', 7000, 'T83A2')", p, WSREC.DBDir)
+        Dim usr As New userRecord, work As Form = Nothing
+        modStart.SignIn("admin", usr)
+        Try
+            work = modStart.OpenScreen(New List(Of String), usr)
+            work.Show() : Application.DoEvents()
+            Click(work, "btnCardList_Click")
+            Dim frm = Application.OpenForms.Cast(Of Form).Single(Function(f) f.Text = "카드 / 현금영수증 내역")
+            Dim dt As DataTable = Find(Of DataGridView)(frm).Single().DataSource
+            Assert.Equal({"카드|15000|T83A1", "현금영수증|7000|T83A2"}, dt.Select("차트 = 'T83CL'").Select(Function(r) r("구분") & "|" & r("금액") & "|" & r("승인번호")).OrderBy(Function(x) x))
+            frm.Close()
+        Finally
+            work?.Close()
+            DpExecute(myCon, "DELETE FROM card WHERE ca_chart = @chart", p, WSREC.DBDir)
+            DpExecute(myCon, "DELETE FROM cash WHERE ca_chart = @chart", p, WSREC.DBDir)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ACardAndACashReceiptPaymentAreApprovedStoredAndCancelledThroughModBill()
+        Start()
+        Dim ymd As String = Format(Now, "yyyyMMdd"), p = New With {.chart = "T83AU"}
+        Dim sn As New snRecord
+        sn.Initialize()
+        sn.Saup = "01" : sn.Weibgu = "1" : sn.Chart = "T83AU" : sn.Yuhyung = "04" : sn.Jinchal = "01" : sn.Ymd = ymd : sn.Number = 98302
+        sn.Card = 30000 : sn.CashYongKumak = 11000 : sn.cashAuth = 1 : sn.sinbunNum = "0100001234"
+        With sn.cardR
+            .Ymd = ymd : .Cancel = "0" : .Saup = sn.Saup : .Weibgu = sn.Weibgu : .Chart = sn.Chart : .Yuhyung = sn.Yuhyung : .Jinchal = sn.Jinchal : .Amount = 30000 : .Halbu = "00"
+        End With
+        With sn.cashR
+            .Gubun = "0" : .Ymd = ymd : .Cancel = "0" : .Saup = sn.Saup : .Weibgu = sn.Weibgu : .Chart = sn.Chart : .Yuhyung = sn.Yuhyung : .Jinchal = sn.Jinchal
+            .Kumak = 11000 : .Vat = 1000 : .Fymd = ymd : .Lymd = ymd : .vanGu = WSREC.Setup95
+        End With
+        Try
+            ' Saving a receipt: the approvals (saveTable's order), then the rows they are stored in.
+            Assert.True(modBill.cashAuthSend(sn, True))
+            Assert.True(modBill.cardAuthSend(sn))
+            modBill.cashTableInsert(sn) : modBill.cardTableInsert(sn)
+            Dim cardAuth As String = sn.cardR.AuthNum, cashAuth As String = sn.cashR.AuthNum
+            Assert.NotEqual("", cardAuth) : Assert.NotEqual("", cashAuth)
+            Assert.Equal("0|" & cardAuth & "|30000", Scalar("SELECT CONCAT(ca_cancel, '|', ca_authnum, '|', ca_amount) FROM card WHERE ca_chart = @chart", p))
+            Assert.Equal("0|" & cashAuth & "|11000", Scalar("SELECT CONCAT(ca_cancel, '|', ca_authnum, '|', ca_kumak) FROM cash WHERE ca_chart = @chart", p))
+            ' Deleting it (frmYongsu): each approval cancelled with its number, the rows marked.
+            Assert.True(modBill.cardAuthCancel(sn, "", True))
+            Assert.Equal("1|" & cardAuth, Scalar("SELECT CONCAT(ca_cancel, '|', ca_prevauthnum) FROM card WHERE ca_chart = @chart", p))
+            Assert.True(modBill.cashAuthCancel(sn, "", True))
+            Assert.Equal("1|" & cashAuth & ",2|", Scalar("SELECT GROUP_CONCAT(ca_cancel, '|', ca_prevauthnum ORDER BY ca_cancel) FROM cash WHERE ca_chart = @chart", p))
+        Finally
+            DpExecute(myCon, "DELETE FROM card WHERE ca_chart = @chart", p, WSREC.DBDir)
+            DpExecute(myCon, "DELETE FROM cash WHERE ca_chart = @chart", p, WSREC.DBDir)
+            DpExecute(myCon, "DELETE FROM cardlog WHERE ca_chart = @chart", p, WSREC.DBDir)
+            DpExecute(myCon, "DELETE FROM cashlog WHERE ca_chart = @chart", p, WSREC.DBDir)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ADiscountReasonRegisteredFromTheReceiptAppearsInItsCombo()
+        Start()
+        Dim p = New With {.code = "2383"}
+        DpExecute(myCon, "DELETE FROM kt WHERE kt_code = @code", p, WSREC.DBDir)
+        Dim frm As New frmYongsu
+        Try
+            frm.Show() : Application.DoEvents()
+            Dim sheet As SheetView = frm.sprKumak.ActiveSheet
+            Dim row As Integer = sheet.Rows("할인사유").Index, col As Integer = sheet.Columns("적요").Index
+            Dim added = Sub(f As Form)
+                            Find(Of DataGridView)(f).Single().Rows.Add("83", "T83할인", "5")
+                            Find(Of Button)(f).Single(Function(b) b.Text.StartsWith("저장")).PerformClick()
+                            f.Close()
+                        End Sub
+            Answering(Sub(f) If Find(Of DataGridView)(f).Any() Then added(f) Else Press("OK")(f),
+                      Sub() frm.GetType().GetMethod("sprKumak_ButtonClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, {Nothing, New EditorNotifyEventArgs(row, col)}))
+            Dim combo = TryCast(sheet.Cells(row, sheet.Columns("양방").Index).CellType, CellType.ComboBoxCellType)
+            Assert.Contains("83 T83할인", combo.Items)
+        Finally
+            frm.Close()
+            DpExecute(myCon, "DELETE FROM kt WHERE kt_code = @code", p, WSREC.DBDir)
+        End Try
+    End Sub
+
+    ' An admission of chart T83xx from the 1st of this month (it, ich, wj), for the screens that open one.
+    Private Shared Sub Admit(chart As String)
+        Dim p = New With {chart, .ibymd = Format(Now, "yyyyMM") & "01"}
+        Leave(chart)
+        DpExecute(myCon, "INSERT INTO it (it_chart, it_ibymd, it_fymd, it_suname, it_sex, it_birthday, it_bscode, it_jinchal, it_gubun) VALUES (@chart, @ibymd, @ibymd, '시험환자', '1', '19500101', '101', '01', '1')", p, WSREC.DBDir)
+        DpExecute(myCon, "INSERT INTO ich (ch_chart, ch_ibymd, ch_itauto, ch_saup, ch_yuhyung, ch_kwamok, ch_jabo, ch_startymd) VALUES (@chart, @ibymd, LAST_INSERT_ID(), '01', '04', '01', '0', @ibymd)", p, WSREC.DBDir)
+        DpExecute(myCon, "INSERT INTO wj (wj_chart, wj_suname, wj_sex, wj_birthday) VALUES (@chart, '시험환자', '1', '19500101')", p, WSREC.DBDir)
+    End Sub
+
+    Private Shared Sub Leave(chart As String)
+        For Each t In {"it WHERE it_chart", "ich WHERE ch_chart", "wj WHERE wj_chart"}
+            DpExecute(myCon, "DELETE FROM " & t & " = @chart", New With {chart}, WSREC.DBDir)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub TheInstitutionSearchOfTheTrustScreenFillsItsInstitution()
+        Start()
+        Dim p = New With {.code = "T83"}, ymd As String = Format(Now, "yyyyMMdd")
+        Admit("T83TR")
+        DpExecute(myCon, "DELETE FROM dp WHERE dp_gubun = '04' AND dp_code = @code", p, WSREC.DBDir)
+        DpExecute(myCon, "INSERT INTO dp (dp_gubun, dp_code, dp_myung, dp_yoyangkiho) VALUES ('04', @code, 'T83요양기관', '99998301')", p, WSREC.DBDir)
+        Dim usr As New userRecord, frm As frmTrustTreatment = Nothing
+        modStart.SignIn("admin", usr)
+        Try
+            frm = modStart.TrustScreen(usr, "T83TR", Format(Now, "yyyyMM") & "01", ymd)
+            frm.Show() : Application.DoEvents()
+            Answering(Sub(f)
+                          Find(Of TextBox)(f).Single().Text = "T83요양"
+                          Dim grd = Find(Of DataGridView)(f).Single()
+                          grd.CurrentCell = grd.Rows(0).Cells(0)
+                          Find(Of Button)(f).Single().PerformClick()
+                      End Sub, Sub() Click(frm, "btnDpCode_Click"))
+            Assert.Equal("T83", pelnodexModCommon.csCombo.SelectedValue(frm.cmbDpCode, 0))
+        Finally
+            frm?.Close()
+            Leave("T83TR")
+            DpExecute(myCon, "DELETE FROM dp WHERE dp_gubun = '04' AND dp_code = @code", p, WSREC.DBDir)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TheStatementOfChargesOpensFromTheReceiptScreen()
+        Start()
+        Dim db As String = WSREC.DBDir, ymd As String = Format(Now, "yyyyMMdd"), sn As String = "sn" & Now.Year, sl As String = "sl" & Now.Year
+        Admit("T83AD")
+        TableExist(myCon, "", db, sn, True) : TableExist(myCon, "", db, sl, True)
+        Dim usr As New userRecord, frm As Form = Nothing, detail As Form = Nothing
+        modStart.SignIn("admin", usr)
+        Try
+            DpExecute(myCon, "INSERT INTO " & sn & " (sn_saup, sn_weibgu, sn_chart, sn_yuhyung, sn_ymd, sn_etc6) VALUES ('01', '1', 'T83AD', '04', @ymd, '')", New With {ymd}, db)
+            DpExecute(myCon, "INSERT INTO " & sl & " (sl_snauto, sl_seq, sl_yscode, sl_kumak, sl_bonkumak) VALUES (LAST_INSERT_ID(), 1, 'AA157', 12000, 3600)", Nothing, db)
+            modPaymentBatchWork.callAccounting(usr, "01", "1", "T83AD", "04", "01", Format(Now, "yyyyMM") & "01", ymd)
+            frm = Application.OpenForms.OfType(Of frmYongsu).Single()
+            Application.DoEvents()
+            Click(frm, "btnAccountDetail_Click")
+            detail = Application.OpenForms.Cast(Of Form).Single(Function(f) f.Text = "진료비내역서")
+            Assert.Contains("T83AD 시험환자", Find(Of Label)(detail).Single().Text)
+            Assert.Contains("합계 12,000 (본인부담 3,600", Find(Of Label)(detail).Single().Text)
+        Finally
+            detail?.Close() : frm?.Close()
+            Leave("T83AD")
+            DpExecute(myCon, "DELETE " & sl & " FROM " & sl & " JOIN " & sn & " ON sl_snauto = sn_auto WHERE sn_chart = 'T83AD'", Nothing, db)
+            DpExecute(myCon, "DELETE FROM " & sn & " WHERE sn_chart = 'T83AD'", Nothing, db)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TheMediHomeListSendsThePaymentSMSOfTheRowsTicked()
+        Start()
+        Dim p = New With {.chart = "T83MH", .ymd = Format(Now, "yyyyMMdd"), .ibymd = Format(Now, "yyyyMM") & "01"}
+        Admit("T83MH")
+        DpExecute(myCon, "DELETE FROM mhmessage WHERE mm_chart = @chart", p, WSREC.DBDir)
+        DpExecute(myCon, "INSERT INTO snbatch (snb_chart, snb_suname, snb_jinchal, snb_ymd, snb_ibymd, snb_fymd, snb_lymd, snb_check, snb_dc, snb_restkumak) VALUES (@chart, '시험환자', '01', @ymd, @ibymd, @ibymd, @ymd, '0', '', 50000)", p, WSREC.DBDir)
+        Dim frm As New frmPaymentBatchMHsmsList
+        Try
+            frm.Show() : Application.DoEvents()
+            frm.chkQR.Checked = False
+            Dim sheet = frm.sprSnB.Sheets(0)
+            Dim row As Integer = Enumerable.Range(0, sheet.RowCount).Single(Function(r) pelnodexModComSpread.modComSpread.CellX(sheet, r, "차트번호").Value & "" = "T83MH")
+            pelnodexModComSpread.modComSpread.CellX(sheet, row, "C").Value = True
+            Click(frm, "btnSend_Click")
+            Assert.Equal("MHMidSunapSMSsend|시험환자|1|01|50000", Scalar("SELECT CONCAT(mm_kind, '|', SUBSTRING_INDEX(mm_text, '|', 3), '|', SUBSTRING_INDEX(SUBSTRING_INDEX(mm_text, '|', 6), '|', -1)) FROM mhmessage WHERE mm_chart = @chart", p))
+        Finally
+            frm.Close()
+            Leave("T83MH")
+            DpExecute(myCon, "DELETE FROM snbatch WHERE snb_chart = @chart", p, WSREC.DBDir)
+            DpExecute(myCon, "DELETE FROM mhmessage WHERE mm_chart = @chart", p, WSREC.DBDir)
+        End Try
+    End Sub
+
+End Class
