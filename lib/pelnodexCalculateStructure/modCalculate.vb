@@ -183,7 +183,8 @@ Namespace pelnodexCalculateStructure
 
         ''' <summary>
         ''' Adds a line into its receipt category by its item code (hCode): 01 진찰, 02 입원 (mCode 90
-        ''' and above 식대), 03 투약 and 04 주사 (drug lines, Yakgu 1-4, to 약품비), 05 마취, 06
+        ''' and above 식대), 03 투약 and 04 주사 (drug lines, Yakgu 1-4, to 약품비 Toyak1/Jusa1, the rest
+        ''' to 행위료 Toyak2/Jusa2 as frmYongsu.stDisplay shows them), 05 마취, 06
         ''' 이학요법, 07 정신요법, 08 처치및수술, 09 검사, 10 영상진단, 11 CT, 12 MRI (mCode 20-23 PET),
         ''' 13/14 치료재료, any other 기타; selective-coverage lines go to 선별급여 (A into aChong,
         ''' B/D/E into bChong/bChung). Every line also goes into Total.
@@ -198,8 +199,8 @@ Namespace pelnodexCalculateStructure
                     Select Case Trim(tr.hCode)
                         Case "01" : subAdd(snt.Jin, tr)
                         Case "02" : If Trim(tr.mCode) >= "90" Then subAdd(snt.Diet, tr) Else subAdd(snt.Ib, tr)
-                        Case "03" : If drug Then subAdd(snt.Toyak2, tr) Else subAdd(snt.Toyak1, tr)
-                        Case "04" : If drug Then subAdd(snt.Jusa2, tr) Else subAdd(snt.Jusa1, tr)
+                        Case "03" : If drug Then subAdd(snt.Toyak1, tr) Else subAdd(snt.Toyak2, tr)
+                        Case "04" : If drug Then subAdd(snt.Jusa1, tr) Else subAdd(snt.Jusa2, tr)
                         Case "05" : subAdd(snt.Machi, tr)
                         Case "06" : subAdd(snt.Ihak, tr)
                         Case "07" : subAdd(snt.Jong, tr)
