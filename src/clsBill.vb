@@ -51,6 +51,8 @@ Public Class clsBill
         b.Saup = Saup : b.Weibgu = Weibgu : b.Chart = Chart : b.Yuhyung = Yuhyung : b.Jinchal = Jinchal
         b.Ymd = Ymd : b.Symd = Fymd : b.Eymd = Lymd
 
+        ' The receipt year's tables, as frmYongsu.firstSetting makes them (the calculation numbers the receipt from sn<yyyy>).
+        For Each t As String In {"sn", "st", "sl"} : TableExist(con, "sunap", WSREC.DBDir, t & Left(Ymd, 4), True) : Next
         Dim saveType As Integer = modBill.yongsuType
         Dim f As New frmYongsu
         Dim s As snRecord
