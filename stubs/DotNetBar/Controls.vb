@@ -10,6 +10,14 @@ Namespace DevComponents.DotNetBar
         Inherits Form
 
         Public Property EnableGlass As Boolean = True
+        Private _disposing As Boolean
+
+        ' A Dispose called again while disposing (a Disposed handler that disposes its form) returns, as .NET's does.
+        Protected Overrides Sub Dispose(disposing As Boolean)
+            If _disposing Then Return
+            _disposing = True
+            MyBase.Dispose(disposing)
+        End Sub
     End Class
 
     Public Class ButtonX
