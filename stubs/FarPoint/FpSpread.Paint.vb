@@ -11,7 +11,8 @@ Namespace FarPoint.Win.Spread
         Protected Overrides Sub OnPaint(e As PaintEventArgs)
             Dim g = e.Graphics, s = ActiveSheet
             If layoutDirty Then UpdateScrollBars()
-            g.Clear(If(s Is Nothing, BackColor, s.GrayAreaBackColor))
+            ' a transparent gray area shows the spread's own back colour
+            g.Clear(If(s Is Nothing OrElse s.GrayAreaBackColor.A < 255, BackColor, s.GrayAreaBackColor))
             If s Is Nothing Then Exit Sub
             Dim cols = ColumnLayout(), rows = RowLayout(), a = CellArea
             ' cells
