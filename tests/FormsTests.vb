@@ -4,19 +4,27 @@ Imports pelnodexVarSetup.clsVarSetup
 ' The screens: each opened as its caller creates it, drawn on the display; the Excel jobs on real files.
 Public Class FormsTests
 
-    ' Every form of the program, New'd with the arguments and fields its caller passes, shown and drawn:
-    ' it opens without an exception and every control it builds is created and visible.
+    ' Every form of the program, New'd with the arguments and fields its caller passes (and set up by its
+    ' firstSetting where the caller's needs no saved bill), shown and drawn: it opens without an exception
+    ' and every control it builds is created and visible. The trust and receipt screens are opened on an
+    ' admitted patient as the start opens them.
     <Fact>
     Public Sub EveryFormOpensAndDrawsItsControls()
         LibFixture.Start()
         Dim usr As New userRecord
         Assert.True(modStart.SignIn("admin", usr))
         modBill.CurrentUser = usr
-        Dim work As New frmPaymentBatchWork(usr)
+        Dim chart As String = "T85F01", today As String = Format(Now, "yyyyMMdd")
+        Admit(chart)
         Dim calc As New frmPaymentBatchCalculate With {.pUsrR = usr}
         Dim forms As New List(Of Func(Of Form)) From {
-            Function() work, Function() calc,
-            Function() New frmPaymentBatchChart With {.pUsrR = usr},
+            Function() modStart.OpenScreen(New List(Of String), usr),
+            Function() calc,
+            Function()
+                Dim f As New frmPaymentBatchChart With {.pUsrR = usr}
+                f.firstSetting(chart, "시험환자", "M", "76")
+                Return f
+            End Function,
             Function() New frmPaymentBatchBase With {.pUsrR = usr},
             Function() New frmPaymentBatchBaseList,
             Function() New frmPaymentBatchInitial With {.pUsrR = usr},
@@ -26,40 +34,59 @@ Public Class FormsTests
             Function() New frmPaymentBatchAdvanceList(usr),
             Function() New frmPaymentBatchMHsmsList,
             Function() New frmPaymentBatchSetting,
-            Function() New frmPaymentBatchAdd(False),
+            Function()
+                Dim f As New frmPaymentBatchAdd(False)
+                f.firstSetting(100000, False, 0)
+                Return f
+            End Function,
             Function() New frmPaymentBatchCareAdd(10000, 2000, 0),
             Function() New frmPaymentBatchReset(usr),
             Function() New frmPaymentBatchChartCalculate(calc) With {._currentUser = usr},
-            Function() New frmTrustTreatment With {.nusrR = usr},
-            Function() New frmTrustCodeMake,
+            Function() modStart.OpenScreen(New List(Of String) From {"trust", chart, "20261201", today}, usr),
+            Function() New frmTrustCodeMake With {.Saup = "01", .sYmd = today},
             Function() New frmYongsu,
-            Function() New frmReceipInjuk With {.frmYongsu = New frmYongsu},
-            Function() New frmSunapConversion,
+            Function()
+                Dim f As New frmReceipInjuk With {.frmYongsu = New frmYongsu}
+                f.txtSearch.Text = "시험"
+                Assert.True(f.firstSetting(today, "1"))
+                Dim sh = f.sprIbwonList.ActiveSheet
+                Assert.Contains(chart, Enumerable.Range(0, sh.ColumnCount).Select(Function(c) sh.Cells(0, c).Text))
+                Return f
+            End Function,
+            Function()
+                Dim f As New frmSunapConversion
+                Assert.True(f.firstSetting())
+                Return f
+            End Function,
             Function() New frmSunapChange,
             Function() New frmAccRefund}
         Dim failed As New List(Of String)
         Dim raised As Threading.ThreadExceptionEventHandler = Sub(o, e) failed.Add("event: " & e.Exception.ToString())
         AddHandler Application.ThreadException, raised
-        For Each make In forms
-            Dim name As String = "?"
-            Try
-                Dim f As Form = make()
-                name = f.Name
-                f.Show()
-                Application.DoEvents()
-                Using bmp As New Bitmap(f.Width, f.Height)
-                    f.DrawToBitmap(bmp, New Rectangle(0, 0, f.Width, f.Height))
-                End Using
-                Dim hidden = Find(Of Control)(f).Where(Function(c) Not c.Created AndAlso c.Parent.Visible AndAlso c.Visible).Select(Function(c) c.Name)
-                If Not f.Visible OrElse hidden.Any() Then failed.Add(name & ": not drawn " & String.Join(",", hidden))
-            Catch ex As Exception
-                failed.Add(name & ": " & ex.ToString())
-            End Try
-        Next
-        For Each f In Application.OpenForms.Cast(Of Form).ToList()
-            f.Close()
-        Next
-        RemoveHandler Application.ThreadException, raised
+        Try
+            For Each make In forms
+                Dim name As String = "?"
+                Try
+                    Dim f As Form = make()
+                    name = f.Name
+                    f.Show()
+                    Application.DoEvents()
+                    Using bmp As New Bitmap(f.Width, f.Height)
+                        f.DrawToBitmap(bmp, New Rectangle(0, 0, f.Width, f.Height))
+                    End Using
+                    Dim hidden = Find(Of Control)(f).Where(Function(c) c.Visible AndAlso Not c.Created).Select(Function(c) c.Name)
+                    If Not f.Visible OrElse hidden.Any() Then failed.Add(name & ": not drawn " & String.Join(",", hidden))
+                Catch ex As Exception
+                    failed.Add(name & ": " & ex.ToString())
+                End Try
+            Next
+            For Each f In Application.OpenForms.Cast(Of Form).ToList()
+                f.Close()
+            Next
+        Finally
+            RemoveHandler Application.ThreadException, raised
+            Discharge(chart)
+        End Try
         Assert.Empty(failed)
     End Sub
 
@@ -160,9 +187,9 @@ Public Class FormsTests
         Discharge(chart)
         Dim db As String = WSREC.DBDir
         DpExecute(myCon, "INSERT INTO wj (wj_chart, wj_suname, wj_sex, wj_birthday) VALUES (@chart, '시험환자', 'M', '19500101')", New With {chart}, db)
-        DpExecute(myCon, "INSERT INTO it (it_chart, it_ibymd, it_teymd, it_dc, it_jinchal, it_bscode) VALUES (@chart, '20261201', '', '0', '', '')", New With {chart}, db)
+        DpExecute(myCon, "INSERT INTO it (it_chart, it_ibymd, it_teymd, it_dc, it_jinchal, it_bscode, it_suname, it_sex, it_birthday) VALUES (@chart, '20261201', '', '0', '', '', '시험환자', 'M', '19500101')", New With {chart}, db)
         Dim itAuto As Integer = CInt(Scalar("SELECT it_auto FROM it WHERE it_chart = @chart", New With {chart}))
-        DpExecute(myCon, "INSERT INTO ich (ch_itauto, ch_saup, ch_yuhyung, ch_startymd, ch_endymd, ch_jabo, ch_dc) VALUES (@itAuto, '01', '01', '20261201', '', '0', '0')", New With {itAuto}, db)
+        DpExecute(myCon, "INSERT INTO ich (ch_itauto, ch_chart, ch_ibymd, ch_saup, ch_yuhyung, ch_kwamok, ch_startymd, ch_endymd, ch_jabo, ch_dc) VALUES (@itAuto, @chart, '20261201', '01', '01', '01', '20261201', '', '0', '0')", New With {itAuto, chart}, db)
         Return itAuto
     End Function
 
