@@ -275,7 +275,8 @@ Namespace FarPoint.Win.Spread
                     Return ct.Format(v)
                 Case Area.ColumnHeader
                     If v IsNot Nothing Then Return Convert.ToString(v)
-                    Return If(r = HdrRows.Count - 1, ColumnLabel(c), "")
+                    ' the letter shows in the last header row unless a span from above covers it
+                    Return If(r = HdrRows.Count - 1 AndAlso Not HdrSpans.Any(Function(sp) sp.Contains(c, r)), ColumnLabel(c), "")
                 Case Area.RowHeader
                     If v IsNot Nothing Then Return Convert.ToString(v)
                     Return If(c = RowHeaderCols.Count - 1, CStr(r + 1), "")
