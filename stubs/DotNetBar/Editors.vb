@@ -93,6 +93,14 @@ Namespace DevComponents.Editors
 
             Public Sub New()
                 Format = DateTimePickerFormat.Short
+                CalendarFont = New Font(Font.FontFamily, 8)
+            End Sub
+
+            ' Mono's drop-down calendar takes the control's font and lays its days out from it, drawing
+            ' none at 8.25 or 9pt; at 8pt they show.
+            Protected Overrides Sub OnFontChanged(e As EventArgs)
+                MyBase.OnFontChanged(e)
+                CalendarFont = New Font(Font.FontFamily, 8)
             End Sub
 
             ' The value in the chosen format at any time (also before the control is shown); a set
