@@ -409,7 +409,7 @@ Namespace pelnodexModCommon
 
         ''' <summary>The full age on ymd of one born on birthday (yyyyMMdd), as " 45세" (the first three characters are the number).</summary>
         Public Function AgeCalculate(ymd As String, birthday As String) As String
-            Dim y As String = Replace(Trim(ymd & ""), "-", ""), b As String = Replace(Trim(birthday & ""), "-", "")
+            Dim y As String = Replace(Trim(ymd & ""), "-", "") & "", b As String = Replace(Trim(birthday & ""), "-", "") & ""
             If y.Length < 8 OrElse b.Length < 8 Then Return ""
             Dim age As Integer = CInt(Val(y.Substring(0, 4))) - CInt(Val(b.Substring(0, 4)))
             If y.Substring(4, 4) < b.Substring(4, 4) Then age -= 1
