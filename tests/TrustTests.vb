@@ -1,0 +1,180 @@
+Imports System.Reflection
+Imports FarPoint.Win.Spread
+Imports pelnodexModCommon.modCommon
+Imports pelnodexVarSetup.clsVarSetup
+
+' 위탁진료 (frmTrustTreatment) as the start opens it: `trust CHART IBYMD YMD` for an admission of our own
+' (wj, bh, it, ich, bsh), two local codes (ys/jk), a diagnosis (sknames) and an institution (dp 04).
+Friend Module TrustFixture
+    Public Const TChart As String = "T86T01", TIbymd As String = "20261101", TYmd As String = "20261110"
+
+    Sub Seed()
+        LibFixture.Start()
+        Unseed()
+        Dim db As String = WSREC.DBDir, p = New With {.Chart = TChart, .Ibymd = TIbymd}
+        DpExecute(myCon, "INSERT INTO wj (wj_chart, wj_suname, wj_jumin, wj_birthday, wj_sex, wj_enctype) VALUES (@Chart, '위탁시험', '5001011234567', '19500101', '1', '')", p, db)
+        DpExecute(myCon, "INSERT INTO bh (bh_chart, bh_yuhyung, bh_chymd, bh_saupkiho, bh_jungno, bh_piboname, bh_jongbl, bh_okymd) VALUES (@Chart, '01', '20260101', '12345678', '1234567890', '위탁시험', '1', '')", p, db)
+        DpExecute(myCon, "INSERT INTO it (it_chart, it_ibymd, it_teymd, it_suname, it_sex, it_birthday, it_bscode, it_jinchal, it_gubun, it_dc) VALUES (@Chart, @Ibymd, '', '위탁시험', '1', '19500101', '301', '01', '', '')", p, db)
+        DpExecute(myCon, "INSERT INTO ich (ch_chart, ch_ibymd, ch_itauto, ch_kwamok, ch_dc, ch_jabo, ch_yuhyung, ch_saup, ch_startymd, ch_endymd) SELECT it_chart, it_ibymd, it_auto, '01', '', '0', '01', '01', it_ibymd, '' FROM it WHERE it_chart = @Chart", p, db)
+        DpExecute(myCon, "INSERT INTO bsh (bsh_bscode, bsh_jinchal, bsh_chart, bsh_ibymd, bsh_ymd) VALUES ('301', '01', @Chart, @Ibymd, @Ibymd)", p, db)
+        DpExecute(myCon, "INSERT INTO ys (ys_code, ys_hmcode, ys_yakgu, ys_ilto, ys_haesu, ys_hcode, ys_mcode) VALUES ('T86A1', '0801', '1', '1', '1', '08', '01'), ('T86A2', '0901', '1', '1', '1', '09', '01'), ('T86Y1', '0301', '3', '1', '1', '03', '01')", p, db)
+        DpExecute(myCon, "INSERT INTO jk (jk_code, jk_ymd, jk_ycode, jk_kormyung, jk_bodanga, jk_bogu, jk_bogasan) VALUES ('T86A1', '20260101', '', '위탁처치', 12000, '', ''), ('T86A2', '20260101', '', '위탁검사', 3500, '', ''), ('T86Y1', '20260101', 'T86YAK001', '위탁약', 100, '', '1')", p, db)
+        DpExecute(myCon, "INSERT INTO yj (ys_code, jk_ycode, jk_kormyung, ys_hcode, ys_yakgu, jk_bogasan) VALUES ('T86Y1', 'T86YAK001', '위탁약', '03', '3', '1')", p, db)
+        DpExecute(myCon, "INSERT INTO yakga (ya_code, ya_ymd, ya_myung, ya_danga, ya_sungbun) VALUES ('T86YAK001', '20260101', '위탁시험정', 100, '시험성분')", p, db)
+        DpExecute(myCon, "INSERT INTO sknames (skn_code, skn_ymd, skn_kormyung, skn_engmyung, skn_ilyun) VALUES ('T8601', '20200101', '위탁상병', 'trust disease', '1')", p, db)
+        DpExecute(myCon, "INSERT INTO dp (dp_gubun, dp_code, dp_myung, dp_yoyangkiho, dp_chamgo) VALUES ('04', 'T86', '위탁시험의원', '86000001', '0000000000')", p, db)
+        DpExecute(myCon, "INSERT INTO wardns (wn_chart, wn_ibymd, wn_ymd, wn_time, wn_record, wn_nurse, wn_dc) VALUES (@Chart, @Ibymd, '20261110', '0930', '위탁진료 출발', '간호사', '')", p, db)
+    End Sub
+
+    Sub Unseed()
+        Dim db As String = WSREC.DBDir, p = New With {.Chart = TChart}
+        For Each q As String In {"DELETE FROM wj WHERE wj_chart = @Chart", "DELETE FROM bh WHERE bh_chart = @Chart", "DELETE FROM it WHERE it_chart = @Chart",
+                         "DELETE FROM ich WHERE ch_chart = @Chart", "DELETE FROM bsh WHERE bsh_chart = @Chart", "DELETE FROM wardns WHERE wn_chart = @Chart",
+                         "DELETE FROM ys WHERE ys_code LIKE 'T86%'", "DELETE FROM jk WHERE jk_code LIKE 'T86%'", "DELETE FROM yj WHERE ys_code LIKE 'T86%'",
+                         "DELETE FROM yakga WHERE ya_code LIKE 'T86%'", "DELETE FROM suga WHERE su_code LIKE 'T86%'", "DELETE FROM sknames WHERE skn_code LIKE 'T86%'",
+                         "DELETE FROM dp WHERE dp_gubun = '04' AND dp_code = 'T86'",
+                         "DELETE FROM trustlist WHERE tl_chart = @Chart", "DELETE FROM trusttreatment WHERE tt_chart = @Chart",
+                         "DELETE FROM trustdisease WHERE td_chart = @Chart", "DELETE FROM trustmemo WHERE tm_chart = @Chart"}
+            DpExecute(myCon, q, p, db)
+        Next
+        If TableExist(myCon, "", WSREC.JinryoDir & "01", "jr202611", False) Then DpExecute(myCon, "DELETE FROM jr202611 WHERE jr_chart = @Chart", p, WSREC.JinryoDir & "01")
+    End Sub
+
+    ' The screen as `priveVik.exe --user admin trust CHART IBYMD YMD` opens it.
+    Function Open(Optional day As String = TYmd) As frmTrustTreatment
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("ko-KR")
+        Dim usr As New userRecord
+        modStart.SignIn("admin", usr)
+        Dim f = CType(modStart.OpenScreen(New List(Of String) From {"trust", TChart, TIbymd, day}, usr), frmTrustTreatment)
+        f.Show()
+        Application.DoEvents()
+        Return f
+    End Function
+
+    ' A key pressed on the grid (DialogKey, KeyDown, then the grid's own move), at cell (r, c) holding value.
+    Sub Key(spr As FpSpread, k As Keys, Optional r As Integer = -1, Optional c As String = Nothing, Optional value As Object = Nothing)
+        With spr.ActiveSheet
+            If c IsNot Nothing Then
+                .SetActiveCell(r, .Columns(c).Index)
+                If value IsNot Nothing Then .Cells(r, .Columns(c).Index).Value = value
+            End If
+        End With
+        spr.GetType().GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(spr, {New KeyEventArgs(k)})
+        Application.DoEvents()
+    End Sub
+
+    ' Raises the event name of target (as a click or a double-click would), with args.
+    Sub Raise(target As Object, name As String, ParamArray args() As Object)
+        Dim t As Type = target.GetType(), fi As FieldInfo = Nothing
+        While fi Is Nothing AndAlso t IsNot Nothing
+            fi = t.GetField(name & "Event", BindingFlags.NonPublic Or BindingFlags.Instance)
+            t = t.BaseType
+        End While
+        CType(fi.GetValue(target), [Delegate])?.DynamicInvoke(args)
+        Application.DoEvents()
+    End Sub
+
+    Sub DoubleClick(spr As FpSpread, r As Integer, c As Integer)
+        spr.ActiveSheet.SetActiveCell(r, c)
+        Raise(spr, "CellDoubleClick", spr, New CellClickEventArgs(r, c, 0, 0, MouseButtons.Left, False, False))
+    End Sub
+
+    ' The text of a message box (Mono's MessageBoxForm keeps it in a field), and its button pressed.
+    Function MsgText(f As Form) As String
+        Dim fi = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Return If(fi Is Nothing, "", fi.GetValue(f) & "")
+    End Function
+
+    Sub Press(f As Form, text As String)
+        Find(Of Button)(f).First(Function(b) b.Text = text).PerformClick()
+    End Sub
+
+    Function Cell(spr As FpSpread, r As Integer, c As String) As String
+        With spr.Sheets(0)
+            Return Trim(.Cells(r, .Columns(c).Index).Text & "")
+        End With
+    End Function
+
+    Function Codes(spr As FpSpread) As String
+        With spr.Sheets(0)
+            Return String.Join(",", Enumerable.Range(0, .RowCount).Where(Function(r) .Rows(r).Visible AndAlso Trim(.Cells(r, .Columns("코드").Index).Text & "") <> "").
+                               Select(Function(r) Trim(.Cells(r, .Columns("코드").Index).Text & "")))
+        End With
+    End Function
+
+    ' Two lines and a diagnosis typed by code, with the institution chosen.
+    Sub EnterDay(f As frmTrustTreatment)
+        csComboSet(f.cmbDpCode, "T86")
+        Key(f.sprTreatment, Keys.Enter, 0, "코드", "T86A1")
+        Key(f.sprTreatment, Keys.Enter, 1, "코드", "T86A2")
+        Key(f.sprDisease, Keys.Enter, 0, "코드", "T8601")
+    End Sub
+
+    Sub csComboSet(cmb As ComboBox, code As String)
+        pelnodexModCommon.csCombo.SelectedValue(cmb, 0) = code
+        Application.DoEvents()
+    End Sub
+
+    Function TScalar(sql As String) As String
+        Return LibFixture.Scalar(sql, New With {.Chart = TChart})
+    End Function
+End Module
+
+Public Class TrustTests
+
+    <Fact>
+    Public Sub ADaysCareIsSavedReloadedBilledOnTheReceiptAndDeleted()
+        Seed()
+        Dim f = Open(), receipt As frmYongsu = Nothing
+        Try
+            EnterDay(f)
+            f.btnSave.PerformClick()
+            Assert.Equal("1", TScalar("SELECT COUNT(*) FROM trustlist WHERE tl_chart = @Chart AND tl_dpcode = 'T86' AND tl_dc <> '1'"))
+            Assert.Equal("T86A1:12000,T86A2:3500", TScalar("SELECT GROUP_CONCAT(tt_yscode, ':', tt_kumak ORDER BY tt_seq) FROM trusttreatment WHERE tt_chart = @Chart AND tt_dc <> '1'"))
+            Assert.Equal("T8601", TScalar("SELECT GROUP_CONCAT(td_skcode) FROM trustdisease WHERE td_chart = @Chart AND td_dc <> '1'"))
+            Assert.Equal("1", LibFixture.Scalar("SELECT jr_etc23 FROM " & WSREC.JinryoDir & "01.jr202611 WHERE jr_chart = @Chart AND jr_dc <> '1'", New With {.Chart = TChart}))
+            Assert.Equal("", Codes(f.sprTreatment))
+
+            f.tabList.SelectedTabIndex = 1
+            DoubleClick(f.sprEndList, 0, 0)
+            Assert.Equal("T86A1,T86A2", Codes(f.sprTreatment))
+            Assert.Equal("T86.01", Codes(f.sprDisease))
+
+            f.btnAccounting.PerformClick()
+            receipt = Application.OpenForms.OfType(Of frmYongsu).Single()
+            Assert.Equal("1 위탁진료", receipt.cmbIndex.Text)
+            receipt.cmdCalculation.PerformClick()
+            Application.DoEvents()
+            Assert.Contains("15,500", Find(Of Control)(receipt).Select(Function(c) c.Text).Concat(
+                Find(Of FpSpread)(receipt).SelectMany(Function(s) Enumerable.Range(0, s.Sheets(0).RowCount).SelectMany(
+                    Function(r) Enumerable.Range(0, s.Sheets(0).ColumnCount).Select(Function(c) s.Sheets(0).Cells(r, c).Text & "")))))
+            receipt.Close()
+
+            Answering(Sub(m) Press(m, "Yes"), Sub() f.btnDelete.PerformClick())
+            Assert.Equal("0", TScalar("SELECT COUNT(*) FROM trustlist WHERE tl_chart = @Chart AND tl_dc <> '1'"))
+            Assert.Equal("0", LibFixture.Scalar("SELECT jr_etc23 FROM " & WSREC.JinryoDir & "01.jr202611 WHERE jr_chart = @Chart", New With {.Chart = TChart}))
+        Finally
+            receipt?.Dispose()
+            f.Close()
+            Unseed()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ASaveWithNoInstitutionIsRefusedWithTheCodesMessage()
+        Seed()
+        Dim f = Open(), shown As String = ""
+        Try
+            Key(f.sprTreatment, Keys.Enter, 0, "코드", "T86A1")
+            Answering(Sub(m)
+                          shown = MsgText(m)
+                          Press(m, "OK")
+                      End Sub, Sub() f.btnSave.PerformClick())
+            Assert.Equal("위탁진료 의뢰기관을 선택하세요.!!", shown)
+            Assert.Equal("0", TScalar("SELECT COUNT(*) FROM trustlist WHERE tl_chart = @Chart"))
+        Finally
+            f.Close()
+            Unseed()
+        End Try
+    End Sub
+End Class
