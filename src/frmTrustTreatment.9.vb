@@ -295,7 +295,7 @@ Partial Public Class frmTrustTreatment
             End If
         End With
     End Sub
-    Private Sub sprTreatment_EditChange(ByVal sender As Object, ByVal e As EditorNotifyEventArgs) Handles sprTreatment.EditChange
+    Private Sub sprTreatment_EditChange(ByVal sender As Object, ByVal e As EditorNotifyEventArgs) Handles sprTreatment.EditChange, sprTreatment.ComboSelChange
         ' Edits on sheets other than the first are ignored.
         If sprTreatment.ActiveSheetIndex <> 0 Then Exit Sub
 

@@ -17,10 +17,11 @@ Friend Module TrustFixture
         DpExecute(myCon, "INSERT INTO it (it_chart, it_ibymd, it_teymd, it_suname, it_sex, it_birthday, it_bscode, it_jinchal, it_gubun, it_dc) VALUES (@Chart, @Ibymd, '', '위탁시험', '1', '19500101', '301', '01', '', '')", p, db)
         DpExecute(myCon, "INSERT INTO ich (ch_chart, ch_ibymd, ch_itauto, ch_kwamok, ch_dc, ch_jabo, ch_yuhyung, ch_saup, ch_startymd, ch_endymd) SELECT it_chart, it_ibymd, it_auto, '01', '', '0', '01', '01', it_ibymd, '' FROM it WHERE it_chart = @Chart", p, db)
         DpExecute(myCon, "INSERT INTO bsh (bsh_bscode, bsh_jinchal, bsh_chart, bsh_ibymd, bsh_ymd) VALUES ('301', '01', @Chart, @Ibymd, @Ibymd)", p, db)
-        DpExecute(myCon, "INSERT INTO ys (ys_code, ys_hmcode, ys_yakgu, ys_ilto, ys_haesu, ys_hcode, ys_mcode) VALUES ('T86A1', '0801', '1', '1', '1', '08', '01'), ('T86A2', '0901', '1', '1', '1', '09', '01'), ('T86Y1', '0301', '3', '1', '1', '03', '01')", p, db)
+        DpExecute(myCon, "INSERT INTO ys (ys_code, ys_hmcode, ys_yakgu, ys_ilto, ys_haesu, ys_hcode, ys_mcode) VALUES ('T86A1', '0801', '1', '1', '1', '08', '01'), ('T86A2', '0931', '1', '1', '1', '09', '31'), ('T86Y1', '0301', '3', '1', '1', '03', '01')", p, db)
         DpExecute(myCon, "INSERT INTO jk (jk_code, jk_ymd, jk_ycode, jk_kormyung, jk_bodanga, jk_bogu, jk_bogasan) VALUES ('T86A1', '20260101', '', '위탁처치', 12000, '', ''), ('T86A2', '20260101', '', '위탁검사', 3500, '', ''), ('T86Y1', '20260101', 'T86YAK001', '위탁약', 100, '', '1')", p, db)
         DpExecute(myCon, "INSERT INTO yj (ys_code, jk_ycode, jk_kormyung, ys_hcode, ys_yakgu, jk_bogasan) VALUES ('T86Y1', 'T86YAK001', '위탁약', '03', '3', '1')", p, db)
         DpExecute(myCon, "INSERT INTO yakga (ya_code, ya_ymd, ya_myung, ya_danga, ya_sungbun) VALUES ('T86YAK001', '20260101', '위탁시험정', 100, '시험성분')", p, db)
+        DpExecute(myCon, "INSERT INTO suga (su_code, su_ymd, su_kormyung, su_danga, su_ldanga, su_hcode, su_mcode, su_gasan, su_gu) VALUES ('T86S1', '20260101', '위탁수가', 7000, 7000, '08', '01', '1', '0')", p, db)
         DpExecute(myCon, "INSERT INTO sknames (skn_code, skn_ymd, skn_kormyung, skn_engmyung, skn_ilyun) VALUES ('T8601', '20200101', '위탁상병', 'trust disease', '1')", p, db)
         DpExecute(myCon, "INSERT INTO dp (dp_gubun, dp_code, dp_myung, dp_yoyangkiho, dp_chamgo) VALUES ('04', 'T86', '위탁시험의원', '86000001', '0000000000')", p, db)
         DpExecute(myCon, "INSERT INTO wardns (wn_chart, wn_ibymd, wn_ymd, wn_time, wn_record, wn_nurse, wn_dc) VALUES (@Chart, @Ibymd, '20261110', '0930', '위탁진료 출발', '간호사', '')", p, db)
@@ -72,6 +73,19 @@ Friend Module TrustFixture
         End While
         CType(fi.GetValue(target), [Delegate])?.DynamicInvoke(args)
         Application.DoEvents()
+    End Sub
+
+    ' A protected On<name> of a control (a click as the mouse makes it).
+    Sub Fire(c As Object, name As String, e As EventArgs)
+        c.GetType().GetMethod("On" & name, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
+        Application.DoEvents()
+    End Sub
+
+    ' The row of a search panel's list whose first column is code, double-clicked.
+    Sub PickFromPanel(panel As Control, code As String)
+        Dim grd = Find(Of DataGridView)(panel).Single()
+        Dim r = grd.Rows.Cast(Of DataGridViewRow).First(Function(x) Trim(x.Cells(0).Value & "") = code)
+        Fire(grd, "CellDoubleClick", New DataGridViewCellEventArgs(0, r.Index))
     End Sub
 
     Sub DoubleClick(spr As FpSpread, r As Integer, c As Integer)
@@ -172,6 +186,257 @@ Public Class TrustTests
                       End Sub, Sub() f.btnSave.PerformClick())
             Assert.Equal("위탁진료 의뢰기관을 선택하세요.!!", shown)
             Assert.Equal("0", TScalar("SELECT COUNT(*) FROM trustlist WHERE tl_chart = @Chart"))
+        Finally
+            f.Close()
+            Unseed()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TheAdmittedListShowsTheSavedInstitutionAndADoubleClickPicksThePatient()
+        Seed()
+        Dim f = Open()
+        Try
+            EnterDay(f)
+            f.btnSave.PerformClick()
+            f.tabList.SelectedTabIndex = 0
+            Dim r = Enumerable.Range(0, f.sprIbwonList.Sheets(0).RowCount).First(Function(i) Cell(f.sprIbwonList, i, "차트번호") = TChart)
+            Assert.Equal("T86", Cell(f.sprIbwonList, r, "위탁코드"))
+            DoubleClick(f.sprIbwonList, r, 0)
+            Assert.Equal(TChart, Trim(f.txtChart.Text))
+            Assert.Equal("T86A1,T86A2", Codes(f.sprTreatment))
+        Finally
+            f.Close()
+            Unseed()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TheInstitutionSearchFillsTheInstitution()
+        Seed()
+        Dim f = Open()
+        Try
+            Answering(Sub(m)
+                          Dim grd = Find(Of DataGridView)(m).Single()
+                          grd.CurrentCell = grd.Rows.Cast(Of DataGridViewRow).First(Function(x) x.Cells(0).Value & "" = "T86").Cells(0)
+                          Find(Of Button)(m).Single().PerformClick()
+                      End Sub, Sub() Fire(f.lblDpCode, "Click", EventArgs.Empty))
+            Assert.Equal("T86", pelnodexModCommon.csCombo.SelectedValue(f.cmbDpCode, 0))
+        Finally
+            f.Close()
+            Unseed()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub LinesAreEnteredByCodeWithQuantitiesAndGuAndInsertedAndDeleted()
+        Seed()
+        Dim f = Open()
+        Try
+            csComboSet(f.cmbDpCode, "T86")
+            Dim spr = f.sprTreatment
+            Key(spr, Keys.Enter, 0, "코드", "T86A1")
+            Assert.Equal("위탁처치", Cell(spr, 0, "명칭"))
+            Key(spr, Keys.Enter, 0, "일투", 2)
+            Assert.Equal("24000", Cell(spr, 0, "금액"))
+            Raise(spr, "CellClick", spr, New CellClickEventArgs(0, 2, 0, 0, MouseButtons.Left, False, False))
+            spr.ActiveSheet.SetActiveCell(0, 2)
+            Key(spr, Keys.F2)
+            Dim box = Find(Of ComboBox)(spr).Single()
+            box.SelectedIndex = box.Items.Cast(Of Object).ToList().FindIndex(Function(o) o.ToString().StartsWith("2"))
+            Key(spr, Keys.Enter)
+            Assert.Equal("2", Cell(spr, 0, "G"))
+            f.btnSave.PerformClick()
+            Assert.Equal("2:24000", TScalar("SELECT CONCAT(tt_gu, ':', tt_kumak) FROM trusttreatment WHERE tt_chart = @Chart"))
+            f.tabList.SelectedTabIndex = 1
+            DoubleClick(f.sprEndList, 0, 0)
+
+            Key(spr, Keys.Insert, 0, "코드")
+            Assert.Equal("", Cell(spr, 0, "코드"))
+            Assert.Equal("T86A1", Cell(spr, 1, "코드"))
+            Key(spr, Keys.Delete, 1, "코드")
+            Assert.Equal("", Codes(spr))
+            f.btnSave.PerformClick()
+            Assert.Equal("1", TScalar("SELECT tt_dc FROM trusttreatment WHERE tt_chart = @Chart"))
+        Finally
+            f.Close()
+            Unseed()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TheCodePanelsAddALineAndADiagnosis()
+        Seed()
+        Dim f = Open()
+        Try
+            csComboSet(f.cmbDpCode, "T86")
+            f.tabSeek.SelectedTabIndex = 1
+            PickFromPanel(f.uctlYsSeek, "T86A2")
+            Assert.Equal("T86A2", Codes(f.sprTreatment))
+            Assert.Equal("3500", Cell(f.sprTreatment, 0, "금액"))
+            f.tabSeek.SelectedTabIndex = 2
+            PickFromPanel(f.uctlSkSeek, "T8601")
+            Assert.Equal("T86.01", Codes(f.sprDisease))
+            Assert.Equal("위탁상병", Cell(f.sprDisease, 0, "명칭"))
+        Finally
+            f.Close()
+            Unseed()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ADiagnosisTypedByCodeIsNamedAndAnUnknownOneIsCleared()
+        Seed()
+        Dim f = Open()
+        Try
+            Key(f.sprDisease, Keys.Enter, 0, "코드", "T8601")
+            Assert.Equal("위탁상병", Cell(f.sprDisease, 0, "명칭"))
+            Key(f.sprDisease, Keys.Enter, 1, "코드", "T8699")
+            Assert.Equal("", Cell(f.sprDisease, 1, "코드"))
+        Finally
+            f.Close()
+            Unseed()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ANoteIsEnteredAndSaved()
+        Seed()
+        Dim f = Open()
+        Try
+            EnterDay(f)
+            Answering(Sub(m)
+                          Dim boxes = Find(Of TextBox)(m)
+                          boxes(0).Text = "JX999" : boxes(1).Text = "외부 진료 참고"
+                          Press(m, "확인")
+                      End Sub, Sub() f.btnChamgo.PerformClick())
+            Assert.Equal("외부 진료 참고", Cell(f.sprMemo, 0, "참고사항"))
+            f.btnSave.PerformClick()
+            Assert.Equal("1:JX999:외부 진료 참고", TScalar("SELECT CONCAT(tm_spgubun, ':', tm_spcode, ':', tm_chamgo) FROM trustmemo WHERE tm_chart = @Chart AND tm_dc <> '1'"))
+        Finally
+            f.Close()
+            Unseed()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AnEarlierDayIsCopiedFromTheHistory()
+        Seed()
+        Dim f = Open()
+        Try
+            EnterDay(f)
+            f.btnSave.PerformClick()
+            f.Close()
+            f = Open("20261111")
+            csComboSet(f.cmbDpCode, "T86")
+            Dim h = f.sprHistory.Sheets(0)
+            DoubleClick(f.sprHistory, Enumerable.Range(0, h.RowCount).First(Function(i) Cell(f.sprHistory, i, "구분") = "0"), 0)
+            Assert.Equal("T86A1,T86A2", Codes(f.sprTreatment))
+            Assert.Equal("T86.01", Codes(f.sprDisease))
+        Finally
+            f.Close()
+            Unseed()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DrugInformationShowsThePriceListEntryOfTheLinesDrug()
+        Seed()
+        Dim f = Open(), shown As String = ""
+        Try
+            csComboSet(f.cmbDpCode, "T86")
+            Key(f.sprTreatment, Keys.Enter, 0, "코드", "T86Y1")
+            f.sprTreatment.ActiveSheet.SetActiveCell(0, 0)
+            Answering(Sub(m)
+                          shown = MsgText(m)
+                          Press(m, "OK")
+                      End Sub, Sub() Raise(f.mnuMedInfoYs, "Click", f.mnuMedInfoYs, EventArgs.Empty))
+            Assert.Contains("위탁시험정", shown)
+            Assert.Contains("시험성분", shown)
+        Finally
+            f.Close()
+            Unseed()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TheNursingTabListsTheDaysNursingRecords()
+        Seed()
+        Dim f = Open()
+        Try
+            f.tabSeek.SelectedTabIndex = 3
+            Dim ns = Find(Of FpSpread)(f.tabcp간호기록).Single()
+            Assert.Equal(1, ns.Sheets(0).RowCount)
+            Assert.Equal("09:30|위탁진료 출발|간호사", String.Join("|", Enumerable.Range(0, 3).Select(Function(c) ns.Sheets(0).Cells(0, c).Text)))
+        Finally
+            f.Close()
+            Unseed()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TheLicenceIsChangedOnALineThatTakesOneAndOnTheDiagnosis()
+        Seed()
+        Dim f = Open()
+        Try
+            EnterDay(f)
+            Dim answer = Sub(m As Form)
+                             Dim boxes = Find(Of TextBox)(m)
+                             boxes(0).Text = "1" : boxes(1).Text = "98765"
+                             Press(m, "확인")
+                         End Sub
+            f.sprTreatment.ActiveSheet.SetActiveCell(1, 0)
+            Answering(answer, Sub() Raise(f.mnuYsChange, "Click", f.mnuYsChange, EventArgs.Empty))
+            Assert.Equal("98765", Cell(f.sprTreatment, 1, "면허번호"))
+            f.sprDisease.ActiveSheet.SetActiveCell(0, 0)
+            Answering(answer, Sub() Raise(f.mnuSkChange, "Click", f.mnuSkChange, EventArgs.Empty))
+            Assert.Equal("98765", Cell(f.sprDisease, 0, "면허번호"))
+            f.btnSave.PerformClick()
+            Assert.Equal("98765", TScalar("SELECT tt_docmeonheo FROM trusttreatment WHERE tt_chart = @Chart AND tt_yscode = 'T86A2'"))
+            Assert.Equal("98765", TScalar("SELECT td_docmeonheo FROM trustdisease WHERE td_chart = @Chart"))
+        Finally
+            f.Close()
+            Unseed()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TheStatementOfChargesOpensForThePatientsStay()
+        Seed()
+        Dim f = Open(), detail As Form = Nothing
+        Try
+            EnterDay(f)
+            f.btnSave.PerformClick()
+            f.tabList.SelectedTabIndex = 1
+            DoubleClick(f.sprEndList, 0, 0)
+            f.btnAccountDetail.PerformClick()
+            detail = Application.OpenForms.Cast(Of Form).Single(Function(x) x.Text = "진료비내역서")
+            Dim head As String = Find(Of Label)(detail).Single().Text
+            Assert.Contains(TChart & " 위탁시험", head)
+            Assert.Contains("2026-11-01 ~ 2026-11-10", head)
+        Finally
+            detail?.Close()
+            f.Close()
+            Unseed()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AnUnknownCodeIsRegisteredAsALocalCodeThroughTheCodeDialog()
+        Seed()
+        Dim f = Open()
+        Try
+            csComboSet(f.cmbDpCode, "T86")
+            Answering(Sub(m)
+                          If TypeOf m Is frmTrustCodeMake Then
+                              CType(m, frmTrustCodeMake).btnSave.PerformClick()
+                          Else
+                              Press(m, "Yes")
+                          End If
+                      End Sub, Sub() Key(f.sprTreatment, Keys.Enter, 0, "코드", "T86S1"))
+            Assert.Equal("T86S1", TScalar("SELECT ys_code FROM ys WHERE ys_code = 'T86S1'"))
+            Assert.Equal("T86S1", Codes(f.sprTreatment))
+            Assert.Equal("위탁수가", Cell(f.sprTreatment, 0, "명칭"))
         Finally
             f.Close()
             Unseed()
