@@ -320,26 +320,6 @@ Public Class TrustTests
     End Sub
 
     <Fact>
-    Public Sub AnEarlierDayIsCopiedFromTheHistory()
-        Seed()
-        Dim f = Open()
-        Try
-            EnterDay(f)
-            f.btnSave.PerformClick()
-            f.Close()
-            f = Open("20261111")
-            csComboSet(f.cmbDpCode, "T86")
-            Dim h = f.sprHistory.Sheets(0)
-            DoubleClick(f.sprHistory, Enumerable.Range(0, h.RowCount).First(Function(i) Cell(f.sprHistory, i, "구분") = "0"), 0)
-            Assert.Equal("T86A1,T86A2", Codes(f.sprTreatment))
-            Assert.Equal("T86.01", Codes(f.sprDisease))
-        Finally
-            f.Close()
-            Unseed()
-        End Try
-    End Sub
-
-    <Fact>
     Public Sub DrugInformationShowsThePriceListEntryOfTheLinesDrug()
         Seed()
         Dim f = Open(), shown As String = ""
@@ -437,6 +417,135 @@ Public Class TrustTests
             Assert.Equal("T86S1", TScalar("SELECT ys_code FROM ys WHERE ys_code = 'T86S1'"))
             Assert.Equal("T86S1", Codes(f.sprTreatment))
             Assert.Equal("위탁수가", Cell(f.sprTreatment, 0, "명칭"))
+        Finally
+            f.Close()
+            Unseed()
+        End Try
+    End Sub
+
+    ' ---- the rules the jobs rest on ----
+
+    <Fact>
+    Public Sub ADayWithNothingEnteredIsNotSaved()
+        Seed()
+        Dim f = Open(), shown As String = ""
+        Try
+            csComboSet(f.cmbDpCode, "T86")
+            Answering(Sub(m)
+                          shown = MsgText(m)
+                          Press(m, "OK")
+                      End Sub, Sub() f.btnSave.PerformClick())
+            Assert.Equal("등록된 자료가 없습니다.", shown)
+            Assert.Equal("0", TScalar("SELECT COUNT(*) FROM trustlist WHERE tl_chart = @Chart"))
+        Finally
+            f.Close()
+            Unseed()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ADoseOfZeroIsRefusedAndOneOfAThousandOnlyWhenConfirmed()
+        Seed()
+        Dim f = Open(), shown As String = ""
+        Try
+            csComboSet(f.cmbDpCode, "T86")
+            Key(f.sprTreatment, Keys.Enter, 0, "코드", "T86A1")
+            Answering(Sub(m)
+                          shown = MsgText(m)
+                          Press(m, "OK")
+                      End Sub, Sub() Key(f.sprTreatment, Keys.Enter, 0, "일투", 0))
+            Assert.Equal("일투여량 입력이 잘못되었습니다.!!!", shown)
+            Assert.Equal("12000", Cell(f.sprTreatment, 0, "금액"))
+            Answering(Sub(m) Press(m, "No"), Sub() Key(f.sprTreatment, Keys.Enter, 0, "일투", 1000))
+            Assert.Equal("12000", Cell(f.sprTreatment, 0, "금액"))
+            Answering(Sub(m) Press(m, "Yes"), Sub() Key(f.sprTreatment, Keys.Enter, 0, "일투", 1000))
+            Assert.Equal("12000000", Cell(f.sprTreatment, 0, "금액"))
+        Finally
+            f.Close()
+            Unseed()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DeletingALineOrADiagnosisNeedsTheDeletePermission()
+        Seed()
+        Dim f = Open(), shown As New List(Of String)
+        Try
+            EnterDay(f)
+            f.nusrR.aDelete = ""
+            Dim answer = Sub(m As Form)
+                             shown.Add(MsgText(m))
+                             Press(m, "OK")
+                         End Sub
+            Answering(answer, Sub() Key(f.sprTreatment, Keys.Delete, 0, "코드"))
+            f.sprDisease.ActiveSheet.SetActiveCell(0, 0)
+            Answering(answer, Sub() Raise(f.mnuSkDelete, "Click", f.mnuSkDelete, EventArgs.Empty))
+            Assert.Equal(2, shown.Count)
+            Assert.All(shown, Sub(t) Assert.Contains("`삭제`권한이 없습니다.", t))
+            Assert.Equal("T86A1,T86A2", Codes(f.sprTreatment))
+            Assert.Equal("T86.01", Codes(f.sprDisease))
+        Finally
+            f.Close()
+            Unseed()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AReloadedDayIsUpdatedOnSaveAndItsClearedDiagnosesDeleted()
+        Seed()
+        Dim f = Open()
+        Try
+            EnterDay(f)
+            f.btnSave.PerformClick()
+            f.tabList.SelectedTabIndex = 1
+            DoubleClick(f.sprEndList, 0, 0)
+            Key(f.sprTreatment, Keys.Enter, 1, "일투", 2)
+            Raise(f.mnuSkAllDelete, "Click", f.mnuSkAllDelete, EventArgs.Empty)
+            f.btnSave.PerformClick()
+            Assert.Equal("1", TScalar("SELECT COUNT(*) FROM trustlist WHERE tl_chart = @Chart"))
+            Assert.Equal("T86A1:12000,T86A2:7000", TScalar("SELECT GROUP_CONCAT(tt_yscode, ':', tt_kumak ORDER BY tt_seq) FROM trusttreatment WHERE tt_chart = @Chart"))
+            Assert.Equal("1", TScalar("SELECT GROUP_CONCAT(td_dc) FROM trustdisease WHERE td_chart = @Chart"))
+        Finally
+            f.Close()
+            Unseed()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AnEarlierDayIsCopiedFromTheHistoryWithItsDoseAndLinesNumberedAfterThoseOnTheDay()
+        Seed()
+        Dim f = Open()
+        Try
+            csComboSet(f.cmbDpCode, "T86")
+            Key(f.sprTreatment, Keys.Enter, 0, "코드", "T86A1")
+            Key(f.sprTreatment, Keys.Enter, 0, "일투", 2)
+            Key(f.sprDisease, Keys.Enter, 0, "코드", "T8601")
+            f.btnSave.PerformClick()
+            f.Close()
+            f = Open("20261111")
+            csComboSet(f.cmbDpCode, "T86")
+            Key(f.sprTreatment, Keys.Enter, 0, "코드", "T86A2")
+            DoubleClick(f.sprHistory, Enumerable.Range(0, f.sprHistory.Sheets(0).RowCount).First(Function(i) Cell(f.sprHistory, i, "구분") = "0"), 0)
+            Assert.Equal("T86A2,T86A1", Codes(f.sprTreatment))
+            Assert.Equal("T86.01", Codes(f.sprDisease))
+            Assert.Equal("2.0000", Cell(f.sprTreatment, 1, "일투"))
+            Assert.Equal("24000", Cell(f.sprTreatment, 1, "금액"))
+            Assert.Equal("1,2", Cell(f.sprTreatment, 0, "Seq") & "," & Cell(f.sprTreatment, 1, "Seq"))
+        Finally
+            f.Close()
+            Unseed()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AnEdiCodeTypedIsReplacedByTheLocalCodeThatCarriesIt()
+        Seed()
+        Dim f = Open()
+        Try
+            csComboSet(f.cmbDpCode, "T86")
+            Key(f.sprTreatment, Keys.Enter, 0, "코드", "T86YAK001")
+            Assert.Equal("T86Y1", Codes(f.sprTreatment))
+            Assert.Equal("위탁약", Cell(f.sprTreatment, 0, "명칭"))
         Finally
             f.Close()
             Unseed()
