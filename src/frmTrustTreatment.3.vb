@@ -95,12 +95,14 @@ Partial Public Class frmTrustTreatment
             ' Only a new record (Auto = 0) whose stored admission date is later than the visit
             ' date gets its admission date looked up again.
             If Trim(otlR.Ibymd) > Trim(otlR.Ymd) Then
-                otlR.Ibymd = ibwonDateSeek(otlR.Chart, otlR.Ymd)
-                If Trim(otlR.Ibymd) = "" Then
+                ' A day with no admission leaves the record's own admission date as it was.
+                Dim Ibymd As String = ibwonDateSeek(otlR.Chart, otlR.Ymd)
+                If Trim(Ibymd) = "" Then
                     MsgBox("해당일자에 입원기록이 없습니다.!!", vbInformation, "예 시 회 사 (주)")
                     formLoaded = True
                     Exit Sub
                 End If
+                otlR.Ibymd = Ibymd
             End If
         End If
         otlR.Symd = ichStartymdSeek(ttlR.Chart, ttlR.Ibymd, ttlR.Yuhyung, ttlR.Ymd)

@@ -551,4 +551,48 @@ Public Class TrustTests
             Unseed()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub ADayBeforeTheAdmissionIsRefusedAndTheDateCanThenBeChanged()
+        Seed()
+        Dim f As frmTrustTreatment = Nothing, shown As String = ""
+        Try
+            Answering(Sub(m)
+                          shown = MsgText(m)
+                          Press(m, "OK")
+                      End Sub, Sub() f = Open("20261020"))
+            Assert.Equal("해당일자에 입원기록이 없습니다.!!", shown)
+            f.dtpYmd.Value = "2026-11-10"
+            Application.DoEvents()
+            Assert.Equal(TChart, Trim(f.txtChart.Text))
+            Assert.Equal("2026-11-01", Trim(f.txtIbymd.Text))
+        Finally
+            f?.Close()
+            Unseed()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TheGuChoicesFollowTheInsuranceType()
+        Seed()
+        Dim f As frmTrustTreatment = Nothing
+        Dim choices = Function() As String
+                          csComboSet(f.cmbDpCode, "T86")
+                          Key(f.sprTreatment, Keys.Enter, 0, "코드", "T86A1")
+                          Raise(f.sprTreatment, "CellClick", f.sprTreatment, New CellClickEventArgs(0, 2, 0, 0, MouseButtons.Left, False, False))
+                          Dim ct = CType(f.sprTreatment.Sheets(0).Cells(0, 2).CellType, GrapeCity.Win.Spread.InputMan.CellType.GcComboBoxCellType)
+                          Return String.Join("", ct.Items.Select(Function(i) Strings.Left(i.SubItems(0) & "", 1)))
+                      End Function
+        Try
+            f = Open()
+            Assert.Equal("01235689", choices())
+            f.Close()
+            DpExecute(myCon, "UPDATE ich SET ch_yuhyung = '04' WHERE ch_chart = @Chart", New With {.Chart = TChart}, WSREC.DBDir)
+            f = Open()
+            Assert.Equal("012356" & "89ABDE", choices())
+        Finally
+            f?.Close()
+            Unseed()
+        End Try
+    End Sub
 End Class
