@@ -59,6 +59,7 @@ Partial Public Class frmTrustTreatment
             If Trim(ottR.Gu) >= "1" Then .Cells(Row, ics("G")).Value = ottR.Gu
             .Cells(Row, ics("일투")).Value = ottR.Ilto
             .Cells(Row, ics("D")).Value = ottR.Haesu
+            .Cells(Row, ics("일회투약")).Value = ottR.hToyak
             .Cells(Row, ics("총")).Value = ottR.Chongto
             .Cells(Row, ics("단가")).Value = ottR.Danga
             .Cells(Row, ics("금액")).Value = ottR.Kumak

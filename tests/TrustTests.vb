@@ -503,7 +503,8 @@ Public Class TrustTests
             Raise(f.mnuSkAllDelete, "Click", f.mnuSkAllDelete, EventArgs.Empty)
             f.btnSave.PerformClick()
             Assert.Equal("1", TScalar("SELECT COUNT(*) FROM trustlist WHERE tl_chart = @Chart"))
-            Assert.Equal("T86A1:12000,T86A2:7000", TScalar("SELECT GROUP_CONCAT(tt_yscode, ':', tt_kumak ORDER BY tt_seq) FROM trusttreatment WHERE tt_chart = @Chart"))
+            Assert.Equal("T86A1:1:12000,T86A2:2:7000", TScalar("SELECT GROUP_CONCAT(tt_yscode, ':', tt_htoyak, ':', tt_kumak ORDER BY tt_seq) FROM trusttreatment WHERE tt_chart = @Chart"))
+            Assert.Equal("1", LibFixture.Scalar("SELECT COUNT(*) FROM " & WSREC.JinryoDir & "01.jr202611 WHERE jr_chart = @Chart", New With {.Chart = TChart}))
             Assert.Equal("1", TScalar("SELECT GROUP_CONCAT(td_dc) FROM trustdisease WHERE td_chart = @Chart"))
         Finally
             f.Close()
