@@ -161,6 +161,11 @@ Public Class PluginScreenTests
             detail = Application.OpenForms.Cast(Of Form).Single(Function(f) f.Text = "진료비내역서")
             Assert.Contains("T83AD 시험환자", Find(Of Label)(detail).Single().Text)
             Assert.Contains("합계 12,000 (본인부담 3,600", Find(Of Label)(detail).Single().Text)
+            detail.Close()
+            ' The batch screen's 조회 ▾ 진료비세부내역서, for the admission's period (its discharge day "" = today).
+            modPaymentBatchWork.callAccountDetail(usr, "01", "1", "T83AD", "04", Format(Now, "yyyyMM") & "01", "")
+            detail = Application.OpenForms.Cast(Of Form).Single(Function(f) f.Text = "진료비내역서")
+            Assert.Equal(1, Find(Of DataGridView)(detail).Single().Rows.Count)
         Finally
             detail?.Close() : frm?.Close()
             Leave("T83AD")
