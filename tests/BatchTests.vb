@@ -1,0 +1,59 @@
+Imports pelnodexModCommon.modCommon
+
+' 입원환자수납 (frmPaymentBatchWork) and its child screens, run from the start on patients of their own.
+Public Class BatchTests
+
+    Private Shared ReadOnly Nov As New Date(2026, 11, 15)
+
+    <Fact>
+    Public Sub TheWorkScreenListsTheInpatientAndCalculatesItsMonth()
+        Dim itAuto = Admit("T87T01")
+        Dim frm = WorkOn("T87T01", Nov)
+        Try
+            Assert.Equal("T87T01", frm.txtChart.Text)
+            Dim texts = Said(Sub() Fire(frm, "btnOneGaesan_Click"))
+            Assert.Equal({"계산이 완료되었습니다."}, texts)
+            Dim p = New With {itAuto}
+            Assert.Equal("1500000", Scalar("SELECT snb_restkumak FROM snbatch WHERE snb_itauto = @itAuto AND snb_ym = '202611'", p))
+            Assert.Equal(1, frm.sprBatch0.Sheets(0).RowCount)
+            ' The same month again is refused with the code's own message.
+            Assert.Equal({"해당월에 계산된 내역이 이미 존재합니다."}, Said(Sub() Fire(frm, "btnOneGaesan_Click")))
+        Finally
+            frm.Close() : Forget("T87T01")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ALumpPaymentIsSpreadOverTheBillsAndSavedAsAReceipt()
+        Dim itAuto = Admit("T87T02")
+        Dim frm = WorkOn("T87T02", Nov)
+        Try
+            Said(Sub() Fire(frm, "btnOneGaesan_Click"))
+            frm.txtCashKumak.Text = "1000000"
+            Fire(frm, "txtCashKumak_Leave", sender:=frm.txtCashKumak)
+            Assert.True(CBool(frm.sprBatch0.Sheets(0).Cells(0, 0).Value))
+            Dim texts = Said(Sub() Fire(frm, "btnSunap_Click", sender:=frm.btnSunap), DialogResult.No)
+            Dim p = New With {itAuto}
+            Assert.Equal("500000|1", Scalar("SELECT CONCAT(snb_restkumak, '|', snb_check) FROM snbatch WHERE snb_itauto = @itAuto", p))
+            Assert.Equal("1000000|500000", Scalar("SELECT CONCAT(sn_cash + sn_cashyongkumak, '|', sn_notnapbu) FROM sn2026 WHERE sn_jauto = @itAuto", p))
+            Assert.Equal("1000000", Scalar("SELECT snbl_cashkumak + snbl_cashyongkumak FROM snbatchlist JOIN snbatch ON snbl_snbauto = snb_auto WHERE snb_itauto = @itAuto", p))
+        Finally
+            frm.Close() : Forget("T87T02")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub MoreThanIsOwedIsRefusedAndTheBoxCleared()
+        Admit("T87T03")
+        Dim frm = WorkOn("T87T03", Nov)
+        Try
+            Said(Sub() Fire(frm, "btnOneGaesan_Click"))
+            frm.txtCashKumak.Text = "1500001"
+            Assert.Equal({"수납금액이 미납금액보다 더 큽니다"}, Said(Sub() Fire(frm, "txtCashKumak_Leave", sender:=frm.txtCashKumak)).Select(Function(t) t.TrimEnd("."c, "!"c)))
+            Assert.Equal("", frm.txtCashKumak.Text)
+        Finally
+            frm.Close() : Forget("T87T03")
+        End Try
+    End Sub
+
+End Class
