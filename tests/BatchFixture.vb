@@ -55,13 +55,14 @@ Friend Module BatchFixture
         End Try
     End Sub
 
-    ' Runs act answering each message box with reply (when it offers it, else OK); returns the texts shown.
-    Function Said(act As Action, Optional reply As DialogResult = DialogResult.Yes) As List(Of String)
+    ' Runs act answering each message box Yes (OK), or No when its text starts with one of noTo; returns the texts shown.
+    Function Said(act As Action, ParamArray noTo() As String) As List(Of String)
         Dim texts As New List(Of String)
         Answering(Sub(f)
                       Dim fld = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
-                      texts.Add(If(fld Is Nothing, f.Text, fld.GetValue(f) & ""))
-                      f.DialogResult = If(Find(Of Button)(f).Count = 1, DialogResult.OK, reply)
+                      Dim text = If(fld Is Nothing, f.Text, fld.GetValue(f) & "")
+                      texts.Add(text)
+                      f.DialogResult = If(Find(Of Button)(f).Count = 1, DialogResult.OK, If(noTo.Any(Function(n) text.StartsWith(n)), DialogResult.No, DialogResult.Yes))
                   End Sub, act)
         Return texts
     End Function

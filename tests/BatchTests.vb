@@ -32,7 +32,7 @@ Public Class BatchTests
             frm.txtCashKumak.Text = "1000000"
             Fire(frm, "txtCashKumak_Leave", sender:=frm.txtCashKumak)
             Assert.True(CBool(frm.sprBatch0.Sheets(0).Cells(0, 0).Value))
-            Dim texts = Said(Sub() Fire(frm, "btnSunap_Click", sender:=frm.btnSunap), DialogResult.No)
+            Assert.Empty(Said(Sub() Fire(frm, "btnSunap_Click", sender:=frm.btnSunap)))
             Dim p = New With {itAuto}
             Assert.Equal("500000|1", Scalar("SELECT CONCAT(snb_restkumak, '|', snb_check) FROM snbatch WHERE snb_itauto = @itAuto", p))
             Assert.Equal("1000000|500000", Scalar("SELECT CONCAT(sn_cash + sn_cashyongkumak, '|', sn_notnapbu) FROM sn2026 WHERE sn_jauto = @itAuto", p))
@@ -53,6 +53,49 @@ Public Class BatchTests
             Assert.Equal("", frm.txtCashKumak.Text)
         Finally
             frm.Close() : Forget("T87T03")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ACarePaymentIsSavedWithItsReceiptRow()
+        Dim itAuto = Admit("T87T04", care:=300000)
+        Dim frm = WorkOn("T87T04", Nov)
+        Try
+            Said(Sub() Fire(frm, "btnOneGaesan_Click"))
+            frm.tabBatch.SelectedTabIndex = 1 : Application.DoEvents()
+            frm.txtCareKumak0.Text = "100000"
+            Fire(frm, "txtCareKumak0_Leave", sender:=frm.txtCareKumak0)
+            Assert.Empty(Said(Sub() Fire(frm, "btnSunap_Click", sender:=frm.btnSunap)))
+            Dim p = New With {itAuto, .chart = "T87T04"}
+            Assert.Equal("200000|1", Scalar("SELECT CONCAT(snb_carerest, '|', snb_carecheck) FROM snbatch WHERE snb_itauto = @itAuto", p))
+            Assert.Equal("90|100000", Scalar("SELECT CONCAT(gb_gubun, '|', gb_inkumak) FROM gb WHERE gb_chart = @chart", p))
+        Finally
+            frm.Close() : Forget("T87T04")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AnAdvanceIsTakenAndRefundedWhole()
+        Dim itAuto = Admit("T87T05")
+        Dim frm = WorkOn("T87T05", Nov)
+        Try
+            frm.cmbSunapgu.Text = "7 선납금액"
+            frm.txtCashKumak.Text = "300000"
+            ' An advance is taken as a cash receipt, approved through the terminal.
+            Dim texts = Said(Sub() Fire(frm, "btnSunap_Click", sender:=frm.btnSunap))
+            Assert.StartsWith("총진료비가 10만원 이상이면 현금영수증을", texts(0))
+            Assert.StartsWith("정상적으로 승인되었습니다.", texts(1))
+            Dim p = New With {itAuto, .chart = "T87T05"}
+            Assert.Equal("1|300000", Scalar("SELECT CONCAT(snbm_kind, '|', snbm_depositkumak) FROM snbatchmoney WHERE snbm_chart = @chart AND snbm_section = '0'", p))
+            frm.Close()
+            frm = WorkOn("T87T05", Nov)
+            Assert.Equal("300,000", frm.txtAdvanceKumak.Text)
+            texts = Said(Sub() Fire(frm, "lblAdvance_Click"), "영수증을")
+            Assert.Equal({"선납금액을 전부 환불하겠습니까?", "영수증을 출력하시겠습니까?"}, texts)
+            Assert.Equal("5|300000", Scalar("SELECT CONCAT(sn_sunapgu, '|', sn_cash) FROM sn2026 WHERE sn_chart = @chart AND sn_chamgo = '선납금 환불'", p))
+            Assert.Equal("0", Scalar("SELECT snbm_depositrest FROM snbatchmoney WHERE snbm_chart = @chart AND snbm_section = '0'", p))
+        Finally
+            frm.Close() : Forget("T87T05")
         End Try
     End Sub
 
