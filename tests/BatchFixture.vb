@@ -6,15 +6,39 @@ Imports pelnodexVarSetup.clsVarSetup
 ' the events would run them, each message box answered and its text kept.
 Friend Module BatchFixture
 
-    Function Admit(chart As String, Optional engage As Double = 1500000, Optional care As Double = 0) As Integer
+    Function Admit(chart As String, Optional engage As Double = 1500000, Optional care As Double = 0, Optional terms As Boolean = True) As Integer
         Start()
         Forget(chart)
         Dim p = New With {chart, engage, care, .day = Math.Round(engage / 30), .cday = Math.Round(care / 30)}
         DpExecute(myCon, "INSERT INTO wj (wj_chart, wj_suname, wj_sex, wj_birthday, wj_jumin) VALUES (@chart, '배치시험', '1', '19450305', '4503051234567')", p, WSREC.DBDir)
         DpExecute(myCon, "INSERT INTO it (it_chart, it_suname, it_sex, it_birthday, it_bscode, it_ibymd, it_jinchal, it_gubun, it_teymd) VALUES (@chart, '배치시험', '1', '19450305', '301', '20261101', '01', '', '')", p, WSREC.DBDir)
         DpExecute(myCon, "INSERT INTO ich (ch_chart, ch_ibymd, ch_itauto, ch_kwamok, ch_saup, ch_startymd, ch_yuhyung, ch_endymd, ch_jabo, ch_gubun) SELECT it_chart, it_ibymd, it_auto, '01', '01', it_ibymd, '01', '', '0', '0' FROM it WHERE it_chart = @chart", p, WSREC.DBDir)
-        DpExecute(myCon, "INSERT INTO snbaseinfo (sinfo_itauto, sinfo_chart, sinfo_ibymd, sinfo_ymd, sinfo_lastymd, sinfo_kind, sinfo_engagekumak, sinfo_engagedaykumak, sinfo_calmethod, sinfo_calday, sinfo_snday, sinfo_notcalculate, sinfo_carekumak, sinfo_caredaykumak) SELECT it_auto, it_chart, it_ibymd, it_ibymd, '99991231', '1', @engage, @day, '1', '31', '01', '1', @care, @cday FROM it WHERE it_chart = @chart", p, WSREC.DBDir)
+        If terms Then DpExecute(myCon, "INSERT INTO snbaseinfo (sinfo_itauto, sinfo_chart, sinfo_ibymd, sinfo_ymd, sinfo_lastymd, sinfo_kind, sinfo_engagekumak, sinfo_engagedaykumak, sinfo_calmethod, sinfo_calday, sinfo_snday, sinfo_notcalculate, sinfo_carekumak, sinfo_caredaykumak) SELECT it_auto, it_chart, it_ibymd, it_ibymd, '99991231', '1', @engage, @day, '1', '31', '01', '1', @care, @cday FROM it WHERE it_chart = @chart", p, WSREC.DBDir)
         Return CInt(Scalar("SELECT it_auto FROM it WHERE it_chart = @chart", p))
+    End Function
+
+    ' A discharged earlier stay (September 2026) with its own terms.
+    Sub Before(chart As String, engage As Double)
+        Dim p = New With {chart, engage, .day = Math.Round(engage / 30)}
+        DpExecute(myCon, "INSERT INTO it (it_chart, it_suname, it_sex, it_birthday, it_bscode, it_ibymd, it_jinchal, it_gubun, it_teymd) VALUES (@chart, '배치시험', '1', '19450305', '301', '20260901', '01', '2', '20260930')", p, WSREC.DBDir)
+        DpExecute(myCon, "INSERT INTO snbaseinfo (sinfo_itauto, sinfo_chart, sinfo_ibymd, sinfo_ymd, sinfo_lastymd, sinfo_kind, sinfo_engagekumak, sinfo_engagedaykumak, sinfo_calmethod, sinfo_calday, sinfo_snday) SELECT it_auto, it_chart, it_ibymd, it_ibymd, '99991231', '1', @engage, @day, '1', '31', '01' FROM it WHERE it_chart = @chart AND it_ibymd = '20260901'", p, WSREC.DBDir)
+    End Sub
+
+    ' The child screen a work-screen button opened.
+    Function Opened(Of T As Form)(frm As frmPaymentBatchWork, handler As String) As T
+        Fire(frm, handler)
+        Application.DoEvents()
+        Return Application.OpenForms.OfType(Of T).Single()
+    End Function
+
+    Function RowOf(spr As FarPoint.Win.Spread.FpSpread, chart As String) As Integer
+        With spr.Sheets(0)
+            Return Enumerable.Range(0, .RowCount).First(Function(i) Enumerable.Range(0, .ColumnCount).Any(Function(c) .Cells(i, c).Text = chart))
+        End With
+    End Function
+
+    Function Click(row As Integer, Optional col As Integer = 1) As FarPoint.Win.Spread.CellClickEventArgs
+        Return New FarPoint.Win.Spread.CellClickEventArgs(row, col, 0, 0, MouseButtons.Left, False, False)
     End Function
 
     Sub Forget(chart As String)
@@ -38,10 +62,7 @@ Friend Module BatchFixture
         frm.dtiYmd.Value = ymd
         frm.cmbSection.SelectedIndex = 4
         Application.DoEvents()
-        With frm.sprList.Sheets(0)
-            Dim r = Enumerable.Range(0, .RowCount).First(Function(i) Enumerable.Range(0, .ColumnCount).Any(Function(c) .Cells(i, c).Text = chart))
-            Fire(frm, "sprList_CellClick", New FarPoint.Win.Spread.CellClickEventArgs(r, 1, 0, 0, MouseButtons.Left, False, False))
-        End With
+        Fire(frm, "sprList_CellClick", Click(RowOf(frm.sprList, chart)))
         Return frm
     End Function
 

@@ -99,4 +99,48 @@ Public Class BatchTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub TermsAreSavedAndDeletedOnThePatientBaseScreen()
+        Dim itAuto = Admit("T87T06", terms:=False)
+        Dim work = WorkOn("T87T06", Nov)
+        Dim frm = Opened(Of frmPaymentBatchBase)(work, "btnPatientBase_Click")
+        Try
+            Fire(frm, "sprList_CellDoubleClick", Click(RowOf(frm.sprList, "T87T06")))
+            frm.cmbKind.SelectedIndex = 1
+            ' Without the monthly amount the code's own message refuses it.
+            Assert.Equal({"진료비 약정수납인경우는 약정금액(월약정금액)을 입력하여야 합니다.!!"}, Said(Sub() Fire(frm, "btnSave_Click")))
+            frm.txtEngageKumak.Text = "1500000"
+            Fire(frm, "txtMonth_Leave", sender:=frm.txtEngageKumak)
+            Assert.Empty(Said(Sub() Fire(frm, "btnSave_Click")))
+            Dim p = New With {itAuto}
+            Assert.Equal("20261101|1|1500000|50000", Scalar("SELECT CONCAT(sinfo_ymd, '|', sinfo_kind, '|', sinfo_engagekumak, '|', sinfo_engagedaykumak) FROM snbaseinfo WHERE sinfo_itauto = @itAuto", p))
+            Assert.Equal(1, frm.sprInfo.Sheets(0).RowCount)
+            Said(Sub() Fire(frm, "btnDelete_Click"))
+            Assert.Equal("", Scalar("SELECT 1 FROM snbaseinfo WHERE sinfo_itauto = @itAuto", p))
+        Finally
+            frm.Close() : work.Close() : Forget("T87T06")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ThePreviousAdmissionsTermsAreCopiedIntoTheInputs()
+        Dim itAuto = Admit("T87T07", terms:=False)
+        Before("T87T07", 1200000)
+        Dim work = WorkOn("T87T07", Nov)
+        Dim frm = Opened(Of frmPaymentBatchBase)(work, "btnPatientBase_Click")
+        Try
+            frm.sprList.Sheets(0).SetActiveCell(RowOf(frm.sprList, "T87T07"), 1)
+            Fire(frm, "이전입원수납_Click")
+            Assert.Equal(1200000.0, Val(Replace(frm.txtEngageKumak.Text, ",", "")))
+            Assert.Equal("2026-11-01", Format(frm.DateInput.Value, "yyyy-MM-dd"))
+            Assert.Empty(Said(Sub() Fire(frm, "btnSave_Click")))
+            Assert.Equal("20261101|1200000", Scalar("SELECT CONCAT(sinfo_ymd, '|', sinfo_engagekumak) FROM snbaseinfo WHERE sinfo_itauto = @itAuto", New With {itAuto}))
+            ' A patient with no earlier stay gets the code's message.
+            Forget("T87T07") : Admit("T87T07", terms:=False)
+            Assert.Equal({"이전 입원정보가 없습니다."}, Said(Sub() Fire(frm, "이전입원수납_Click")))
+        Finally
+            frm.Close() : work.Close() : Forget("T87T07")
+        End Try
+    End Sub
+
 End Class
