@@ -143,4 +143,29 @@ Public Class BatchTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub AnOpeningBalanceIsSavedAsAnInitialBillAndListedOnTheWorkScreen()
+        Dim itAuto = Admit("T87T08")
+        Dim work = WorkOn("T87T08", Nov)
+        Dim frm = Opened(Of frmPaymentBatchInitial)(work, "btnInitial_Click")
+        Try
+            Assert.Equal({"등록된 초기 미납금액이 없습니다.!!"}, Said(Sub() Fire(frm, "btnSave_Click")))
+            frm.dtpYmd.Value = New Date(2026, 11, 30)
+            Fire(frm, "sprList_CellDoubleClick", Click(RowOf(frm.sprList, "T87T08")))
+            With frm.sprInitial.Sheets(0)
+                Assert.Equal(1, .RowCount)
+                .Cells(0, .Columns("진료비").Index).Value = 250000
+            End With
+            Assert.Equal({"저장 되었습니다."}, Said(Sub() Fire(frm, "btnSave_Click")))
+            Dim p = New With {itAuto}
+            Assert.Equal("1|250000|20261101|20261130", Scalar("SELECT CONCAT(snb_initial, '|', snb_restkumak, '|', snb_fymd, '|', snb_lymd) FROM snbatch WHERE snb_itauto = @itAuto", p))
+            ' The work screen owes it: restKumakSeek counts the opening balance.
+            work.Close()
+            work = WorkOn("T87T08", Nov)
+            Assert.Equal("250,000", work.txtRestKumak.Text)
+        Finally
+            frm.Close() : work.Close() : Forget("T87T08")
+        End Try
+    End Sub
+
 End Class
