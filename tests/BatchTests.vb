@@ -1,0 +1,171 @@
+Imports pelnodexModCommon.modCommon
+
+' 입원환자수납 (frmPaymentBatchWork) and its child screens, run from the start on patients of their own.
+Public Class BatchTests
+
+    Private Shared ReadOnly Nov As New Date(2026, 11, 15)
+
+    <Fact>
+    Public Sub TheWorkScreenListsTheInpatientAndCalculatesItsMonth()
+        Dim itAuto = Admit("T87T01")
+        Dim frm = WorkOn("T87T01", Nov)
+        Try
+            Assert.Equal("T87T01", frm.txtChart.Text)
+            Dim texts = Said(Sub() Fire(frm, "btnOneGaesan_Click"))
+            Assert.Equal({"계산이 완료되었습니다."}, texts)
+            Dim p = New With {itAuto}
+            Assert.Equal("1500000", Scalar("SELECT snb_restkumak FROM snbatch WHERE snb_itauto = @itAuto AND snb_ym = '202611'", p))
+            Assert.Equal(1, frm.sprBatch0.Sheets(0).RowCount)
+            ' The same month again is refused with the code's own message.
+            Assert.Equal({"해당월에 계산된 내역이 이미 존재합니다."}, Said(Sub() Fire(frm, "btnOneGaesan_Click")))
+        Finally
+            frm.Close() : Forget("T87T01")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ALumpPaymentIsSpreadOverTheBillsAndSavedAsAReceipt()
+        Dim itAuto = Admit("T87T02")
+        Dim frm = WorkOn("T87T02", Nov)
+        Try
+            Said(Sub() Fire(frm, "btnOneGaesan_Click"))
+            frm.txtCashKumak.Text = "1000000"
+            Fire(frm, "txtCashKumak_Leave", sender:=frm.txtCashKumak)
+            Assert.True(CBool(frm.sprBatch0.Sheets(0).Cells(0, 0).Value))
+            Assert.Empty(Said(Sub() Fire(frm, "btnSunap_Click", sender:=frm.btnSunap)))
+            Dim p = New With {itAuto}
+            Assert.Equal("500000|1", Scalar("SELECT CONCAT(snb_restkumak, '|', snb_check) FROM snbatch WHERE snb_itauto = @itAuto", p))
+            Assert.Equal("1000000|500000", Scalar("SELECT CONCAT(sn_cash + sn_cashyongkumak, '|', sn_notnapbu) FROM sn2026 WHERE sn_jauto = @itAuto", p))
+            Assert.Equal("1000000", Scalar("SELECT snbl_cashkumak + snbl_cashyongkumak FROM snbatchlist JOIN snbatch ON snbl_snbauto = snb_auto WHERE snb_itauto = @itAuto", p))
+        Finally
+            frm.Close() : Forget("T87T02")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub MoreThanIsOwedIsRefusedAndTheBoxCleared()
+        Admit("T87T03")
+        Dim frm = WorkOn("T87T03", Nov)
+        Try
+            Said(Sub() Fire(frm, "btnOneGaesan_Click"))
+            frm.txtCashKumak.Text = "1500001"
+            Assert.Equal({"수납금액이 미납금액보다 더 큽니다"}, Said(Sub() Fire(frm, "txtCashKumak_Leave", sender:=frm.txtCashKumak)).Select(Function(t) t.TrimEnd("."c, "!"c)))
+            Assert.Equal("", frm.txtCashKumak.Text)
+        Finally
+            frm.Close() : Forget("T87T03")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ACarePaymentIsSavedWithItsReceiptRow()
+        Dim itAuto = Admit("T87T04", care:=300000)
+        Dim frm = WorkOn("T87T04", Nov)
+        Try
+            Said(Sub() Fire(frm, "btnOneGaesan_Click"))
+            frm.tabBatch.SelectedTabIndex = 1 : Application.DoEvents()
+            frm.txtCareKumak0.Text = "100000"
+            Fire(frm, "txtCareKumak0_Leave", sender:=frm.txtCareKumak0)
+            Assert.Empty(Said(Sub() Fire(frm, "btnSunap_Click", sender:=frm.btnSunap)))
+            Dim p = New With {itAuto, .chart = "T87T04"}
+            Assert.Equal("200000|1", Scalar("SELECT CONCAT(snb_carerest, '|', snb_carecheck) FROM snbatch WHERE snb_itauto = @itAuto", p))
+            Assert.Equal("90|100000", Scalar("SELECT CONCAT(gb_gubun, '|', gb_inkumak) FROM gb WHERE gb_chart = @chart", p))
+        Finally
+            frm.Close() : Forget("T87T04")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AnAdvanceIsTakenAndRefundedWhole()
+        Dim itAuto = Admit("T87T05")
+        Dim frm = WorkOn("T87T05", Nov)
+        Try
+            frm.cmbSunapgu.Text = "7 선납금액"
+            frm.txtCashKumak.Text = "300000"
+            ' An advance is taken as a cash receipt, approved through the terminal.
+            Dim texts = Said(Sub() Fire(frm, "btnSunap_Click", sender:=frm.btnSunap))
+            Assert.StartsWith("총진료비가 10만원 이상이면 현금영수증을", texts(0))
+            Assert.StartsWith("정상적으로 승인되었습니다.", texts(1))
+            Dim p = New With {itAuto, .chart = "T87T05"}
+            Assert.Equal("1|300000", Scalar("SELECT CONCAT(snbm_kind, '|', snbm_depositkumak) FROM snbatchmoney WHERE snbm_chart = @chart AND snbm_section = '0'", p))
+            frm.Close()
+            frm = WorkOn("T87T05", Nov)
+            Assert.Equal("300,000", frm.txtAdvanceKumak.Text)
+            texts = Said(Sub() Fire(frm, "lblAdvance_Click"), "영수증을")
+            Assert.Equal({"선납금액을 전부 환불하겠습니까?", "영수증을 출력하시겠습니까?"}, texts)
+            Assert.Equal("5|300000", Scalar("SELECT CONCAT(sn_sunapgu, '|', sn_cash) FROM sn2026 WHERE sn_chart = @chart AND sn_chamgo = '선납금 환불'", p))
+            Assert.Equal("0", Scalar("SELECT snbm_depositrest FROM snbatchmoney WHERE snbm_chart = @chart AND snbm_section = '0'", p))
+        Finally
+            frm.Close() : Forget("T87T05")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TermsAreSavedAndDeletedOnThePatientBaseScreen()
+        Dim itAuto = Admit("T87T06", terms:=False)
+        Dim work = WorkOn("T87T06", Nov)
+        Dim frm = Opened(Of frmPaymentBatchBase)(work, "btnPatientBase_Click")
+        Try
+            Fire(frm, "sprList_CellDoubleClick", Click(RowOf(frm.sprList, "T87T06")))
+            frm.cmbKind.SelectedIndex = 1
+            ' Without the monthly amount the code's own message refuses it.
+            Assert.Equal({"진료비 약정수납인경우는 약정금액(월약정금액)을 입력하여야 합니다.!!"}, Said(Sub() Fire(frm, "btnSave_Click")))
+            frm.txtEngageKumak.Text = "1500000"
+            Fire(frm, "txtMonth_Leave", sender:=frm.txtEngageKumak)
+            Assert.Empty(Said(Sub() Fire(frm, "btnSave_Click")))
+            Dim p = New With {itAuto}
+            Assert.Equal("20261101|1|1500000|50000", Scalar("SELECT CONCAT(sinfo_ymd, '|', sinfo_kind, '|', sinfo_engagekumak, '|', sinfo_engagedaykumak) FROM snbaseinfo WHERE sinfo_itauto = @itAuto", p))
+            Assert.Equal(1, frm.sprInfo.Sheets(0).RowCount)
+            Said(Sub() Fire(frm, "btnDelete_Click"))
+            Assert.Equal("", Scalar("SELECT 1 FROM snbaseinfo WHERE sinfo_itauto = @itAuto", p))
+        Finally
+            frm.Close() : work.Close() : Forget("T87T06")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ThePreviousAdmissionsTermsAreCopiedIntoTheInputs()
+        Dim itAuto = Admit("T87T07", terms:=False)
+        Before("T87T07", 1200000)
+        Dim work = WorkOn("T87T07", Nov)
+        Dim frm = Opened(Of frmPaymentBatchBase)(work, "btnPatientBase_Click")
+        Try
+            frm.sprList.Sheets(0).SetActiveCell(RowOf(frm.sprList, "T87T07"), 1)
+            Fire(frm, "이전입원수납_Click")
+            Assert.Equal(1200000.0, Val(Replace(frm.txtEngageKumak.Text, ",", "")))
+            Assert.Equal("2026-11-01", Format(frm.DateInput.Value, "yyyy-MM-dd"))
+            Assert.Empty(Said(Sub() Fire(frm, "btnSave_Click")))
+            Assert.Equal("20261101|1200000", Scalar("SELECT CONCAT(sinfo_ymd, '|', sinfo_engagekumak) FROM snbaseinfo WHERE sinfo_itauto = @itAuto", New With {itAuto}))
+            ' A patient with no earlier stay gets the code's message.
+            Forget("T87T07") : Admit("T87T07", terms:=False)
+            Assert.Equal({"이전 입원정보가 없습니다."}, Said(Sub() Fire(frm, "이전입원수납_Click")))
+        Finally
+            frm.Close() : work.Close() : Forget("T87T07")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AnOpeningBalanceIsSavedAsAnInitialBillAndListedOnTheWorkScreen()
+        Dim itAuto = Admit("T87T08")
+        Dim work = WorkOn("T87T08", Nov)
+        Dim frm = Opened(Of frmPaymentBatchInitial)(work, "btnInitial_Click")
+        Try
+            Assert.Equal({"등록된 초기 미납금액이 없습니다.!!"}, Said(Sub() Fire(frm, "btnSave_Click")))
+            frm.dtpYmd.Value = New Date(2026, 11, 30)
+            Fire(frm, "sprList_CellDoubleClick", Click(RowOf(frm.sprList, "T87T08")))
+            With frm.sprInitial.Sheets(0)
+                Assert.Equal(1, .RowCount)
+                .Cells(0, .Columns("진료비").Index).Value = 250000
+            End With
+            Assert.Equal({"저장 되었습니다."}, Said(Sub() Fire(frm, "btnSave_Click")))
+            Dim p = New With {itAuto}
+            Assert.Equal("1|250000|20261101|20261130", Scalar("SELECT CONCAT(snb_initial, '|', snb_restkumak, '|', snb_fymd, '|', snb_lymd) FROM snbatch WHERE snb_itauto = @itAuto", p))
+            ' The work screen owes it: restKumakSeek counts the opening balance.
+            work.Close()
+            work = WorkOn("T87T08", Nov)
+            Assert.Equal("250,000", work.txtRestKumak.Text)
+        Finally
+            frm.Close() : work.Close() : Forget("T87T08")
+        End Try
+    End Sub
+
+End Class
