@@ -76,7 +76,7 @@ Friend Module TrustFixture
     End Sub
 
     ' A protected On<name> of a control (a click as the mouse makes it).
-    Sub Fire(c As Object, name As String, e As EventArgs)
+    Sub RaiseOn(c As Object, name As String, e As EventArgs)
         c.GetType().GetMethod("On" & name, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
         Application.DoEvents()
     End Sub
@@ -85,7 +85,7 @@ Friend Module TrustFixture
     Sub PickFromPanel(panel As Control, code As String)
         Dim grd = Find(Of DataGridView)(panel).Single()
         Dim r = grd.Rows.Cast(Of DataGridViewRow).First(Function(x) Trim(x.Cells(0).Value & "") = code)
-        Fire(grd, "CellDoubleClick", New DataGridViewCellEventArgs(0, r.Index))
+        RaiseOn(grd, "CellDoubleClick", New DataGridViewCellEventArgs(0, r.Index))
     End Sub
 
     Sub DoubleClick(spr As FpSpread, r As Integer, c As Integer)
@@ -220,7 +220,7 @@ Public Class TrustTests
                           Dim grd = Find(Of DataGridView)(m).Single()
                           grd.CurrentCell = grd.Rows.Cast(Of DataGridViewRow).First(Function(x) x.Cells(0).Value & "" = "T86").Cells(0)
                           Find(Of Button)(m).Single().PerformClick()
-                      End Sub, Sub() Fire(f.lblDpCode, "Click", EventArgs.Empty))
+                      End Sub, Sub() RaiseOn(f.lblDpCode, "Click", EventArgs.Empty))
             Assert.Equal("T86", pelnodexModCommon.csCombo.SelectedValue(f.cmbDpCode, 0))
         Finally
             f.Close()
