@@ -12,7 +12,7 @@ need() { for p in "$@"; do dpkg -s "$p" >/dev/null 2>&1 || echo "$p"; done; }
 packages() {
   local missing
   missing=$(need mono-devel libmono-system-windows-forms4.0-cil xvfb xauth x11-utils mariadb-server mariadb-client \
-    fonts-nanum cups printer-driver-cups-pdf)
+    fonts-nanum cups printer-driver-cups-pdf poppler-utils)
   if [ -n "$missing" ]; then
     apt-get update -qq
     DEBIAN_FRONTEND=noninteractive apt-get install -y -qq --no-install-recommends $missing >/dev/null
