@@ -1,0 +1,91 @@
+Imports System.Reflection
+Imports pelnodexModCommon.modCommon
+
+' The receipt tests' data: a patient (wj, bh), an outpatient visit on YMD (jinryo01.jr<yyyyMM>) and its
+' charge lines (trustlist/trusttreatment: 진찰료 17,000 covered at 30% and a 20,000 non-covered test),
+' removed again with every receipt row of the chart.
+Friend Module ReceiptFixture
+
+    Public Const YMD As String = "20261215"
+
+    Sub Seed(chart As String)
+        Start()
+        Clean(chart)
+        Dim p = New With {.Chart = chart, .Ymd = YMD}
+        DpExecute(myCon, "INSERT INTO wj (wj_chart, wj_suname, wj_sex, wj_birthday, wj_jumin, wj_fymd) VALUES (@Chart, '수납시험', '1', '19800101', '8001011234567', @Ymd)", p, WSREC.DBDir)
+        DpExecute(myCon, "INSERT INTO bh (bh_chart, bh_chymd, bh_jongbl, bh_yuhyung) VALUES (@Chart, '20260101', '1', '04')", p, WSREC.DBDir)
+        TableCreate(myCon, "", "jinryo01", "jr" & Left(YMD, 6))
+        DpExecute(myCon, "INSERT INTO jr" & Left(YMD, 6) & " (jr_saup, jr_weibgu, jr_chart, jr_yuhyung, jr_jinchal, jr_ymd, jr_suname, jr_sex, jr_age, jr_kwamok, jr_jongbl, jr_dc, jr_jumin)" &
+                  " VALUES ('01', '2', @Chart, '04', '01', @Ymd, '수납시험', '1', 46, '01', '1', '', '8001011234567')", p, "jinryo01")
+        DpExecute(myCon, "INSERT INTO trustlist (tl_saup, tl_chart, tl_yuhyung, tl_jinchal, tl_ymd, tl_suname, tl_dc) VALUES ('01', @Chart, '04', '01', @Ymd, '수납시험', '')", p, WSREC.DBDir)
+        DpExecute(myCon, "INSERT INTO trusttreatment (tt_tlauto, tt_chart, tt_ymd, tt_dup, tt_seq, tt_yscode, tt_ysmyung, tt_gu, tt_ilto, tt_haesu, tt_chongto, tt_danga, tt_hcode, tt_mcode, tt_dc)" &
+                  " SELECT tl_auto, @Chart, @Ymd, 1, 1, 'AA154', '초진진찰료', '0', 1, 1, 1, 17000, '01', '01', '' FROM trustlist WHERE tl_chart = @Chart UNION ALL" &
+                  " SELECT tl_auto, @Chart, @Ymd, 1, 2, 'R81X1', '비급여검사', '2', 1, 1, 1, 20000, '09', '01', '' FROM trustlist WHERE tl_chart = @Chart", p, WSREC.DBDir)
+    End Sub
+
+    Sub Clean(chart As String)
+        Dim p = New With {.Chart = chart}, yy As String = Left(YMD, 4)
+        TableCreate(myCon, "sunap", WSREC.DBDir, "sn" & yy, "st" & yy, "sl" & yy)
+        DpExecute(myCon, "DELETE st, sl FROM sn" & yy & " JOIN st" & yy & " st ON st_snauto = sn_auto LEFT JOIN sl" & yy & " sl ON sl_snauto = sn_auto WHERE sn_chart = @Chart", p, WSREC.DBDir)
+        For Each sql In {"DELETE FROM sn" & yy & " WHERE sn_chart = @Chart", "DELETE FROM wj WHERE wj_chart = @Chart", "DELETE FROM bh WHERE bh_chart = @Chart",
+                         "DELETE FROM misu WHERE ms_chart = @Chart", "DELETE FROM cash WHERE ca_chart = @Chart", "DELETE FROM card WHERE cd_chart = @Chart",
+                         "DELETE FROM tongjang WHERE tj_chart = @Chart", "DELETE FROM trusttreatment WHERE tt_chart = @Chart", "DELETE FROM trustlist WHERE tl_chart = @Chart"}
+            DpExecute(myCon, sql, p, WSREC.DBDir)
+        Next
+        If TableExist(myCon, "", "jinryo01", "jr" & Left(YMD, 6)) Then DpExecute(myCon, "DELETE FROM jr" & Left(YMD, 6) & " WHERE jr_chart = @Chart", p, "jinryo01")
+    End Sub
+
+    ' Runs a member the form's events would run (its handlers are Private).
+    Function Run(o As Object, name As String, ParamArray args() As Object) As Object
+        Return o.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(o, args)
+    End Function
+
+    ' A message box's text (Mono's MessageBoxForm keeps it in msgbox_text), recorded, and answered with the button.
+    Function Reply(f As Form, said As List(Of String), Optional answer As DialogResult = DialogResult.Yes) As Boolean
+        Dim fi = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+        If fi Is Nothing Then Return False
+        said.Add(fi.GetValue(f) & "")
+        Dim btns = Find(Of Button)(f)
+        Dim b = If(btns.FirstOrDefault(Function(x) x.DialogResult = answer), btns.FirstOrDefault(Function(x) x.DialogResult = DialogResult.OK))
+        b.PerformClick()
+        Return True
+    End Function
+
+    ' The start's receipt screen for the chart on YMD, the visit double-clicked in frmReceipInjuk.
+    Function OpenReceipt(chart As String) As frmYongsu
+        Dim f As frmYongsu = Nothing, said As New List(Of String)
+        Answering(Sub(d)
+                      If Reply(d, said) Then Exit Sub
+                      Run(d, "sprWereList_CellDoubleClick", d, New FarPoint.Win.Spread.CellClickEventArgs(0, 0, 0, 0, MouseButtons.Left, False, False))
+                  End Sub, Sub() f = CType(modStart.ReceiptScreen(chart, YMD), frmYongsu))
+        f.Show() : Application.DoEvents()
+        Return f
+    End Function
+
+    ' An amount typed into sprKumak's 양방 column and Enter pressed.
+    Sub Enter(f As frmYongsu, rowTag As String, kumak As Double)
+        Dim s = f.sprKumak.ActiveSheet
+        s.SetActiveCell(s.Rows(rowTag).Index, s.Columns("양방").Index)
+        s.Cells(s.Rows(rowTag).Index, s.Columns("양방").Index).Value = kumak
+        Run(f, "keyEvents")
+    End Sub
+
+    Function Cell(f As frmYongsu, rowTag As String) As Double
+        Dim s = f.sprKumak.ActiveSheet
+        Return myVal(s.Cells(s.Rows(rowTag).Index, s.Columns("양방").Index).Value)
+    End Function
+
+    ' Calculated, paid with card 10,000, cash receipt 5,000, cash 8,000, discount 1,000 (04), unpaid 1,100 (02)
+    ' and the bank deposit, and saved (the cash-receipt approval answered); returns the receipt's sn_auto.
+    Function SavedReceipt(f As frmYongsu, said As List(Of String)) As Double
+        f.cmdCalculation.PerformClick()
+        Enter(f, "카드", 10000) : Enter(f, "현금영수증", 5000) : Enter(f, "현금", 8000) : Enter(f, "할인금액", 1000)
+        Dim s = f.sprKumak.ActiveSheet
+        s.Cells(s.Rows("할인사유").Index, s.Columns("양방").Index).Value = "04 기타할인"
+        s.Cells(s.Rows("미수사유").Index, s.Columns("양방").Index).Value = "02 분할납부"
+        f.chkBank.Checked = True : f.txtPerson.Text = "HONG"
+        Answering(Sub(d) Reply(d, said), Sub() f.cmdSave.PerformClick())
+        Return myVal(Scalar("SELECT MAX(sn_auto) FROM sn" & Left(YMD, 4) & " WHERE sn_chart = @Chart", New With {.Chart = f.billR.Chart}))
+    End Function
+
+End Module
