@@ -1,5 +1,6 @@
 Imports System.Reflection
 Imports pelnodexModCommon.modCommon
+Imports pelnodexVarSetup.clsVarSetup
 
 ' The receipt tests' data: a patient (wj, bh), an outpatient visit on YMD (jinryo01.jr<yyyyMM>) and its
 ' charge lines (trustlist/trusttreatment: 진찰료 17,000 covered at 30% and a 20,000 non-covered test),
@@ -9,6 +10,7 @@ Friend Module ReceiptFixture
     Public Const YMD As String = "20261215"
 
     Sub Seed(chart As String)
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("ko-KR")
         Start()
         Clean(chart)
         Dim p = New With {.Chart = chart, .Ymd = YMD}
@@ -27,10 +29,10 @@ Friend Module ReceiptFixture
         Dim p = New With {.Chart = chart}, yy As String = Left(YMD, 4)
         TableCreate(myCon, "sunap", WSREC.DBDir, "sn" & yy, "st" & yy, "sl" & yy)
         DpExecute(myCon, "DELETE st, sl FROM sn" & yy & " JOIN st" & yy & " st ON st_snauto = sn_auto LEFT JOIN sl" & yy & " sl ON sl_snauto = sn_auto WHERE sn_chart = @Chart", p, WSREC.DBDir)
-        For Each sql In {"DELETE FROM sn" & yy & " WHERE sn_chart = @Chart", "DELETE FROM wj WHERE wj_chart = @Chart", "DELETE FROM bh WHERE bh_chart = @Chart",
-                         "DELETE FROM misu WHERE ms_chart = @Chart", "DELETE FROM cash WHERE ca_chart = @Chart", "DELETE FROM card WHERE cd_chart = @Chart",
+        For Each q As String In {"DELETE FROM sn" & yy & " WHERE sn_chart = @Chart", "DELETE FROM wj WHERE wj_chart = @Chart", "DELETE FROM bh WHERE bh_chart = @Chart",
+                         "DELETE FROM misu WHERE ms_chart = @Chart", "DELETE FROM cash WHERE ca_chart = @Chart", "DELETE FROM card WHERE ca_chart = @Chart",
                          "DELETE FROM tongjang WHERE tj_chart = @Chart", "DELETE FROM trusttreatment WHERE tt_chart = @Chart", "DELETE FROM trustlist WHERE tl_chart = @Chart"}
-            DpExecute(myCon, sql, p, WSREC.DBDir)
+            DpExecute(myCon, q, p, WSREC.DBDir)
         Next
         If TableExist(myCon, "", "jinryo01", "jr" & Left(YMD, 6)) Then DpExecute(myCon, "DELETE FROM jr" & Left(YMD, 6) & " WHERE jr_chart = @Chart", p, "jinryo01")
     End Sub
@@ -45,22 +47,27 @@ Friend Module ReceiptFixture
         Dim fi = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
         If fi Is Nothing Then Return False
         said.Add(fi.GetValue(f) & "")
-        Dim btns = Find(Of Button)(f)
-        Dim b = If(btns.FirstOrDefault(Function(x) x.DialogResult = answer), btns.FirstOrDefault(Function(x) x.DialogResult = DialogResult.OK))
-        b.PerformClick()
+        Dim bi = f.GetType().GetField("msgbox_buttons", BindingFlags.NonPublic Or BindingFlags.Instance)
+        f.DialogResult = If(bi IsNot Nothing AndAlso CType(bi.GetValue(f), MessageBoxButtons) = MessageBoxButtons.OK, DialogResult.OK, answer)
         Return True
     End Function
 
-    ' The start's receipt screen for the chart on YMD, the visit double-clicked in frmReceipInjuk.
+    ' The start's receipt screen (admin signed in) for the chart on YMD, the visit double-clicked in frmReceipInjuk.
     Function OpenReceipt(chart As String) As frmYongsu
-        Dim f As frmYongsu = Nothing, said As New List(Of String)
+        Dim f As frmYongsu = Nothing, said As New List(Of String), usr As New userRecord
+        modStart.SignIn("admin", usr)
         Answering(Sub(d)
                       If Reply(d, said) Then Exit Sub
                       Run(d, "sprWereList_CellDoubleClick", d, New FarPoint.Win.Spread.CellClickEventArgs(0, 0, 0, 0, MouseButtons.Left, False, False))
-                  End Sub, Sub() f = CType(modStart.ReceiptScreen(chart, YMD), frmYongsu))
+                  End Sub, Sub() f = CType(modStart.OpenScreen(New List(Of String) From {"receipt", chart, YMD}, usr), frmYongsu))
         f.Show() : Application.DoEvents()
         Return f
     End Function
+
+    ' 계산 pressed, any message answered and recorded.
+    Sub Calculate(f As frmYongsu, said As List(Of String))
+        Answering(Sub(d) Reply(d, said), Sub() f.cmdCalculation.PerformClick())
+    End Sub
 
     ' An amount typed into sprKumak's 양방 column and Enter pressed.
     Sub Enter(f As frmYongsu, rowTag As String, kumak As Double)
@@ -78,7 +85,7 @@ Friend Module ReceiptFixture
     ' Calculated, paid with card 10,000, cash receipt 5,000, cash 8,000, discount 1,000 (04), unpaid 1,100 (02)
     ' and the bank deposit, and saved (the cash-receipt approval answered); returns the receipt's sn_auto.
     Function SavedReceipt(f As frmYongsu, said As List(Of String)) As Double
-        f.cmdCalculation.PerformClick()
+        Calculate(f, said)
         Enter(f, "카드", 10000) : Enter(f, "현금영수증", 5000) : Enter(f, "현금", 8000) : Enter(f, "할인금액", 1000)
         Dim s = f.sprKumak.ActiveSheet
         s.Cells(s.Rows("할인사유").Index, s.Columns("양방").Index).Value = "04 기타할인"

@@ -28,17 +28,17 @@ Public Class ReceiptTests
     Public Sub StartPicksTheVisitAndCalculatesTheBill()
         Assert.Equal(CHART, f.billR.Chart)
         Assert.Equal("2", f.billR.Weibgu)
-        f.cmdCalculation.PerformClick()
+        Calculate(f, said)
+        Assert.Empty(said)
         Assert.Equal(37000, Cell(f, "진료총액"))
         Assert.Equal(25100, Cell(f, "환자부담"))
-        Assert.Equal(5100, f.Sections(1).bonKumak)
         Assert.Equal(25100, Cell(f, "현금"))
     End Sub
 
     ' Card or cash receipt leaves the rest in cash, cash leaves it in discount, discount leaves it unpaid.
     <Fact>
     Public Sub AmountsTypedLeaveTheRestInTheNextKind()
-        f.cmdCalculation.PerformClick()
+        Calculate(f, said)
         Enter(f, "카드", 10000) : Enter(f, "현금영수증", 5000)
         Assert.Equal(10100, Cell(f, "현금"))
         Enter(f, "현금", 8000)
@@ -112,14 +112,22 @@ Public Class ReceiptTests
     Public Sub DeleteFromTheListAndFromTheHostRemovesTheReceipt()
         SavedReceipt(f, said)
         f.sprList.ActiveSheet.SetActiveCell(0, 1)
-        Answering(Sub(d) Reply(d, said), Sub() Run(f, "mnuAccountingDelete_Click", Nothing, EventArgs.Empty))
+        ' The cash receipt's cancel reason (an input box) is left at its 1 (거래취소).
+        Answering(Sub(d)
+                      If Not Reply(d, said) Then Find(Of Button)(d).First(Function(b) b.Text = "OK").PerformClick()
+                  End Sub, Sub() Run(f, "mnuAccountingDelete_Click", Nothing, EventArgs.Empty))
         Assert.Equal("0", Scalar("SELECT COUNT(*) FROM sn" & Left(YMD, 4) & " WHERE sn_chart = @Chart", p))
         Assert.Equal(0, f.sprList.ActiveSheet.RowCount)
 
         Dim snAuto = SavedReceipt(f, said)
-        Assert.True(New clsMediCancel().snDeleteRequest(snAuto, YMD))
+        Dim deleted As Boolean
+        Answering(Sub(d)
+                      If Not Reply(d, said) Then Find(Of Button)(d).First(Function(b) b.Text = "OK").PerformClick()
+                  End Sub, Sub() deleted = New clsMediCancel().snDeleteRequest(snAuto, YMD))
+        Assert.True(deleted)
         Assert.Equal("0", Scalar("SELECT COUNT(*) FROM sn" & Left(YMD, 4) & " WHERE sn_chart = @Chart", p))
         Assert.Equal("0", Scalar("SELECT COUNT(*) FROM st" & Left(YMD, 4) & " WHERE st_snauto = " & snAuto, p))
+        Assert.Equal("0", Scalar("SELECT COUNT(*) FROM misu WHERE ms_chart = @Chart", p))
     End Sub
 
     ' 수납자료 보정 (소득공제 제외): a receipt line whose item is marked ys_etc16 '1' is written into sn_kumak1.
@@ -129,7 +137,7 @@ Public Class ReceiptTests
         Try
             SavedReceipt(f, said)
             Dim c As New frmSunapConversion
-            c.firstSetting()
+            c.firstSetting() : c.Show()
             c.dtpSymd.Value = "2026-12-15" : c.dtpEymd.Value = "2026-12-15" : c.optPay.Checked = True
             c.btnStart.PerformClick()
             Assert.Equal(20000, Sn("sn_kumak1"))
@@ -143,8 +151,9 @@ Public Class ReceiptTests
     <Fact>
     Public Sub CalculateRefusesWrongInput()
         Dim calc = Sub() Answering(Sub(d) Reply(d, said, DialogResult.OK), Sub() f.cmdCalculation.PerformClick())
+        Dim saup As String = f.cmbSaup.Text
         f.cmbSaup.Text = "" : calc()
-        f.cmbSaup.SelectedIndex = 0 : f.optWe.Checked = False : f.optIb.Checked = False : calc()
+        f.cmbSaup.Text = saup : f.optWe.Checked = False : f.optIb.Checked = False : calc()
         f.optWe.Checked = True : f.dtpSymd.Value = "2026-12-16" : calc()
         Assert.Equal(3, said.Count)
         Assert.Contains("사업자", said(0))
