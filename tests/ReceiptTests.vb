@@ -65,6 +65,27 @@ Public Class ReceiptTests
         Assert.Equal(modBill.maxYongsuNumberSeek(YMD), CStr(myVal(number) + 1))
     End Sub
 
+    ' With card slips kept (Setup99's third character Y), a manual slip is saved as a card row with its approval number.
+    <Fact>
+    Public Sub ManualCardSlipIsSavedAsACardRow()
+        Dim keep As String = WSREC.Setup99
+        WSREC.Setup99 = "NNY"
+        Try
+            Calculate(f, said)
+            Enter(f, "카드", 25100)
+            f.chkCardManual.Checked = True
+            Answering(Sub(d)
+                          If Reply(d, said) Then Exit Sub
+                          Find(Of TextBox)(d)(4).Text = "12345678"
+                          Find(Of Button)(d).First(Function(b) b.Text = "확인").PerformClick()
+                      End Sub, Sub() f.cmdSave.PerformClick())
+        Finally
+            WSREC.Setup99 = keep
+        End Try
+        Assert.Equal({25100.0, 0}, {Sn("sn_card"), Sn("sn_cash")})
+        Assert.Equal("25100 12345678", Scalar("SELECT CONCAT(ca_amount, ' ', ca_authnum) FROM card WHERE ca_chart = @Chart AND ca_cancel = '0'", p))
+    End Sub
+
     <Fact>
     Public Sub UnpaidDoubleClickListsTheReceiptsCarryingIt()
         SavedReceipt(f, said)
