@@ -25,13 +25,24 @@ Friend Module ReceiptFixture
                   " SELECT tl_auto, @Chart, @Ymd, 1, 2, 'R81X1', '비급여검사', '2', 1, 1, 1, 20000, '09', '01', '' FROM trustlist WHERE tl_chart = @Chart", p, WSREC.DBDir)
     End Sub
 
+    ' An admission from the 10th (it, its coverage ich at 20%, its room bsh) with one 50,000 covered line on the 12th.
+    Sub SeedAdmission(chart As String)
+        Seed(chart)
+        Dim p = New With {.Chart = chart, .Ymd = YMD}
+        DpExecute(myCon, "INSERT INTO it (it_chart, it_ibymd, it_fymd, it_teymd, it_suname, it_jinchal, it_gubun, it_dc, it_jumin, it_bscode) VALUES (@Chart, '20261210', '20261210', '', '수납시험', '01', '', '', '8001011234567', '101')", p, WSREC.DBDir)
+        DpExecute(myCon, "INSERT INTO ich (ch_itauto, ch_chart, ch_ibymd, ch_saup, ch_yuhyung, ch_kwamok, ch_jabo, ch_startymd, ch_endymd, ch_dc) SELECT it_auto, @Chart, '20261210', '01', '04', '01', '0', '20261210', '', '' FROM it WHERE it_chart = @Chart", p, WSREC.DBDir)
+        DpExecute(myCon, "INSERT INTO bsh (bsh_chart, bsh_ibymd, bsh_ymd, bsh_jinchal, bsh_bscode) VALUES (@Chart, '20261210', '20261210', '01', '101')", p, WSREC.DBDir)
+        DpExecute(myCon, "UPDATE trustlist SET tl_ymd = '20261212', tl_ibymd = '20261210' WHERE tl_chart = @Chart", p, WSREC.DBDir)
+        DpExecute(myCon, "UPDATE trusttreatment SET tt_ymd = '20261212', tt_dc = IF(tt_seq = 1, '', '1'), tt_danga = 50000, tt_hcode = '02' WHERE tt_chart = @Chart", p, WSREC.DBDir)
+    End Sub
+
     Sub Clean(chart As String)
         Dim p = New With {.Chart = chart}, yy As String = Left(YMD, 4)
         TableCreate(myCon, "sunap", WSREC.DBDir, "sn" & yy, "st" & yy, "sl" & yy)
         DpExecute(myCon, "DELETE st, sl FROM sn" & yy & " JOIN st" & yy & " st ON st_snauto = sn_auto LEFT JOIN sl" & yy & " sl ON sl_snauto = sn_auto WHERE sn_chart = @Chart", p, WSREC.DBDir)
         For Each q As String In {"DELETE FROM sn" & yy & " WHERE sn_chart = @Chart", "DELETE FROM wj WHERE wj_chart = @Chart", "DELETE FROM bh WHERE bh_chart = @Chart",
                          "DELETE FROM misu WHERE ms_chart = @Chart", "DELETE FROM cash WHERE ca_chart = @Chart", "DELETE FROM card WHERE ca_chart = @Chart",
-                         "DELETE FROM tongjang WHERE tj_chart = @Chart", "DELETE FROM trusttreatment WHERE tt_chart = @Chart", "DELETE FROM trustlist WHERE tl_chart = @Chart"}
+                         "DELETE FROM tongjang WHERE tj_chart = @Chart", "DELETE FROM it WHERE it_chart = @Chart", "DELETE FROM ich WHERE ch_chart = @Chart", "DELETE FROM bsh WHERE bsh_chart = @Chart", "DELETE FROM trusttreatment WHERE tt_chart = @Chart", "DELETE FROM trustlist WHERE tl_chart = @Chart"}
             DpExecute(myCon, q, p, WSREC.DBDir)
         Next
         If TableExist(myCon, "", "jinryo01", "jr" & Left(YMD, 6)) Then DpExecute(myCon, "DELETE FROM jr" & Left(YMD, 6) & " WHERE jr_chart = @Chart", p, "jinryo01")
@@ -53,12 +64,12 @@ Friend Module ReceiptFixture
     End Function
 
     ' The start's receipt screen (admin signed in) for the chart on YMD, the visit double-clicked in frmReceipInjuk.
-    Function OpenReceipt(chart As String) As frmYongsu
+    Function OpenReceipt(chart As String, Optional list As String = "sprWereList") As frmYongsu
         Dim f As frmYongsu = Nothing, said As New List(Of String), usr As New userRecord
         modStart.SignIn("admin", usr)
         Answering(Sub(d)
                       If Reply(d, said) Then Exit Sub
-                      Run(d, "sprWereList_CellDoubleClick", d, New FarPoint.Win.Spread.CellClickEventArgs(0, 0, 0, 0, MouseButtons.Left, False, False))
+                      Run(d, list & "_CellDoubleClick", d, New FarPoint.Win.Spread.CellClickEventArgs(0, 0, 0, 0, MouseButtons.Left, False, False))
                   End Sub, Sub() f = CType(modStart.OpenScreen(New List(Of String) From {"receipt", chart, YMD}, usr), frmYongsu))
         f.Show() : Application.DoEvents()
         Return f

@@ -35,6 +35,23 @@ Public Class ReceiptTests
         Assert.Equal(25100, Cell(f, "현금"))
     End Sub
 
+    ' An admitted patient: the start lists the admission, the bill runs from the admission to YMD (20% of 50,000);
+    ' calculated again after the save, the code asks before recalculating a paid period and counts what was paid.
+    <Fact>
+    Public Sub AdmissionIsBilledFromItsStartAndAPaidPeriodIsAskedAbout()
+        f.Dispose()
+        SeedAdmission(CHART)
+        f = OpenReceipt(CHART, "sprIbwonList")
+        Assert.Equal("1", f.billR.Weibgu)
+        Calculate(f, said)
+        Assert.Equal({50000.0, 10000}, {Cell(f, "진료총액"), Cell(f, "현금")})
+        Answering(Sub(d) Reply(d, said), Sub() f.cmdSave.PerformClick())
+        Assert.Equal({10000.0, 20261210}, {Sn("sn_cash"), Sn("sn_fymd")})
+        Calculate(f, said)
+        Assert.Contains("수납된 내역이 존재", said.Last())
+        Assert.Equal({10000.0, 0}, {Cell(f, "기납금액"), Cell(f, "현금")})
+    End Sub
+
     ' Card or cash receipt leaves the rest in cash, cash leaves it in discount, discount leaves it unpaid.
     <Fact>
     Public Sub AmountsTypedLeaveTheRestInTheNextKind()
