@@ -9,7 +9,7 @@ Friend Module ReceiptFixture
 
     Public Const YMD As String = "20261215"
 
-    Sub Seed(chart As String)
+    Sub SeedVisit(chart As String)
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("ko-KR")
         Start()
         Clean(chart)
@@ -27,7 +27,7 @@ Friend Module ReceiptFixture
 
     ' An admission from the 10th (it, its coverage ich at 20%, its room bsh) with one 50,000 covered line on the 12th.
     Sub SeedAdmission(chart As String)
-        Seed(chart)
+        SeedVisit(chart)
         Dim p = New With {.Chart = chart, .Ymd = YMD}
         DpExecute(myCon, "INSERT INTO it (it_chart, it_ibymd, it_fymd, it_teymd, it_suname, it_jinchal, it_gubun, it_dc, it_jumin, it_bscode) VALUES (@Chart, '20261210', '20261210', '', '수납시험', '01', '', '', '8001011234567', '101')", p, WSREC.DBDir)
         DpExecute(myCon, "INSERT INTO ich (ch_itauto, ch_chart, ch_ibymd, ch_saup, ch_yuhyung, ch_kwamok, ch_jabo, ch_startymd, ch_endymd, ch_dc) SELECT it_auto, @Chart, '20261210', '01', '04', '01', '0', '20261210', '', '' FROM it WHERE it_chart = @Chart", p, WSREC.DBDir)
@@ -88,7 +88,7 @@ Friend Module ReceiptFixture
         Run(f, "keyEvents")
     End Sub
 
-    Function Cell(f As frmYongsu, rowTag As String) As Double
+    Function KumakCell(f As frmYongsu, rowTag As String) As Double
         Dim s = f.sprKumak.ActiveSheet
         Return myVal(s.Cells(s.Rows(rowTag).Index, s.Columns("양방").Index).Value)
     End Function

@@ -11,7 +11,7 @@ Public Class ReceiptTests
     Private f As frmYongsu
 
     Public Sub New()
-        Seed(CHART)
+        SeedVisit(CHART)
         f = OpenReceipt(CHART)
     End Sub
 
@@ -30,9 +30,9 @@ Public Class ReceiptTests
         Assert.Equal("2", f.billR.Weibgu)
         Calculate(f, said)
         Assert.Empty(said)
-        Assert.Equal(37000, Cell(f, "진료총액"))
-        Assert.Equal(25100, Cell(f, "환자부담"))
-        Assert.Equal(25100, Cell(f, "현금"))
+        Assert.Equal(37000, KumakCell(f, "진료총액"))
+        Assert.Equal(25100, KumakCell(f, "환자부담"))
+        Assert.Equal(25100, KumakCell(f, "현금"))
     End Sub
 
     ' An admitted patient: the start lists the admission, the bill runs from the admission to YMD (20% of 50,000);
@@ -44,12 +44,12 @@ Public Class ReceiptTests
         f = OpenReceipt(CHART, "sprIbwonList")
         Assert.Equal("1", f.billR.Weibgu)
         Calculate(f, said)
-        Assert.Equal({50000.0, 10000}, {Cell(f, "진료총액"), Cell(f, "현금")})
+        Assert.Equal({50000.0, 10000}, {KumakCell(f, "진료총액"), KumakCell(f, "현금")})
         Answering(Sub(d) Reply(d, said), Sub() f.cmdSave.PerformClick())
         Assert.Equal({10000.0, 20261210}, {Sn("sn_cash"), Sn("sn_fymd")})
         Calculate(f, said)
         Assert.Contains("수납된 내역이 존재", said.Last())
-        Assert.Equal({10000.0, 0}, {Cell(f, "기납금액"), Cell(f, "현금")})
+        Assert.Equal({10000.0, 0}, {KumakCell(f, "기납금액"), KumakCell(f, "현금")})
     End Sub
 
     ' Card or cash receipt leaves the rest in cash, cash leaves it in discount, discount leaves it unpaid.
@@ -57,12 +57,12 @@ Public Class ReceiptTests
     Public Sub AmountsTypedLeaveTheRestInTheNextKind()
         Calculate(f, said)
         Enter(f, "카드", 10000) : Enter(f, "현금영수증", 5000)
-        Assert.Equal(10100, Cell(f, "현금"))
+        Assert.Equal(10100, KumakCell(f, "현금"))
         Enter(f, "현금", 8000)
-        Assert.Equal(2100, Cell(f, "할인금액"))
+        Assert.Equal(2100, KumakCell(f, "할인금액"))
         Enter(f, "할인금액", 1000)
-        Assert.Equal(1100, Cell(f, "미수금액"))
-        Assert.Equal(23000, Cell(f, "수납금액"))
+        Assert.Equal(1100, KumakCell(f, "미수금액"))
+        Assert.Equal(23000, KumakCell(f, "수납금액"))
     End Sub
 
     <Fact>
@@ -197,7 +197,7 @@ Public Class ReceiptTests
         Assert.Contains("사업자", said(0))
         Assert.Contains("입원이나 외래", said(1))
         Assert.Contains("시작", said(2))
-        Assert.Equal(0, Cell(f, "진료총액"))
+        Assert.Equal(0, KumakCell(f, "진료총액"))
     End Sub
 
 End Class
