@@ -168,4 +168,48 @@ Public Class BatchTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub TheBatchCalculationIsRunEditedAndCancelled()
+        Dim itAuto = Admit("T87T09")
+        Dim work = WorkOn("T87T09", Nov)
+        Dim frm = Opened(Of frmPaymentBatchCalculate)(work, "btnBatch_Click")
+        Try
+            ' The run takes the patients whose closing day (31 in the terms) falls on the date: the month's last day.
+            frm.dtpYmd.Value = New Date(2026, 11, 30)
+            frm.txtChart.Text = "T87T09"
+            Fire(frm, "btnSearch_Click")
+            Assert.Equal({"일괄계산이 완료되었습니다.!!"}, Said(Sub() Fire(frm, "btnCalculate_Click")))
+            Dim p = New With {itAuto}
+            Dim bill = "SELECT CONCAT(snb_snkumak, '|', snb_restkumak, '|', snb_dc) FROM snbatch WHERE snb_itauto = @itAuto AND snb_ym = '202611'"
+            Assert.Equal("1500000|1500000|0", Scalar(bill, p))
+            ' 계산내역수정: the month's amount lowered in frmPaymentBatchReset lowers what is owed; more than the terms is refused.
+            frm.sprList.Sheets(0).SetActiveCell(RowOf(frm.sprList, "T87T09"), 1)
+            Dim texts As New List(Of String), amounts As New Queue(Of String)({"1600000", "1400000"})
+            Dim t As New Timer With {.Interval = 300}
+            AddHandler t.Tick, Sub()
+                                   Dim box = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Visible AndAlso f.GetType().Name = "MessageBoxForm")
+                                   If box IsNot Nothing Then
+                                       texts.Add(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(box) & "")
+                                       box.DialogResult = DialogResult.OK
+                                       Exit Sub
+                                   End If
+                                   Dim r = Application.OpenForms.OfType(Of frmPaymentBatchReset).FirstOrDefault(Function(f) f.Visible)
+                                   If r Is Nothing OrElse amounts.Count = 0 Then Exit Sub
+                                   r.txtEngageKumak.Text = amounts.Dequeue()
+                                   r.BeginInvoke(Sub() Fire(r, "btnSave_Click"))
+                               End Sub
+            t.Start()
+            Fire(frm, "계산내역수정_Click")
+            t.Dispose()
+            Assert.StartsWith("등록된 진료비 약정금액보다 더 큽니다.", texts.Single())
+            Assert.Equal("1400000|1400000|0", Scalar(bill, p))
+            ' 진료비계산취소 cancels the unpaid bill.
+            frm.sprList.Sheets(0).SetActiveCell(RowOf(frm.sprList, "T87T09"), 1)
+            Assert.Empty(Said(Sub() Fire(frm, "진료비계산취소_Click")))
+            Assert.Equal("1400000|1400000|1", Scalar(bill, p))
+        Finally
+            frm.Close() : work.Close() : Forget("T87T09")
+        End Try
+    End Sub
+
 End Class
