@@ -90,6 +90,11 @@ Public Class BatchTests
             frm.Close()
             frm = WorkOn("T87T05", Nov)
             Assert.Equal("300,000", frm.txtAdvanceKumak.Text)
+            ' The patient's advance list (a double click on the amount) shows the deposit.
+            Fire(frm, "txtAdvanceKumak_DoubleClick")
+            Dim list = Application.OpenForms.OfType(Of frmPaymentBatchAdvanceList).Single()
+            Assert.Equal(1, list.sprList.Sheets(0).RowCount)
+            list.Close()
             texts = Said(Sub() Fire(frm, "lblAdvance_Click"), "영수증을")
             Assert.Equal({"선납금액을 전부 환불하겠습니까?", "영수증을 출력하시겠습니까?"}, texts)
             Assert.Equal("5|300000", Scalar("SELECT CONCAT(sn_sunapgu, '|', sn_cash) FROM sn2026 WHERE sn_chart = @chart AND sn_chamgo = '선납금 환불'", p))
@@ -209,6 +214,27 @@ Public Class BatchTests
             Assert.Equal("1400000|1400000|1", Scalar(bill, p))
         Finally
             frm.Close() : work.Close() : Forget("T87T09")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TheZeroCopaySettingListsBillsWithNothingOwed()
+        Admit("T87T10", engage:=0)
+        Dim frm = WorkOn("T87T10", Nov)
+        Dim listed = Function() Enumerable.Range(0, frm.sprList.Sheets(0).RowCount).Any(Function(r) CType(frm.sprList.Sheets(0).Cells(r, 0).Tag, snbRecord).Chart = "T87T10")
+        Try
+            Said(Sub() Fire(frm, "btnOneGaesan_Click"))
+            frm.dtiYmd.Value = New Date(2026, 12, 1)
+            frm.cmbSection.SelectedIndex = 1
+            Assert.False(listed())
+            Dim setting = Opened(Of frmPaymentBatchSetting)(frm, "btnSetting_Click")
+            setting.chkZero.Checked = True
+            Fire(setting, "btnSave_Click")
+            Fire(frm, "btnSearch_Click")
+            Assert.True(listed())
+        Finally
+            pelnodexModCommon.BaseListData.입원수납.본인부담0저장 = False
+            frm.Close() : Forget("T87T10")
         End Try
     End Sub
 
