@@ -37,6 +37,14 @@ Public Class BatchTests
             Assert.Equal("500000|1", Scalar("SELECT CONCAT(snb_restkumak, '|', snb_check) FROM snbatch WHERE snb_itauto = @itAuto", p))
             Assert.Equal("1000000|500000", Scalar("SELECT CONCAT(sn_cash + sn_cashyongkumak, '|', sn_notnapbu) FROM sn2026 WHERE sn_jauto = @itAuto", p))
             Assert.Equal("1000000", Scalar("SELECT snbl_cashkumak + snbl_cashyongkumak FROM snbatchlist JOIN snbatch ON snbl_snbauto = snb_auto WHERE snb_itauto = @itAuto", p))
+            ' 환자내역 (the row's context menu) shows the patient's month with what is still owed on it.
+            frm.sprList.Sheets(0).SetActiveCell(RowOf(frm.sprList, "T87T02"), 1)
+            Fire(frm, "환자내역_Click")
+            Dim hist = Application.OpenForms.OfType(Of frmPaymentBatchChart).Single()
+            With hist.sprList.Sheets(0)
+                Assert.True(Enumerable.Range(0, .RowCount).Any(Function(r) Enumerable.Range(0, .ColumnCount).Any(Function(c) .Cells(r, c).Text = "500,000")))
+            End With
+            hist.Close()
         Finally
             frm.Close() : Forget("T87T02")
         End Try
