@@ -246,4 +246,29 @@ Public Class BatchTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub APeriodOfThePatientIsAddedAndCalculatedOnItsOwn()
+        Dim itAuto = Admit("T87T11")
+        Dim work = WorkOn("T87T11", Nov)
+        Dim calc = Opened(Of frmPaymentBatchCalculate)(work, "btnBatch_Click")
+        Try
+            calc.dtpYmd.Value = New Date(2026, 11, 30)
+            calc.txtChart.Text = "T87T11"
+            Fire(calc, "btnSearch_Click")
+            calc.sprList.Sheets(0).SetActiveCell(RowOf(calc.sprList, "T87T11"), 1)
+            Fire(calc, "환자별계산_Click")
+            Dim frm = Application.OpenForms.OfType(Of frmPaymentBatchChartCalculate).Single()
+            frm.StartDatePicker.Value = New Date(2026, 11, 20) : frm.EndDatePicker.Value = New Date(2026, 11, 10)
+            Assert.Equal({"시작일자가 종료일자보다 큽니다.!!"}, Said(Sub() Fire(frm, "btnAdd_Click")))
+            frm.StartDatePicker.Value = New Date(2026, 11, 1) : frm.EndDatePicker.Value = New Date(2026, 11, 15)
+            Assert.Empty(Said(Sub() Fire(frm, "btnAdd_Click")))
+            Assert.Equal(1, frm.sprListM.Sheets(0).RowCount)
+            Assert.Equal({"계산이 완료되었습니다.!!"}, Said(Sub() Fire(frm, "btnCalc_Click")))
+            Assert.Equal("20261101|20261115", Scalar("SELECT CONCAT(snb_fymd, '|', snb_lymd) FROM snbatch WHERE snb_itauto = @itAuto AND snb_dc <> '1'", New With {itAuto}))
+            frm.Close()
+        Finally
+            calc.Close() : work.Close() : Forget("T87T11")
+        End Try
+    End Sub
+
 End Class
