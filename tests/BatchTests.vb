@@ -16,6 +16,15 @@ Public Class BatchTests
             Dim p = New With {itAuto}
             Assert.Equal("1500000", Scalar("SELECT snb_restkumak FROM snbatch WHERE snb_itauto = @itAuto AND snb_ym = '202611'", p))
             Assert.Equal(1, frm.sprBatch0.Sheets(0).RowCount)
+            ' 수납내역 (btnBatchList) lists the patient with the month's bill.
+            Dim list = Opened(Of frmPaymentBatchList)(frm, "btnBatchList_Click")
+            list.dtpYmd.Value = Nov
+            Fire(list, "btnSearch_Click")
+            With list.sprList.Sheets(0)
+                Dim r = RowOf(list.sprList, "T87T01")
+                Assert.Contains("1,500,000", Enumerable.Range(0, .ColumnCount).Select(Function(c) .Cells(r, c).Text))
+            End With
+            list.Close()
             ' The same month again is refused with the code's own message.
             Assert.Equal({"해당월에 계산된 내역이 이미 존재합니다."}, Said(Sub() Fire(frm, "btnOneGaesan_Click")))
         Finally
