@@ -280,4 +280,30 @@ Public Class BatchTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub ALumpIsSpreadFromTheBottomBillUp()
+        Admit("T87T12")
+        Dim frm = WorkOn("T87T12", Nov)
+        Try
+            Said(Sub() Fire(frm, "btnOneGaesan_Click"))
+            frm.dtiYmd.Value = New Date(2026, 12, 15)
+            frm.cmbSection.SelectedIndex = 4
+            Fire(frm, "sprList_CellClick", Click(RowOf(frm.sprList, "T87T12")))
+            Said(Sub() Fire(frm, "btnOneGaesan_Click"))
+            Dim paid = Function()
+                           With frm.sprBatch0.Sheets(0)
+                               Return String.Join("|", Enumerable.Range(0, .RowCount).Select(Function(r) .Cells(r, .Columns("현금").Index).Text & "/" & CBool(.Cells(r, 0).Value)))
+                           End With
+                       End Function
+            frm.txtCashKumak.Text = "1000000"
+            Fire(frm, "txtCashKumak_Leave", sender:=frm.txtCashKumak)
+            Assert.Equal("/False|1,000,000/True", paid())
+            frm.txtCashKumak.Text = "2000000"
+            Fire(frm, "txtCashKumak_Leave", sender:=frm.txtCashKumak)
+            Assert.Equal("500,000/True|1,500,000/True", paid())
+        Finally
+            frm.Close() : Forget("T87T12")
+        End Try
+    End Sub
+
 End Class
