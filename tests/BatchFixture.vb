@@ -44,8 +44,14 @@ Friend Module BatchFixture
     Sub Forget(chart As String)
         Dim p = New With {chart}
         For Each t In {"sn2026", "sn2027"}
-            If Scalar("SHOW TABLES LIKE '" & t & "'", Nothing) <> "" Then DpExecute(myCon, "DELETE FROM " & t & " WHERE sn_chart = @chart", p, WSREC.DBDir)
+            If Scalar("SHOW TABLES LIKE '" & t & "'", Nothing) = "" Then Continue For
+            For Each l In {"st", "sl"}
+                DpExecute(myCon, "DELETE " & l & " FROM " & l & Mid(t, 3) & " " & l & " JOIN " & t & " ON " & l & "_snauto = sn_auto WHERE sn_chart = @chart", p, WSREC.DBDir)
+            Next
+            DpExecute(myCon, "DELETE FROM " & t & " WHERE sn_chart = @chart", p, WSREC.DBDir)
         Next
+        DpExecute(myCon, "DELETE t FROM stbatch t JOIN snbatch b ON t.stb_snbauto = b.snb_auto WHERE b.snb_chart = @chart", p, WSREC.DBDir)
+        DpExecute(myCon, "DELETE t FROM slbatch t JOIN snbatch b ON t.slb_snbauto = b.snb_auto WHERE b.snb_chart = @chart", p, WSREC.DBDir)
         DpExecute(myCon, "DELETE l FROM snbatchlist l JOIN snbatch b ON l.snbl_snbauto = b.snb_auto WHERE b.snb_chart = @chart", p, WSREC.DBDir)
         For Each t In {"snbatch:snb", "snbatchmoney:snbm", "snbaseinfo:sinfo", "ich:ch", "it:it", "wj:wj", "gb:gb"}
             Dim s = Split(t, ":")
