@@ -306,4 +306,35 @@ Public Class BatchTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub ABillIsKeyedOnAddItsRestMovesByTheChangeAndCancelledBillsAreNotOwed()
+        Dim itAuto = Admit("T87T13", terms:=False)
+        Try
+            Dim usr As New pelnodexVarSetup.clsVarSetup.userRecord
+            modStart.SignIn("admin", usr)
+            Dim bill = Function(ym As String, amount As Double)
+                           Dim r As New snbRecord(True)
+                           r.itAuto = itAuto : r.Chart = "T87T13" : r.Ibymd = "20261101" : r.Kind = "1"
+                           r.Ym = ym : r.Fymd = ym & "01" : r.Lymd = ym & "30" : r.Ymd = ym & "30" : r.snKumak = amount
+                           snbTableAdd(r, usr)
+                           Return r
+                       End Function
+            Dim nov = bill("202611", 300000)
+            Dim p = New With {nov.Auto}
+            Assert.Equal("300000|0", Scalar("SELECT CONCAT(snb_restkumak, '|', snb_check) FROM snbatch WHERE snb_auto = @Auto", p))
+            ' 100,000 left after a payment; the month lowered by 100,000 leaves nothing owed and the bill paid ("2").
+            DpExecute(myCon, "UPDATE snbatch SET snb_restkumak = 100000, snb_check = '1' WHERE snb_auto = @Auto", p, WSREC.DBDir)
+            nov.Check = "1" : nov.snKumak = 200000
+            snbTableAdd(nov, usr)
+            Assert.Equal("0|2", Scalar("SELECT CONCAT(snb_restkumak, '|', snb_check) FROM snbatch WHERE snb_auto = @Auto", p))
+            Dim dec = bill("202612", 50000)
+            Dim care, daiper, etc As Double
+            Assert.Equal(50000.0, restKumakSeek("T87T13", care, "", 0, False, daiper, etc))
+            snbTableRemove(usr.ID, dec, True)
+            Assert.Equal(0.0, restKumakSeek("T87T13", care, "", 0, False, daiper, etc))
+        Finally
+            Forget("T87T13")
+        End Try
+    End Sub
+
 End Class
