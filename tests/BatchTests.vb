@@ -86,6 +86,15 @@ Public Class BatchTests
             Dim p = New With {itAuto, .chart = "T87T04"}
             Assert.Equal("200000|1", Scalar("SELECT CONCAT(snb_carerest, '|', snb_carecheck) FROM snbatch WHERE snb_itauto = @itAuto", p))
             Assert.Equal("90|100000", Scalar("SELECT CONCAT(gb_gubun, '|', gb_inkumak) FROM gb WHERE gb_chart = @chart", p))
+            ' 케어수납내역 lists the day's care payment.
+            Dim list = Opened(Of frmPaymentBatchCareList)(frm, "btnBatchCareList_Click")
+            list.txtChart.Text = "T87T04"
+            Fire(list, "btnSearch_Click")
+            With list.sprList.Sheets(0)
+                Dim r = RowOf(list.sprList, "T87T04")
+                Assert.Contains("100,000", Enumerable.Range(0, .ColumnCount).Select(Function(c) .Cells(r, c).Text))
+            End With
+            list.Close()
         Finally
             frm.Close() : Forget("T87T04")
         End Try
