@@ -16,6 +16,15 @@ Public Class BatchTests
             Dim p = New With {itAuto}
             Assert.Equal("1500000", Scalar("SELECT snb_restkumak FROM snbatch WHERE snb_itauto = @itAuto AND snb_ym = '202611'", p))
             Assert.Equal(1, frm.sprBatch0.Sheets(0).RowCount)
+            ' 수납내역 (btnBatchList) lists the patient with the month's bill.
+            Dim list = Opened(Of frmPaymentBatchList)(frm, "btnBatchList_Click")
+            list.dtpYmd.Value = Nov
+            Fire(list, "btnSearch_Click")
+            With list.sprList.Sheets(0)
+                Dim r = RowOf(list.sprList, "T87T01")
+                Assert.Contains("1,500,000", Enumerable.Range(0, .ColumnCount).Select(Function(c) .Cells(r, c).Text))
+            End With
+            list.Close()
             ' The same month again is refused with the code's own message.
             Assert.Equal({"해당월에 계산된 내역이 이미 존재합니다."}, Said(Sub() Fire(frm, "btnOneGaesan_Click")))
         Finally
@@ -37,6 +46,14 @@ Public Class BatchTests
             Assert.Equal("500000|1", Scalar("SELECT CONCAT(snb_restkumak, '|', snb_check) FROM snbatch WHERE snb_itauto = @itAuto", p))
             Assert.Equal("1000000|500000", Scalar("SELECT CONCAT(sn_cash + sn_cashyongkumak, '|', sn_notnapbu) FROM sn2026 WHERE sn_jauto = @itAuto", p))
             Assert.Equal("1000000", Scalar("SELECT snbl_cashkumak + snbl_cashyongkumak FROM snbatchlist JOIN snbatch ON snbl_snbauto = snb_auto WHERE snb_itauto = @itAuto", p))
+            ' 환자내역 (the row's context menu) shows the patient's month with what is still owed on it.
+            frm.sprList.Sheets(0).SetActiveCell(RowOf(frm.sprList, "T87T02"), 1)
+            Fire(frm, "환자내역_Click")
+            Dim hist = Application.OpenForms.OfType(Of frmPaymentBatchChart).Single()
+            With hist.sprList.Sheets(0)
+                Assert.True(Enumerable.Range(0, .RowCount).Any(Function(r) Enumerable.Range(0, .ColumnCount).Any(Function(c) .Cells(r, c).Text = "500,000")))
+            End With
+            hist.Close()
         Finally
             frm.Close() : Forget("T87T02")
         End Try
@@ -69,6 +86,15 @@ Public Class BatchTests
             Dim p = New With {itAuto, .chart = "T87T04"}
             Assert.Equal("200000|1", Scalar("SELECT CONCAT(snb_carerest, '|', snb_carecheck) FROM snbatch WHERE snb_itauto = @itAuto", p))
             Assert.Equal("90|100000", Scalar("SELECT CONCAT(gb_gubun, '|', gb_inkumak) FROM gb WHERE gb_chart = @chart", p))
+            ' 케어수납내역 lists the day's care payment.
+            Dim list = Opened(Of frmPaymentBatchCareList)(frm, "btnBatchCareList_Click")
+            list.txtChart.Text = "T87T04"
+            Fire(list, "btnSearch_Click")
+            With list.sprList.Sheets(0)
+                Dim r = RowOf(list.sprList, "T87T04")
+                Assert.Contains("100,000", Enumerable.Range(0, .ColumnCount).Select(Function(c) .Cells(r, c).Text))
+            End With
+            list.Close()
         Finally
             frm.Close() : Forget("T87T04")
         End Try
@@ -90,6 +116,11 @@ Public Class BatchTests
             frm.Close()
             frm = WorkOn("T87T05", Nov)
             Assert.Equal("300,000", frm.txtAdvanceKumak.Text)
+            ' The patient's advance list (a double click on the amount) shows the deposit.
+            Fire(frm, "txtAdvanceKumak_DoubleClick")
+            Dim list = Application.OpenForms.OfType(Of frmPaymentBatchAdvanceList).Single()
+            Assert.Equal(1, list.sprList.Sheets(0).RowCount)
+            list.Close()
             texts = Said(Sub() Fire(frm, "lblAdvance_Click"), "영수증을")
             Assert.Equal({"선납금액을 전부 환불하겠습니까?", "영수증을 출력하시겠습니까?"}, texts)
             Assert.Equal("5|300000", Scalar("SELECT CONCAT(sn_sunapgu, '|', sn_cash) FROM sn2026 WHERE sn_chart = @chart AND sn_chamgo = '선납금 환불'", p))
@@ -165,6 +196,153 @@ Public Class BatchTests
             Assert.Equal("250,000", work.txtRestKumak.Text)
         Finally
             frm.Close() : work.Close() : Forget("T87T08")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TheBatchCalculationIsRunEditedAndCancelled()
+        Dim itAuto = Admit("T87T09")
+        Dim work = WorkOn("T87T09", Nov)
+        Dim frm = Opened(Of frmPaymentBatchCalculate)(work, "btnBatch_Click")
+        Try
+            ' The run takes the patients whose closing day (31 in the terms) falls on the date: the month's last day.
+            frm.dtpYmd.Value = New Date(2026, 11, 30)
+            frm.txtChart.Text = "T87T09"
+            Fire(frm, "btnSearch_Click")
+            Assert.Equal({"일괄계산이 완료되었습니다.!!"}, Said(Sub() Fire(frm, "btnCalculate_Click")))
+            Dim p = New With {itAuto}
+            Dim bill = "SELECT CONCAT(snb_snkumak, '|', snb_restkumak, '|', snb_dc) FROM snbatch WHERE snb_itauto = @itAuto AND snb_ym = '202611'"
+            Assert.Equal("1500000|1500000|0", Scalar(bill, p))
+            ' 계산내역수정: the month's amount lowered in frmPaymentBatchReset lowers what is owed; more than the terms is refused.
+            frm.sprList.Sheets(0).SetActiveCell(RowOf(frm.sprList, "T87T09"), 1)
+            Dim texts As New List(Of String), amounts As New Queue(Of String)({"1600000", "1400000"})
+            Dim t As New Timer With {.Interval = 300}
+            AddHandler t.Tick, Sub()
+                                   Dim box = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Visible AndAlso f.GetType().Name = "MessageBoxForm")
+                                   If box IsNot Nothing Then
+                                       texts.Add(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(box) & "")
+                                       box.DialogResult = DialogResult.OK
+                                       Exit Sub
+                                   End If
+                                   Dim r = Application.OpenForms.OfType(Of frmPaymentBatchReset).FirstOrDefault(Function(f) f.Visible)
+                                   If r Is Nothing OrElse amounts.Count = 0 Then Exit Sub
+                                   r.txtEngageKumak.Text = amounts.Dequeue()
+                                   r.BeginInvoke(Sub() Fire(r, "btnSave_Click"))
+                               End Sub
+            t.Start()
+            Fire(frm, "계산내역수정_Click")
+            t.Dispose()
+            Assert.StartsWith("등록된 진료비 약정금액보다 더 큽니다.", texts.Single())
+            Assert.Equal("1400000|1400000|0", Scalar(bill, p))
+            ' 진료비계산취소 cancels the unpaid bill.
+            frm.sprList.Sheets(0).SetActiveCell(RowOf(frm.sprList, "T87T09"), 1)
+            Assert.Empty(Said(Sub() Fire(frm, "진료비계산취소_Click")))
+            Assert.Equal("1400000|1400000|1", Scalar(bill, p))
+        Finally
+            frm.Close() : work.Close() : Forget("T87T09")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TheZeroCopaySettingListsBillsWithNothingOwed()
+        Admit("T87T10", engage:=0)
+        Dim frm = WorkOn("T87T10", Nov)
+        Dim listed = Function() Enumerable.Range(0, frm.sprList.Sheets(0).RowCount).Any(Function(r) CType(frm.sprList.Sheets(0).Cells(r, 0).Tag, snbRecord).Chart = "T87T10")
+        Try
+            Said(Sub() Fire(frm, "btnOneGaesan_Click"))
+            frm.dtiYmd.Value = New Date(2026, 12, 1)
+            frm.cmbSection.SelectedIndex = 1
+            Assert.False(listed())
+            Dim setting = Opened(Of frmPaymentBatchSetting)(frm, "btnSetting_Click")
+            setting.chkZero.Checked = True
+            Fire(setting, "btnSave_Click")
+            Fire(frm, "btnSearch_Click")
+            Assert.True(listed())
+        Finally
+            pelnodexModCommon.BaseListData.입원수납.본인부담0저장 = False
+            frm.Close() : Forget("T87T10")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub APeriodOfThePatientIsAddedAndCalculatedOnItsOwn()
+        Dim itAuto = Admit("T87T11")
+        Dim work = WorkOn("T87T11", Nov)
+        Dim calc = Opened(Of frmPaymentBatchCalculate)(work, "btnBatch_Click")
+        Try
+            calc.dtpYmd.Value = New Date(2026, 11, 30)
+            calc.txtChart.Text = "T87T11"
+            Fire(calc, "btnSearch_Click")
+            calc.sprList.Sheets(0).SetActiveCell(RowOf(calc.sprList, "T87T11"), 1)
+            Fire(calc, "환자별계산_Click")
+            Dim frm = Application.OpenForms.OfType(Of frmPaymentBatchChartCalculate).Single()
+            frm.StartDatePicker.Value = New Date(2026, 11, 20) : frm.EndDatePicker.Value = New Date(2026, 11, 10)
+            Assert.Equal({"시작일자가 종료일자보다 큽니다.!!"}, Said(Sub() Fire(frm, "btnAdd_Click")))
+            frm.StartDatePicker.Value = New Date(2026, 11, 1) : frm.EndDatePicker.Value = New Date(2026, 11, 15)
+            Assert.Empty(Said(Sub() Fire(frm, "btnAdd_Click")))
+            Assert.Equal(1, frm.sprListM.Sheets(0).RowCount)
+            Assert.Equal({"계산이 완료되었습니다.!!"}, Said(Sub() Fire(frm, "btnCalc_Click")))
+            Assert.Equal("20261101|20261115", Scalar("SELECT CONCAT(snb_fymd, '|', snb_lymd) FROM snbatch WHERE snb_itauto = @itAuto AND snb_dc <> '1'", New With {itAuto}))
+            frm.Close()
+        Finally
+            calc.Close() : work.Close() : Forget("T87T11")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ALumpIsSpreadFromTheBottomBillUp()
+        Admit("T87T12")
+        Dim frm = WorkOn("T87T12", Nov)
+        Try
+            Said(Sub() Fire(frm, "btnOneGaesan_Click"))
+            frm.dtiYmd.Value = New Date(2026, 12, 15)
+            frm.cmbSection.SelectedIndex = 4
+            Fire(frm, "sprList_CellClick", Click(RowOf(frm.sprList, "T87T12")))
+            Said(Sub() Fire(frm, "btnOneGaesan_Click"))
+            Dim paid = Function()
+                           With frm.sprBatch0.Sheets(0)
+                               Return String.Join("|", Enumerable.Range(0, .RowCount).Select(Function(r) .Cells(r, .Columns("현금").Index).Text & "/" & CBool(.Cells(r, 0).Value)))
+                           End With
+                       End Function
+            frm.txtCashKumak.Text = "1000000"
+            Fire(frm, "txtCashKumak_Leave", sender:=frm.txtCashKumak)
+            Assert.Equal("/False|1,000,000/True", paid())
+            frm.txtCashKumak.Text = "2000000"
+            Fire(frm, "txtCashKumak_Leave", sender:=frm.txtCashKumak)
+            Assert.Equal("500,000/True|1,500,000/True", paid())
+        Finally
+            frm.Close() : Forget("T87T12")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ABillIsKeyedOnAddItsRestMovesByTheChangeAndCancelledBillsAreNotOwed()
+        Dim itAuto = Admit("T87T13", terms:=False)
+        Try
+            Dim usr As New pelnodexVarSetup.clsVarSetup.userRecord
+            modStart.SignIn("admin", usr)
+            Dim bill = Function(ym As String, amount As Double)
+                           Dim r As New snbRecord(True)
+                           r.itAuto = itAuto : r.Chart = "T87T13" : r.Ibymd = "20261101" : r.Kind = "1"
+                           r.Ym = ym : r.Fymd = ym & "01" : r.Lymd = ym & "30" : r.Ymd = ym & "30" : r.snKumak = amount
+                           snbTableAdd(r, usr)
+                           Return r
+                       End Function
+            Dim nov = bill("202611", 300000)
+            Dim p = New With {nov.Auto}
+            Assert.Equal("300000|0", Scalar("SELECT CONCAT(snb_restkumak, '|', snb_check) FROM snbatch WHERE snb_auto = @Auto", p))
+            ' 100,000 left after a payment; the month lowered by 100,000 leaves nothing owed and the bill paid ("2").
+            DpExecute(myCon, "UPDATE snbatch SET snb_restkumak = 100000, snb_check = '1' WHERE snb_auto = @Auto", p, WSREC.DBDir)
+            nov.Check = "1" : nov.snKumak = 200000
+            snbTableAdd(nov, usr)
+            Assert.Equal("0|2", Scalar("SELECT CONCAT(snb_restkumak, '|', snb_check) FROM snbatch WHERE snb_auto = @Auto", p))
+            Dim dec = bill("202612", 50000)
+            Dim care, daiper, etc As Double
+            Assert.Equal(50000.0, restKumakSeek("T87T13", care, "", 0, False, daiper, etc))
+            snbTableRemove(usr.ID, dec, True)
+            Assert.Equal(0.0, restKumakSeek("T87T13", care, "", 0, False, daiper, etc))
+        Finally
+            Forget("T87T13")
         End Try
     End Sub
 
