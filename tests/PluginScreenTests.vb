@@ -180,7 +180,7 @@ Public Class PluginScreenTests
         Dim p = New With {.chart = "T83MH", .ymd = Format(Now, "yyyyMMdd"), .ibymd = Format(Now, "yyyyMM") & "01"}
         Admit("T83MH")
         DpExecute(myCon, "DELETE FROM mhmessage WHERE mm_chart = @chart", p, WSREC.DBDir)
-        DpExecute(myCon, "INSERT INTO snbatch (snb_chart, snb_suname, snb_jinchal, snb_ymd, snb_ibymd, snb_fymd, snb_lymd, snb_check, snb_dc, snb_restkumak) VALUES (@chart, '시험환자', '01', @ymd, @ibymd, @ibymd, @ymd, '0', '', 50000)", p, WSREC.DBDir)
+        DpExecute(myCon, "INSERT INTO snbatch (snb_itauto, snb_chart, snb_suname, snb_jinchal, snb_ymd, snb_ibymd, snb_fymd, snb_lymd, snb_check, snb_dc, snb_restkumak) VALUES ((SELECT it_auto FROM it WHERE it_chart = @chart), @chart, '시험환자', '01', @ymd, @ibymd, @ibymd, @ymd, '0', '', 50000)", p, WSREC.DBDir)
         Dim frm As New frmPaymentBatchMHsmsList
         Try
             frm.Show() : Application.DoEvents()
