@@ -29,7 +29,7 @@ Public Class EngineTests
                          "DELETE FROM stbatch WHERE stb_snbauto IN (SELECT snb_auto FROM snbatch WHERE snb_chart = @Chart)",
                          "DELETE FROM slbatch WHERE slb_snbauto IN (SELECT snb_auto FROM snbatch WHERE snb_chart = @Chart)",
                          "DELETE FROM snbatch WHERE snb_chart = @Chart", "DELETE FROM ys WHERE ys_code = 'T84D1'",
-                         "DELETE FROM jk WHERE jk_code = 'ZZZ91193' AND jk_ymd = '20261130'", "DELETE FROM baselist WHERE bl_group = '본인부담율' AND bl_item = '991'"}
+                         "DELETE FROM jk WHERE jk_code = 'ZZZ91193' AND jk_ymd = '20261001'", "DELETE FROM baselist WHERE bl_group = '본인부담율' AND bl_item = '991'"}
             DpExecute(myCon, q, New With {Chart}, WSREC.DBDir)
         Next
     End Sub
@@ -53,7 +53,7 @@ Public Class EngineTests
 
     Sub Ceiling(Kumak As Double)
         clsBaseList.Delete("GUM", "상한제분리")
-        DpExecute(myCon, "INSERT INTO jk (jk_code, jk_ymd, jk_kormyung, jk_bodanga) VALUES ('ZZZ91193', '20261130', '본인부담상한액', @Kumak)", New With {Kumak}, WSREC.DBDir)
+        DpExecute(myCon, "INSERT INTO jk (jk_code, jk_ymd, jk_kormyung, jk_bodanga) VALUES ('ZZZ91193', '20261001', '본인부담상한액', @Kumak)", New With {Kumak}, WSREC.DBDir)
     End Sub
 
     ' The batch's call: the receipt line, the category lines (header + 35) and the item lines, split at tabs.
