@@ -30,3 +30,6 @@ REPLACE INTO dp (dp_gubun, dp_code, dp_myung, dp_yoyangkiho, dp_chamgo) VALUES
 -- doctor: room/doctor code -> business unit and department, active from doctor_ymd while doctor_jungji is ''.
 REPLACE INTO doctor (doctor_code, doctor_ymd, doctor_myung, doctor_saup, doctor_kwamok, doctor_jungji) VALUES
  ('01', '20200101', '내과1', '01', '01', ''), ('02', '20200101', '가정의학과', '01', '23', '');
+
+-- The yearly copay ceiling (본인부담상한액) that frmYongsu.LimitKumakSeek reads by code.
+REPLACE INTO jk (jk_code, jk_ymd, jk_kormyung, jk_bodanga) VALUES ('ZZZ91193', '20240101', '본인부담상한액', 870000);
