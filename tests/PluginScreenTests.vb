@@ -41,39 +41,58 @@ Public Class PluginScreenTests
     End Sub
 
     <Fact>
-    Public Sub ACardAndACashReceiptPaymentAreApprovedStoredAndCancelledThroughModBill()
+    Public Sub ACardAndACashReceiptPaymentAreApprovedStoredAndCancelledOnTheReceiptScreen()
         Start()
-        Dim ymd As String = Format(Now, "yyyyMMdd"), p = New With {.chart = "T83AU"}
-        Dim sn As New snRecord
-        sn.Initialize()
-        sn.Saup = "01" : sn.Weibgu = "1" : sn.Chart = "T83AU" : sn.Yuhyung = "04" : sn.Jinchal = "01" : sn.Ymd = ymd : sn.Number = 98302
-        sn.Card = 30000 : sn.CashYongKumak = 11000 : sn.cashAuth = 1 : sn.sinbunNum = "0100001234"
-        With sn.cardR
-            .Ymd = ymd : .Cancel = "0" : .Saup = sn.Saup : .Weibgu = sn.Weibgu : .Chart = sn.Chart : .Yuhyung = sn.Yuhyung : .Jinchal = sn.Jinchal : .Amount = 30000 : .Halbu = "00"
-        End With
-        With sn.cashR
-            .Gubun = "0" : .Ymd = ymd : .Cancel = "0" : .Saup = sn.Saup : .Weibgu = sn.Weibgu : .Chart = sn.Chart : .Yuhyung = sn.Yuhyung : .Jinchal = sn.Jinchal
-            .Kumak = 11000 : .Vat = 1000 : .Fymd = ymd : .Lymd = ymd : .vanGu = WSREC.Setup95
-        End With
+        Dim p = New With {.chart = "T83AU", .ibymd = Format(Now, "yyyyMM") & "01"}, ymd As String = Format(Now, "yyyyMMdd")
+        Dim sn As String = "sn" & Now.Year, setup99 As String = WSREC.Setup99
+        Admit("T83AU")
+        DpExecute(myCon, "INSERT INTO trustlist (tl_saup, tl_chart, tl_yuhyung, tl_jinchal, tl_ymd, tl_ibymd, tl_dc) VALUES ('01', @chart, '04', '01', @ibymd, @ibymd, '')", p, WSREC.DBDir)
+        DpExecute(myCon, "INSERT INTO trusttreatment (tt_tlauto, tt_chart, tt_ymd, tt_dup, tt_seq, tt_yscode, tt_ysmyung, tt_gu, tt_ilto, tt_haesu, tt_chongto, tt_danga, tt_hcode, tt_mcode, tt_dc) VALUES (LAST_INSERT_ID(), @chart, @ibymd, 1, 1, 'T83R1', 'T83R1', '0', 1, 1, 1, 200000, '01', '01', '')", p, WSREC.DBDir)
+        WSREC.Setup99 = "NNY"   ' card approval on (the third character)
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("ko-KR")   ' the start's culture
+        Dim f As New frmYongsu
         Try
-            ' Saving a receipt: the approvals (saveTable's order), then the rows they are stored in.
-            Assert.True(modBill.cashAuthSend(sn, True))
-            Assert.True(modBill.cardAuthSend(sn))
-            modBill.cashTableInsert(sn) : modBill.cardTableInsert(sn)
-            Dim cardAuth As String = sn.cardR.AuthNum, cashAuth As String = sn.cashR.AuthNum
+            ' The receipt of the admission, as frmReceipInjuk sets it up; 계산 gives the patient's share, 40,000.
+            With f.billR
+                .Initialize()
+                .Saup = "01" : .Weibgu = "1" : .Chart = "T83AU" : .Yuhyung = "04" : .Jinchal = "01" : .Ymd = ymd : .Jinch = True
+                .Kwamok = "01" : .Ibymd = p.ibymd : .FIbymd = p.ibymd
+            End With
+            f.firstSetting(0)
+            f.Show() : Application.DoEvents()
+            Answering(Press("OK"), Sub() f.cmdCalculation.PerformClick())
+            Dim sheet As SheetView = f.sprKumak.ActiveSheet
+            pelnodexModComSpread.modComSpread.CellX(sheet, "카드", "양방").Value = 25000
+            pelnodexModComSpread.modComSpread.CellX(sheet, "현금영수증", "양방").Value = 15000
+            pelnodexModComSpread.modComSpread.CellX(sheet, "현금", "양방").Value = 0
+            f.txtCheckNO.Text = "0100001234"
+            ' 승인+저장: both approved through the terminal, the receipt and its card and cash rows stored.
+            Answering(Press("OK"), Sub() f.cmdCashCardAuth.PerformClick())
+            Dim cardAuth As String = Scalar("SELECT ca_authnum FROM card WHERE ca_chart = @chart AND ca_cancel = '0' AND ca_amount = 25000", p)
+            Dim cashAuth As String = Scalar("SELECT ca_authnum FROM cash WHERE ca_chart = @chart AND ca_cancel = '0' AND ca_kumak = 15000", p)
             Assert.NotEqual("", cardAuth) : Assert.NotEqual("", cashAuth)
-            Assert.Equal("0|" & cardAuth & "|30000", Scalar("SELECT CONCAT(ca_cancel, '|', ca_authnum, '|', ca_amount) FROM card WHERE ca_chart = @chart", p))
-            Assert.Equal("0|" & cashAuth & "|11000", Scalar("SELECT CONCAT(ca_cancel, '|', ca_authnum, '|', ca_kumak) FROM cash WHERE ca_chart = @chart", p))
-            ' Deleting it (frmYongsu): each approval cancelled with its number, the rows marked.
-            Assert.True(modBill.cardAuthCancel(sn, "", True))
+            Assert.Equal("25000|15000|" & cashAuth, Scalar("SELECT CONCAT(sn_card, '|', sn_cashyongkumak, '|', sn_cashyongnum) FROM " & sn & " WHERE sn_chart = @chart", p))
+            ' The receipt picked from its list, each approval cancelled (승인내역 tab's 승인취소): the rows marked, the amounts moved to cash.
+            Dim pick = Sub() f.GetType().GetMethod("yongsuLoadStart", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {0})
+            pick()
+            Answering(Press("Yes"), Sub() Click(f, "cmdCardCancel_Click"))
             Assert.Equal("1|" & cardAuth, Scalar("SELECT CONCAT(ca_cancel, '|', ca_prevauthnum) FROM card WHERE ca_chart = @chart", p))
-            Assert.True(modBill.cashAuthCancel(sn, "", True))
+            pick()
+            Answering(Sub(d) If Find(Of TextBox)(d).Any() Then Press("OK")(d) Else Press("Yes")(d), Sub() Click(f, "cmdCashCancel_Click"))
             Assert.Equal("1|" & cashAuth & ",2|", Scalar("SELECT GROUP_CONCAT(ca_cancel, '|', ca_prevauthnum ORDER BY ca_cancel) FROM cash WHERE ca_chart = @chart", p))
+            Assert.Equal("0|0|40000", Scalar("SELECT CONCAT(sn_card, '|', sn_cashyongkumak, '|', sn_cash) FROM " & sn & " WHERE sn_chart = @chart", p))
         Finally
-            DpExecute(myCon, "DELETE FROM card WHERE ca_chart = @chart", p, WSREC.DBDir)
-            DpExecute(myCon, "DELETE FROM cash WHERE ca_chart = @chart", p, WSREC.DBDir)
-            DpExecute(myCon, "DELETE FROM cardlog WHERE ca_chart = @chart", p, WSREC.DBDir)
-            DpExecute(myCon, "DELETE FROM cashlog WHERE ca_chart = @chart", p, WSREC.DBDir)
+            f.Close()
+            WSREC.Setup99 = setup99
+            Leave("T83AU")
+            For Each q In {"DELETE FROM trusttreatment WHERE tt_chart = @chart", "DELETE FROM trustlist WHERE tl_chart = @chart",
+                           "DELETE FROM card WHERE ca_chart = @chart", "DELETE FROM cash WHERE ca_chart = @chart",
+                           "DELETE FROM cardlog WHERE ca_chart = @chart", "DELETE FROM cashlog WHERE ca_chart = @chart",
+                           "DELETE FROM st" & Now.Year & " WHERE st_snauto IN (SELECT sn_auto FROM " & sn & " WHERE sn_chart = @chart)",
+                           "DELETE FROM sl" & Now.Year & " WHERE sl_snauto IN (SELECT sn_auto FROM " & sn & " WHERE sn_chart = @chart)",
+                           "DELETE FROM " & sn & " WHERE sn_chart = @chart", "DELETE FROM snlog" & Now.Year & " WHERE sn_chart = @chart"}
+                DpExecute(myCon, q, p, WSREC.DBDir)
+            Next
         End Try
     End Sub
 
