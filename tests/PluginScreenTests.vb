@@ -1,6 +1,5 @@
 Imports System.Reflection
 Imports FarPoint.Win.Spread
-Imports pelnodexCalculateStructure.clsCalculateStructure
 Imports pelnodexModCommon.modCommon
 Imports pelnodexVarSetup.clsVarSetup
 
