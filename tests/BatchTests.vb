@@ -346,4 +346,87 @@ Public Class BatchTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub OneBillIsPaidThroughTheAddDialogAndSaved()
+        Dim itAuto = Admit("T87T14")
+        Dim frm = WorkOn("T87T14", Nov)
+        Try
+            Said(Sub() Fire(frm, "btnOneGaesan_Click"))
+            ' 해당건만 수납 (Yes), then 수납추가 takes 600,000 cash and 추가 writes it on the row.
+            Answering(Sub(f)
+                          If TypeOf f Is frmPaymentBatchAdd Then
+                              Dim a = CType(f, frmPaymentBatchAdd)
+                              a.txtCashKumak.Text = "600000"
+                              Fire(a, "txtCashKumak_Leave", sender:=a.txtCashKumak)
+                              Fire(a, "btnAdd_Click")
+                          Else
+                              f.DialogResult = DialogResult.Yes
+                          End If
+                      End Sub, Sub() Fire(frm, "sprBatch0_CellDoubleClick", Click(0)))
+            With frm.sprBatch0.Sheets(0)
+                Assert.Equal("600,000|900,000|True", .Cells(0, .Columns("현금").Index).Text & "|" & .Cells(0, .Columns("수납차액").Index).Text & "|" & CBool(.Cells(0, 0).Value))
+            End With
+            Assert.Empty(Said(Sub() Fire(frm, "btnSunap_Click", sender:=frm.btnSunap)))
+            Assert.Equal("900000|1", Scalar("SELECT CONCAT(snb_restkumak, '|', snb_check) FROM snbatch WHERE snb_itauto = @itAuto", New With {itAuto}))
+        Finally
+            frm.Close() : Forget("T87T14")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TheOneDayCalculationBillsTheDayOnItsOwn()
+        Dim itAuto = Admit("T87T15")
+        Dim frm = WorkOn("T87T15", Nov)
+        Try
+            Assert.Equal({"계산이 완료되었습니다."}, Said(Sub() Fire(frm, "btnExceptGaesan_Click")))
+            Assert.Equal("20261115|20261115|1", Scalar("SELECT CONCAT(snb_fymd, '|', snb_lymd, '|', COUNT(*)) FROM snbatch WHERE snb_itauto = @itAuto AND snb_dc <> '1'", New With {itAuto}))
+            Assert.Equal(1, frm.sprBatch0.Sheets(0).RowCount)
+        Finally
+            frm.Close() : Forget("T87T15")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ABankTransferIsSavedWithItsAccountAndRefusedWithoutOne()
+        Dim itAuto = Admit("T87T16")
+        Dim acct = New With {.code = "50T87"}
+        DpExecute(myCon, "REPLACE INTO br (br_code, br_myung, br_username, br_toyak) VALUES (@code, '시험은행', '배치시험', '111-222')", acct, WSREC.DBDir)
+        Dim frm = WorkOn("T87T16", Nov)
+        Try
+            Said(Sub() Fire(frm, "btnOneGaesan_Click"))
+            frm.chkBank.Checked = True
+            frm.txtCashKumak.Text = "1000000"
+            Fire(frm, "txtCashKumak_Leave", sender:=frm.txtCashKumak)
+            Assert.Equal("1,000,000", frm.txtBankKumak.Text)
+            Assert.Equal({"통장수납시에는 입금통장을 선택하셔야 합니다.!!"}, Said(Sub() Fire(frm, "btnSunap_Click", sender:=frm.btnSunap)))
+            Fire(frm, "cmbBank_Enter", sender:=frm.cmbBank)
+            frm.cmbBank.SelectedIndex = Enumerable.Range(0, frm.cmbBank.Items.Count).First(Function(i) frm.cmbBank.Items(i).ToString.StartsWith("T87"))
+            Assert.Empty(Said(Sub() Fire(frm, "btnSunap_Click", sender:=frm.btnSunap)))
+            Assert.Equal("Y|T87|1000000", Scalar("SELECT CONCAT(sn_tongyn, '|', sn_tongjang, '|', sn_cash + sn_cashyongkumak) FROM sn2026 WHERE sn_jauto = @itAuto", New With {itAuto}))
+        Finally
+            frm.Close() : Forget("T87T16")
+            DpExecute(myCon, "DELETE FROM br WHERE br_code = @code", acct, WSREC.DBDir)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TheLookupMenuOpensTheReceiptScreensForThePatient()
+        Admit("T87T17")
+        Dim frm = WorkOn("T87T17", Nov)
+        Try
+            For Each b In {frm.btnAccounting, frm.btnAccountDetail, frm.btnPayList}
+                Dim before = Application.OpenForms.Cast(Of Form).ToList()
+                Said(Sub() Fire(frm, "btnAccounting_Click", sender:=b))
+                Application.DoEvents()
+                Dim opened = Application.OpenForms.Cast(Of Form).Except(before).ToList()
+                Assert.True(opened.Count = 1, b.Text)
+                If TypeOf opened(0) Is frmYongsu Then Assert.Equal("T87T17", CType(opened(0), frmYongsu).billR.Chart)
+                Assert.Equal(b Is frm.btnPayList, TypeOf opened(0) Is frmYongsu AndAlso CType(opened(0), frmYongsu).chkNapbu.Checked)
+                opened(0).Close()
+            Next
+        Finally
+            frm.Close() : Forget("T87T17")
+        End Try
+    End Sub
+
 End Class
