@@ -387,7 +387,7 @@ Public Class BatchTests
     End Sub
 
     <Fact>
-    Public Sub ABankTransferIsSavedWithItsAccountAndRefusedWithoutOne()
+    Public Sub ABankTransferIsSavedWithItsAccountAndRefusedWithoutAnAccountOrAnAmount()
         Dim itAuto = Admit("T87T16")
         Dim acct = New With {.code = "50T87"}
         DpExecute(myCon, "REPLACE INTO br (br_code, br_myung, br_username, br_toyak) VALUES (@code, '시험은행', '배치시험', '111-222')", acct, WSREC.DBDir)
@@ -401,6 +401,10 @@ Public Class BatchTests
             Assert.Equal({"통장수납시에는 입금통장을 선택하셔야 합니다.!!"}, Said(Sub() Fire(frm, "btnSunap_Click", sender:=frm.btnSunap)))
             Fire(frm, "cmbBank_Enter", sender:=frm.cmbBank)
             frm.cmbBank.SelectedIndex = Enumerable.Range(0, frm.cmbBank.Items.Count).First(Function(i) frm.cmbBank.Items(i).ToString.StartsWith("T87"))
+            ' A transfer amount keyed as 0 is refused; the amount the cash box set goes through.
+            frm.txtBankKumak.Text = "0"
+            Assert.Equal({"통장수납 입금금액을 입력하세요.!!"}, Said(Sub() Fire(frm, "btnSunap_Click", sender:=frm.btnSunap)))
+            frm.txtBankKumak.Text = "1,000,000"
             Assert.Empty(Said(Sub() Fire(frm, "btnSunap_Click", sender:=frm.btnSunap)))
             Assert.Equal("Y|T87|1000000", Scalar("SELECT CONCAT(sn_tongyn, '|', sn_tongjang, '|', sn_cash + sn_cashyongkumak) FROM sn2026 WHERE sn_jauto = @itAuto", New With {itAuto}))
         Finally
@@ -420,7 +424,8 @@ Public Class BatchTests
                 Application.DoEvents()
                 Dim opened = Application.OpenForms.Cast(Of Form).Except(before).ToList()
                 Assert.True(opened.Count = 1, b.Text)
-                If TypeOf opened(0) Is frmYongsu Then Assert.Equal("T87T17", CType(opened(0), frmYongsu).billR.Chart)
+                ' 영수증/납입확인서 open the receipt screen on the patient, 세부내역서 the plug-in's 진료비내역서 headed with the patient.
+                If TypeOf opened(0) Is frmYongsu Then Assert.Equal("T87T17", CType(opened(0), frmYongsu).billR.Chart) Else Assert.Contains("환자: T87T17", Find(Of Label)(opened(0)).Single().Text)
                 Assert.Equal(b Is frm.btnPayList, TypeOf opened(0) Is frmYongsu AndAlso CType(opened(0), frmYongsu).chkNapbu.Checked)
                 opened(0).Close()
             Next
