@@ -75,6 +75,16 @@ Friend Module TrustFixture
         Application.DoEvents()
     End Sub
 
+    ' Runs act, answering the message box it shows OK; the text it showed.
+    Function ShownOnOK(act As Action) As String
+        Dim shown As String = ""
+        Answering(Sub(m)
+                      shown = MsgText(m)
+                      Press(m, "OK")
+                  End Sub, act)
+        Return shown
+    End Function
+
     ' A protected On<name> of a control (a click as the mouse makes it).
     Sub RaiseOn(c As Object, name As String, e As EventArgs)
         c.GetType().GetMethod("On" & name, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
@@ -180,10 +190,7 @@ Public Class TrustTests
         Dim f = Open(), shown As String = ""
         Try
             Key(f.sprTreatment, Keys.Enter, 0, "코드", "T86A1")
-            Answering(Sub(m)
-                          shown = MsgText(m)
-                          Press(m, "OK")
-                      End Sub, Sub() f.btnSave.PerformClick())
+            shown = ShownOnOK(Sub() f.btnSave.PerformClick())
             Assert.Equal("위탁진료 의뢰기관을 선택하세요.!!", shown)
             Assert.Equal("0", TScalar("SELECT COUNT(*) FROM trustlist WHERE tl_chart = @Chart"))
         Finally
@@ -327,10 +334,7 @@ Public Class TrustTests
             csComboSet(f.cmbDpCode, "T86")
             Key(f.sprTreatment, Keys.Enter, 0, "코드", "T86Y1")
             f.sprTreatment.ActiveSheet.SetActiveCell(0, 0)
-            Answering(Sub(m)
-                          shown = MsgText(m)
-                          Press(m, "OK")
-                      End Sub, Sub() Raise(f.mnuMedInfoYs, "Click", f.mnuMedInfoYs, EventArgs.Empty))
+            shown = ShownOnOK(Sub() Raise(f.mnuMedInfoYs, "Click", f.mnuMedInfoYs, EventArgs.Empty))
             Assert.Contains("위탁시험정", shown)
             Assert.Contains("시험성분", shown)
         Finally
@@ -431,10 +435,7 @@ Public Class TrustTests
         Dim f = Open(), shown As String = ""
         Try
             csComboSet(f.cmbDpCode, "T86")
-            Answering(Sub(m)
-                          shown = MsgText(m)
-                          Press(m, "OK")
-                      End Sub, Sub() f.btnSave.PerformClick())
+            shown = ShownOnOK(Sub() f.btnSave.PerformClick())
             Assert.Equal("등록된 자료가 없습니다.", shown)
             Assert.Equal("0", TScalar("SELECT COUNT(*) FROM trustlist WHERE tl_chart = @Chart"))
         Finally
@@ -450,10 +451,7 @@ Public Class TrustTests
         Try
             csComboSet(f.cmbDpCode, "T86")
             Key(f.sprTreatment, Keys.Enter, 0, "코드", "T86A1")
-            Answering(Sub(m)
-                          shown = MsgText(m)
-                          Press(m, "OK")
-                      End Sub, Sub() Key(f.sprTreatment, Keys.Enter, 0, "일투", 0))
+            shown = ShownOnOK(Sub() Key(f.sprTreatment, Keys.Enter, 0, "일투", 0))
             Assert.Equal("일투여량 입력이 잘못되었습니다.!!!", shown)
             Assert.Equal("12000", Cell(f.sprTreatment, 0, "금액"))
             Answering(Sub(m) Press(m, "No"), Sub() Key(f.sprTreatment, Keys.Enter, 0, "일투", 1000))
@@ -558,10 +556,7 @@ Public Class TrustTests
         Seed()
         Dim f As frmTrustTreatment = Nothing, shown As String = ""
         Try
-            Answering(Sub(m)
-                          shown = MsgText(m)
-                          Press(m, "OK")
-                      End Sub, Sub() f = Open("20261020"))
+            shown = ShownOnOK(Sub() f = Open("20261020"))
             Assert.Equal("해당일자에 입원기록이 없습니다.!!", shown)
             f.dtpYmd.Value = "2026-11-10"
             Application.DoEvents()
