@@ -352,10 +352,13 @@ Public Class BatchTests
         Dim frm = WorkOn("T87T14", Nov)
         Try
             Said(Sub() Fire(frm, "btnOneGaesan_Click"))
-            ' 해당건만 수납 (Yes), then 수납추가 takes 600,000 cash and 추가 writes it on the row.
+            Dim added As frmPaymentBatchAdd = Nothing, layouts As New List(Of Threading.Thread)
+            AddHandler frm.Layout, Sub() layouts.Add(Threading.Thread.CurrentThread)
+            ' 해당건만 수납 (Yes), then 수납추가 (owned by the work screen) takes 600,000 cash and 추가 writes it on the row.
             Answering(Sub(f)
                           If TypeOf f Is frmPaymentBatchAdd Then
                               Dim a = CType(f, frmPaymentBatchAdd)
+                              added = a : a.Owner = frm
                               a.txtCashKumak.Text = "600000"
                               Fire(a, "txtCashKumak_Leave", sender:=a.txtCashKumak)
                               Fire(a, "btnAdd_Click")
@@ -366,6 +369,19 @@ Public Class BatchTests
             With frm.sprBatch0.Sheets(0)
                 Assert.Equal("600,000|900,000|True", .Cells(0, .Columns("현금").Index).Text & "|" & .Cells(0, .Columns("수납차액").Index).Text & "|" & CBool(.Cells(0, 0).Value))
             End With
+            ' The dropped dialog disposed as the finalizer does (Dispose(False), off the UI thread) leaves the work screen alone.
+            Dim err As Exception = Nothing
+            Dim finalizer As New Threading.Thread(Sub()
+                                                      Try
+                                                          added.GetType().GetMethod("Dispose", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(added, {False})
+                                                      Catch ex As Exception
+                                                          err = ex
+                                                      End Try
+                                                  End Sub)
+            finalizer.Start() : finalizer.Join()
+            Assert.Null(err)
+            Assert.DoesNotContain(finalizer, layouts)
+            frm.PerformLayout()
             Assert.Empty(Said(Sub() Fire(frm, "btnSunap_Click", sender:=frm.btnSunap)))
             Assert.Equal("900000|1", Scalar("SELECT CONCAT(snb_restkumak, '|', snb_check) FROM snbatch WHERE snb_itauto = @itAuto", New With {itAuto}))
         Finally

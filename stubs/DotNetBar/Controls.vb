@@ -12,9 +12,10 @@ Namespace DevComponents.DotNetBar
         Public Property EnableGlass As Boolean = True
         Private _disposing As Boolean
 
-        ' A Dispose called again while disposing (a Disposed handler that disposes its form) returns, as .NET's does.
+        ' A Dispose called again while disposing (a Disposed handler that disposes its form) returns, as .NET's does,
+        ' and so does the finalizer's (disposing False): on its thread Mono's would detach the form from its owner and lay the owner out.
         Protected Overrides Sub Dispose(disposing As Boolean)
-            If _disposing Then Return
+            If Not disposing OrElse _disposing Then Return
             _disposing = True
             MyBase.Dispose(disposing)
         End Sub
