@@ -121,6 +121,7 @@ Public Class ReceiptTests
         Answering(Sub(d)
                       If Reply(d, said) Then Exit Sub
                       Dim c As frmSunapChange = d
+                      Assert.True(c.sprAfter.Visible)
                       Dim s = c.sprAfter.ActiveSheet
                       s.SetActiveCell(s.Rows("현금").Index, s.Columns("금액").Index)
                       s.Cells(s.ActiveRowIndex, s.ActiveColumnIndex).Value = 9100

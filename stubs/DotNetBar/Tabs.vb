@@ -119,8 +119,8 @@ Namespace DevComponents.DotNetBar
         ' Called when tabs are added, hidden or shown, or get their panel.
         Friend Sub ItemsChanged()
             If _selected Is Nothing AndAlso _pendingIndex < Tabs.Count Then
-                _selected = If(_pendingIndex < 0, Tabs.FirstOrDefault(Function(t) IsTab(t) AndAlso t.Visible), Tabs(_pendingIndex))
-                If Not IsTab(_selected) Then _selected = Nothing
+                ' No index, or one that names no tab (a CheckBoxItem), selects the first visible tab: the control always shows a page.
+                _selected = If(_pendingIndex >= 0 AndAlso IsTab(Tabs(_pendingIndex)), Tabs(_pendingIndex), Tabs.FirstOrDefault(Function(t) IsTab(t) AndAlso t.Visible))
             End If
             If _selected IsNot Nothing AndAlso Not _selected.Visible Then
                 Dim nextTab As BaseItem = Tabs.FirstOrDefault(Function(t) IsTab(t) AndAlso t.Visible)
