@@ -190,8 +190,9 @@ Namespace FarPoint.Win.Spread
             Return MyBase.IsInputKey(keyData)
         End Function
 
-        ' A key goes to DialogKey, then to KeyDown, then to the sheet's own move; a handler that moves
-        ' the active cell (or sets Handled) takes the key over.
+        ' A key goes to DialogKey, then (unless it is one of the spread's own moving keys, Enter, Tab, the
+        ' arrows, PageUp/PageDown, Home and End) to KeyDown, then to the sheet's own move; a handler that
+        ' moves the active cell (or sets Handled) takes the key over.
         Protected Overrides Sub OnKeyDown(e As KeyEventArgs)
             Dim s = ActiveSheet
             If s Is Nothing Then MyBase.OnKeyDown(e) : Exit Sub
@@ -200,7 +201,7 @@ Namespace FarPoint.Win.Spread
             Dim dk As New DialogKeyEventArgs(e.KeyData)
             RaiseEvent DialogKey(Me, dk)
             If dk.Handled OrElse moved() Then e.Handled = True : Exit Sub
-            MyBase.OnKeyDown(e)
+            If Array.IndexOf({Keys.Enter, Keys.Tab, Keys.Up, Keys.Down, Keys.Left, Keys.Right, Keys.PageUp, Keys.PageDown, Keys.Home, Keys.End}, e.KeyCode) < 0 Then MyBase.OnKeyDown(e)
             If e.Handled OrElse moved() Then Exit Sub
             Select Case e.KeyCode
                 Case Keys.F2
