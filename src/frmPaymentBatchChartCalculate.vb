@@ -247,11 +247,10 @@ Partial Public Class frmPaymentBatchChartCalculate
         rs = Nothing
 
         With sprListM.Sheets(0)
-            ' GetLastNonEmptyRow returns a zero-based index, so the next line adds one to turn it
-            ' into a row count. This trims rows left empty after the last data row. With no data
-            ' the index is -1 and the count becomes 0.
-            .RowCount = .GetLastNonEmptyRow(FarPoint.Win.Spread.NonEmptyItemFlag.Data)
-            .RowCount = .RowCount + 1
+            ' GetLastNonEmptyRow returns a zero-based index, so one is added to turn it into a row
+            ' count. This trims rows left empty after the last data row. With no data the index is
+            ' -1 and the count becomes 0.
+            .RowCount = .GetLastNonEmptyRow(FarPoint.Win.Spread.NonEmptyItemFlag.Data) + 1
         End With
 
     End Sub

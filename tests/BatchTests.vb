@@ -278,11 +278,17 @@ Public Class BatchTests
             Dim frm = Application.OpenForms.OfType(Of frmPaymentBatchChartCalculate).Single()
             frm.StartDatePicker.Value = New Date(2026, 11, 20) : frm.EndDatePicker.Value = New Date(2026, 11, 10)
             Assert.Equal({"시작일자가 종료일자보다 큽니다.!!"}, Said(Sub() Fire(frm, "btnAdd_Click")))
-            frm.StartDatePicker.Value = New Date(2026, 11, 1) : frm.EndDatePicker.Value = New Date(2026, 11, 15)
+            frm.StartDatePicker.Value = New Date(2026, 11, 1) : frm.EndDatePicker.Value = New Date(2026, 11, 10)
             Assert.Empty(Said(Sub() Fire(frm, "btnAdd_Click")))
-            Assert.Equal(1, frm.sprListM.Sheets(0).RowCount)
+            frm.StartDatePicker.Value = New Date(2026, 11, 11) : frm.EndDatePicker.Value = New Date(2026, 11, 30)
+            Assert.Empty(Said(Sub() Fire(frm, "btnAdd_Click")))
+            Assert.Equal(2, frm.sprListM.Sheets(0).RowCount)
             Assert.Equal({"계산이 완료되었습니다.!!"}, Said(Sub() Fire(frm, "btnCalc_Click")))
-            Assert.Equal("20261101|20261115", Scalar("SELECT CONCAT(snb_fymd, '|', snb_lymd) FROM snbatch WHERE snb_itauto = @itAuto AND snb_dc <> '1'", New With {itAuto}))
+            Assert.Equal("20261101|20261110|500000,20261111|20261130|1000000", Scalar("SELECT GROUP_CONCAT(snb_fymd, '|', snb_lymd, '|', snb_snkumak ORDER BY snb_fymd) FROM snbatch WHERE snb_itauto = @itAuto AND snb_dc <> '1'", New With {itAuto}))
+            ' The reload after 계산 lists both periods, the last one too.
+            With frm.sprListM.Sheets(0)
+                Assert.Equal("2026-11-01~2026-11-10|2026-11-11~2026-11-30", String.Join("|", Enumerable.Range(0, .RowCount).Select(Function(r) .Cells(r, .Columns("시작일자").Index).Text & "~" & .Cells(r, .Columns("종료일자").Index).Text)))
+            End With
             frm.Close()
         Finally
             calc.Close() : work.Close() : Forget("T87T11")
