@@ -358,13 +358,13 @@ Public Class BatchTests
         Dim frm = WorkOn("T87T14", Nov)
         Try
             Said(Sub() Fire(frm, "btnOneGaesan_Click"))
-            Dim added As frmPaymentBatchAdd = Nothing, layouts As New List(Of Threading.Thread)
+            Dim dropped As New List(Of Form), layouts As New List(Of Threading.Thread)
             AddHandler frm.Layout, Sub() layouts.Add(Threading.Thread.CurrentThread)
-            ' 해당건만 수납 (Yes), then 수납추가 (owned by the work screen) takes 600,000 cash and 추가 writes it on the row.
+            ' 해당건만 수납 (Yes), then 수납추가 takes 600,000 cash and 추가 writes it on the row; both owned by the work screen.
             Answering(Sub(f)
+                          dropped.Add(f) : f.Owner = frm
                           If TypeOf f Is frmPaymentBatchAdd Then
                               Dim a = CType(f, frmPaymentBatchAdd)
-                              added = a : a.Owner = frm
                               a.txtCashKumak.Text = "600000"
                               Fire(a, "txtCashKumak_Leave", sender:=a.txtCashKumak)
                               Fire(a, "btnAdd_Click")
@@ -375,11 +375,13 @@ Public Class BatchTests
             With frm.sprBatch0.Sheets(0)
                 Assert.Equal("600,000|900,000|True", .Cells(0, .Columns("현금").Index).Text & "|" & .Cells(0, .Columns("수납차액").Index).Text & "|" & CBool(.Cells(0, 0).Value))
             End With
-            ' The dropped dialog disposed as the finalizer does (Dispose(False), off the UI thread) leaves the work screen alone.
+            ' The dropped question box and dialog disposed as the finalizer does (Dispose(False), off the UI thread) leave the work screen alone.
             Dim err As Exception = Nothing
             Dim finalizer As New Threading.Thread(Sub()
                                                       Try
-                                                          added.GetType().GetMethod("Dispose", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(added, {False})
+                                                          For Each d In dropped
+                                                              d.GetType().GetMethod("Dispose", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic, Nothing, {GetType(Boolean)}, Nothing).Invoke(d, {False})
+                                                          Next
                                                       Catch ex As Exception
                                                           err = ex
                                                       End Try

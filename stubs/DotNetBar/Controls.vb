@@ -19,6 +19,13 @@ Namespace DevComponents.DotNetBar
             _disposing = True
             MyBase.Dispose(disposing)
         End Sub
+
+        ' A layout asked for on another thread (the finalizer disposing a dropped message box or dialog that this
+        ' form owns: Mono's Form.Dispose detaches it from its owner, which lays the owner out) is left out.
+        Protected Overrides Sub OnLayout(levent As LayoutEventArgs)
+            If InvokeRequired Then Return
+            MyBase.OnLayout(levent)
+        End Sub
     End Class
 
     Public Class ButtonX
