@@ -447,15 +447,11 @@ Public Class TrustTests
     <Fact>
     Public Sub ADoseOfZeroIsRefusedAndOneOfAThousandOnlyWhenConfirmed()
         Seed()
-        Dim f = Open(), shown As New List(Of String)
+        Dim f = Open()
         Try
             csComboSet(f.cmbDpCode, "T86")
             Key(f.sprTreatment, Keys.Enter, 0, "코드", "T86A1")
-            Answering(Sub(m)
-                          shown.Add(MsgText(m))
-                          Press(m, "OK")
-                      End Sub, Sub() Key(f.sprTreatment, Keys.Enter, 0, "일투", 0))
-            Assert.Equal({"일투여량 입력이 잘못되었습니다.!!!"}, shown)
+            Assert.Equal({"일투여량 입력이 잘못되었습니다.!!!"}, Said(Sub() Key(f.sprTreatment, Keys.Enter, 0, "일투", 0)))
             Assert.Equal("12000", Cell(f.sprTreatment, 0, "금액"))
             Answering(Sub(m) Press(m, "No"), Sub() Key(f.sprTreatment, Keys.Enter, 0, "일투", 1000))
             Assert.Equal("12000", Cell(f.sprTreatment, 0, "금액"))
