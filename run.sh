@@ -41,6 +41,7 @@ printer() {   # CUPS with a PDF printer: a printed receipt lands in ~/PDF
   service cups start >/dev/null 2>&1 || true
   for _ in $(seq 50); do lpstat -r 2>/dev/null | grep -q "is running" && break; sleep 0.2; done
   lpstat -p PDF >/dev/null 2>&1 || { lpadmin -p PDF -E -v cups-pdf:/ -m lsb/usr/cups-pdf/CUPS-PDF_opt.ppd && lpadmin -d PDF; } || true
+  mkdir -p ~/PDF
 }
 
 display() {   # one Xvfb, waited for
