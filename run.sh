@@ -50,6 +50,7 @@ display() {   # one Xvfb, waited for
     xdpyinfo >/dev/null 2>&1 || { Xvfb :99 -screen 0 1280x1024x24 -nolisten tcp >/dev/null 2>&1 & }
     for _ in $(seq 100); do xdpyinfo >/dev/null 2>&1 && break; sleep 0.1; done
   fi
+  mkdir -p ~/Desktop   # a file dialog whose last folder is gone opens there
 }
 
 build() { dotnet build priveVik.slnx -v q -nologo -clp:ErrorsOnly; }
