@@ -104,7 +104,7 @@ Public Class frmPaymentBatchAdvanceList
 
         ' The prevAuto checks below treat consecutive rows with the same snbm_auto as one deposit
         ' group.
-        sqlStr &= " ORDER BY A.snbm_ymd DESC, B.snbm_auto "
+        sqlStr &= " ORDER BY A.snbm_ymd DESC, A.snbm_auto, B.snbm_auto "
         tbl = My_SELECT(myCon, sqlStr, WSREC.DBDir)
         If tbl.Rows.Count > 0 Then
             With sprList.Sheets(0)
