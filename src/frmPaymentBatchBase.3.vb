@@ -186,6 +186,7 @@ Partial Public Class frmPaymentBatchBase
         ' A monthly amount of zero always forces the daily amount to zero.
         If MonKumak = 0 Then
             txtDay.Text = 0
+            txtMonth.WatermarkText = MonKumak
         Else
             ' WatermarkText holds the last monthly amount used. When the monthly amount has not
             ' changed, a daily amount the user edited by hand is left alone.
@@ -314,7 +315,7 @@ Partial Public Class frmPaymentBatchBase
         Select Case sR.calMethod
             Case "0"
             Case "2" '특정일
-                sR.calDay = Microsoft.VisualBasic.Left(cmbCalDay.Text, 2)
+                sR.calDay = Format(Val(Microsoft.VisualBasic.Left(cmbCalDay.Text, 2)), "00")
                 If IsNumeric(sR.calDay) = True Then
                     If Val(sR.calDay) < 1 Or Val(sR.calDay) > 31 Then
                         Msg(" 특정일자인경우 마감일자를 선택하세요.!!", MessageBoxButtons.OK, 1, "")
