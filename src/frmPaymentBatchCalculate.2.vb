@@ -53,6 +53,8 @@ Partial Public Class frmPaymentBatchCalculate
         Else
             ibwonList(sChart)
         End If
+        ' Closing the form during the DoEvents passes disposes it; nothing is left to fill.
+        If IsDisposed Then Exit Sub
         With sprList.Sheets(0)
             ' Drops trailing rows that hold no data.
             .RowCount = .GetLastNonEmptyRow(NonEmptyItemFlag.Data) + 1
@@ -97,6 +99,7 @@ Partial Public Class frmPaymentBatchCalculate
             ' Lets the form repaint the progress bar while rows are added; listLoad keeps the
             ' controls disabled meanwhile.
             Application.DoEvents()
+            If IsDisposed Then Exit For
             ibwonR = snbReadFromRs(oRow)
             Call snbSpreadAdd(sprList.Sheets(0), ibwonR, True)
             Index += 1

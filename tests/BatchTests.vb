@@ -244,6 +244,28 @@ Public Class BatchTests
     End Sub
 
     <Fact>
+    Public Sub AOneDigitClosingDayIsListedAndAnIdleCancelLeavesTheScreenUsable()
+        Admit("T87A03")
+        ' A closing day loaded from an Excel sheet as typed, "5" (frmPaymentBatchExcelLoad.vb:281).
+        DpExecute(myCon, "UPDATE snbaseinfo SET sinfo_calmethod = '2', sinfo_calday = '5' WHERE sinfo_chart = @chart", New With {.chart = "T87A03"}, WSREC.DBDir)
+        Dim work = WorkOn("T87A03", Nov)
+        Dim frm = Opened(Of frmPaymentBatchCalculate)(work, "btnBatch_Click")
+        Try
+            frm.dtpYmd.Value = New Date(2026, 11, 30)
+            frm.chkAll.Checked = True
+            frm.txtChart.Text = "T87A03"
+            ' 취소 with nothing running, then 조회: the month's period ends on the 5th and the screen is usable.
+            Fire(frm, "btnCancel_Click")
+            Fire(frm, "btnSearch_Click")
+            Assert.True(frm.btnCalculate.Enabled)
+            Dim r = CType(frm.sprList.Sheets(0).Cells(RowOf(frm.sprList, "T87A03"), 0).Tag, snbRecord)
+            Assert.Equal("20261101|20261105", r.Fymd & "|" & r.Lymd)
+        Finally
+            frm.Close() : work.Close() : Forget("T87A03")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub TheZeroCopaySettingListsBillsWithNothingOwed()
         Admit("T87T10", engage:=0)
         Dim frm = WorkOn("T87T10", Nov)
