@@ -65,7 +65,7 @@ Partial Public Class frmPaymentBatchCalculate
         If Val(tDay) <= Val(osinfoR.calDay) Then
             osinfoR.Eymd = Ym & tDay
         Else
-            osinfoR.Eymd = Ym & osinfoR.calDay
+            osinfoR.Eymd = Ym & Format(Val(osinfoR.calDay), "00")
         End If
         If Val(tDay) <= Val(osinfoR.calDay) Then
             osinfoR.Symd = Strings.Left(osinfoR.Eymd, 6) & "01"
