@@ -30,11 +30,11 @@ Partial Public Class frmPaymentBatchCalculate
 
     Private Shared Function snbLineToType(ByRef snbR As snbRecord, snbLine As String, ByVal cUsrR As pelnodexVarSetup.clsVarSetup.userRecord) As Boolean
         Dim sArr() As String
-        ' An empty line, or one with fewer than 22 tab-separated fields, returns False so the
+        ' An empty line, or one with fewer than 28 tab-separated fields, returns False so the
         ' caller skips the rest of this visit.
         If Trim(snbLine) = "" Then Return False
         sArr = Split(snbLine, vbTab)
-        If UBound(sArr) < 21 Then
+        If UBound(sArr) < 27 Then
             Return False
         End If
         Dim I As Integer = 0
@@ -181,7 +181,7 @@ Partial Public Class frmPaymentBatchCalculate
 
         If Trim(stbLine) = "" Then Return False
         sArr = Split(stbLine, vbCrLf)
-        If UBound(sArr) < 30 Then
+        If UBound(sArr) < 35 Then
             Return False
         End If
         pArr = Split(sArr(0), vbTab)
@@ -318,7 +318,7 @@ Partial Public Class frmPaymentBatchCalculate
         hkR.Bigup = 0
         If IsNumeric(pArr(3)) Then hkR.Bigup = CDec(pArr(3))
         hkR.selectKumak = 0
-        If IsNumeric(pArr(4)) Then hkR.selectKumak = CDec(pArr(4))
+        If UBound(pArr) >= 4 AndAlso IsNumeric(pArr(4)) Then hkR.selectKumak = CDec(pArr(4))
         Return True
     End Function
 
