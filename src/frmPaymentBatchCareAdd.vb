@@ -80,18 +80,21 @@ Public Class frmPaymentBatchCareAdd
             ' Only the box just left is reset to 0. The other two amounts in the group stay as
             ' entered.
             sender.text = 0
+            Gaesan(0)
         End If
     End Sub
 
     Private Sub txtCash1_Leave(sender As Object, e As EventArgs) Handles txtCash1.Leave, txtCard1.Leave, txtHal1.Leave
         If Gaesan(1) = False Then
             sender.text = 0
+            Gaesan(1)
         End If
     End Sub
 
     Private Sub txtCash2_Leave(sender As Object, e As EventArgs) Handles txtCash2.Leave, txtCard2.Leave, txtHal2.Leave
         If Gaesan(2) = False Then
             sender.text = 0
+            Gaesan(2)
         End If
     End Sub
 
