@@ -41,6 +41,11 @@ Public Class frmPaymentBatchCareList
     ''' Set by Cancel or by closing the form. Checked on each row of the fill loop.
     ''' </summary>
     Dim SearchCancel As Boolean = False
+    ''' <summary>
+    ''' True while batchCareList is filling the sheet. A search started meanwhile (from a DoEvents
+    ''' pass) is ignored, so it cannot clear the sheet under the running fill.
+    ''' </summary>
+    Dim Searching As Boolean = False
     Public Sub New()
 
         ' 이 호출은 디자이너에 필요합니다.
@@ -73,6 +78,7 @@ Public Class frmPaymentBatchCareList
     End Sub
 
     Private Sub listLoad()
+        If Searching Then Return
         ' Only the first space-separated word of the chart box is used. Empty text means every
         ' chart.
         Dim mChart As String = Trim(Split(Trim(txtChart.Text), " ")(0))
@@ -89,7 +95,12 @@ Public Class frmPaymentBatchCareList
         bar.Value = 0
         bar.Text = ""
         bar.Visible = True
-        Call batchCareList(mSymd, mEymd, mChart)
+        Searching = True
+        Try
+            Call batchCareList(mSymd, mEymd, mChart)
+        Finally
+            Searching = False
+        End Try
         bar.Visible = False
 
     End Sub
