@@ -133,7 +133,7 @@ Partial Public Class frmPaymentBatchChart
 
 
         For i As Integer = 0 To sprYongsu.Sheets.Count - 1 Step 1
-            sprYongsu.Sheets(0).RowCount = 0
+            If i <> 1 Then sprYongsu.Sheets(i).RowCount = 0
         Next
 
         ' On tab 0, sprList sheet 1 loads through chartMoneyList and any other sheet through
