@@ -75,9 +75,9 @@ Partial Public Class frmPaymentBatchChart
             sArr = Split(Jan, "|")
             ErrLog2(Jan)
 
-            ' A leading "0" in the pipe-separated reply counts as a refusal. Any other reply must
-            ' hold at least ten fields, or the index reads below throw.
-            If sArr(0) = "0" Then
+            ' A leading "0" in the pipe-separated reply counts as a refusal. A reply with fewer
+            ' than ten fields is treated the same way.
+            If sArr.Length < 10 OrElse sArr(0) = "0" Then
                 cardAuthCheck = True
                 isOk = False
             Else
@@ -311,7 +311,7 @@ Partial Public Class frmPaymentBatchChart
                           WHERE snbm_auto = {1};
                          UPDATE snbatchmoney SET 
                           snbm_depositrest = snbm_depositrest + {2}
-                         ,snbm_check = CASE WHEN snbm_depositkumak = snbm_depositrest + {3} THEN '0' ELSE '1' END
+                         ,snbm_check = CASE WHEN snbm_depositkumak = snbm_depositrest THEN '0' ELSE '1' END
                           WHERE snbm_auto = {4};", SqlText(pUsrR.ID), snbmR.Auto, snbmR.depositKumak, snbmR.depositKumak, snbmR.snbmAuto)
                 My_EXECUTE(myCon, strSql, WSREC.DBDir)
                 Call listLoad()
