@@ -130,7 +130,7 @@ Partial Public Class frmPaymentBatchChart
 
         sprList.Sheets(1).RowCount = 0
 
-        strSql = " SELECT snbm_ymd, snbm_kind, snbm_depositkumak, snbm_depositrest, snbm_snblauto, snbm_auto, it_ibymd FROM snbatchmoney, it "
+        strSql = " SELECT snbatchmoney.*, it_ibymd FROM snbatchmoney, it "
         strSql = strSql + " WHERE snbm_itauto = it_auto "
         strSql = strSql + " AND snbm_chart = '" & EscapeSqlText(Chart) & "' "
         ' Only section "0" rows, the deposit or prepayment entries themselves, are listed.
