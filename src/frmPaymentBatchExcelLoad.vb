@@ -154,6 +154,8 @@ Public Class frmPaymentBatchExcelLoad
 
         sprField.Enabled = bool
 
+        sprExcel.Enabled = bool
+
         bar.Value = 0
         bar.Text = ""
         ' The progress bar shows only while the controls are disabled.
@@ -173,14 +175,19 @@ Public Class frmPaymentBatchExcelLoad
         ' The top panel and field mapping stay disabled while saving, because DoEvents in the
         ' loops would otherwise let Save run again.
         ControlsEanbled(False)
-        If optIndex0.Checked = True Then
-            '환자별정보
-            snBaseInfoAdd(sRow, Ymd)
-        Else
-            '환자별 초기미납금
-            snBatchInitialAdd(sRow, Ymd)
-        End If
-        ControlsEanbled(True)
+        Try
+            If optIndex0.Checked = True Then
+                '환자별정보
+                snBaseInfoAdd(sRow, Ymd)
+            Else
+                '환자별 초기미납금
+                snBatchInitialAdd(sRow, Ymd)
+            End If
+        Catch ex As Exception
+            Msg(ex.Message, MessageBoxButtons.OK, 1, "")
+        Finally
+            ControlsEanbled(True)
+        End Try
     End Sub
     Private Sub snBaseInfoAdd(ByVal sRow As Integer, ByVal Ymd As String)
         Dim ii As Integer
@@ -468,6 +475,12 @@ Public Class frmPaymentBatchExcelLoad
             ' An unmapped registration date column returns "", so the form date is used.
             mRec.Ymd = spreadGetData(ii, LIndex("등록일자"), 2)
             If Trim(mRec.Ymd) = "" Then mRec.Ymd = Ymd
+            mRec.Ymd = Trim(mRec.Ymd)
+            Val1 = Format(Val(mRec.Ymd), "0000-00-00")
+            If Len(mRec.Ymd) <> 8 Or Not IsNumeric(mRec.Ymd) Or Not IsDate(Val1) Then
+                Msg((ii + 1).ToString & "줄 " & "차트번호:" & mRec.Chart & "는(은) 등록일자 입력이 잘 못 되었습니다.!!", MessageBoxButtons.OK, 1, "")
+                Exit Sub
+            End If
             If Trim(mRec.Ibymd) > Trim(mRec.Ymd) Then mRec.Ymd = mRec.Ibymd
 
             mRec.snKumak = spreadGetData(ii, LIndex("진료비미납금액"), 1)
@@ -587,6 +600,11 @@ Public Class frmPaymentBatchExcelLoad
     End Function
     Private Sub btnExit_Click(sender As Object, e As EventArgs) Handles btnExit.Click
         Close()
+    End Sub
+
+    Private Sub frmPaymentBatchExcelLoad_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        ' The form stays open while a save is running.
+        If Not pnlTop.Enabled Then e.Cancel = True
     End Sub
 
     Private Sub frmPaymentBatchExcelLoad_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
