@@ -16,6 +16,8 @@ Imports priveVik.modPaymentBatchWork.PaymentBatchWork
 Public Class frmPaymentBatchInitial
     Public pUsrR As userRecord
 
+    Private saveFailed As Boolean
+
     Public Sub New()
 
         ' Windows Form 디자이너에 필요합니다.
@@ -376,12 +378,15 @@ Public Class frmPaymentBatchInitial
 
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
         initialSave()
+        If saveFailed Then Exit Sub
         listLoad()
     End Sub
 
     Private Sub initialSave()
         Dim notInsert As Boolean
         Dim chulSaveY As Boolean = False
+        Dim saveList As New System.Collections.Generic.List(Of modPaymentBatchWork.snbRecord)
+        saveFailed = False
 
         With sprInitial.Sheets(0)
 
@@ -389,6 +394,8 @@ Public Class frmPaymentBatchInitial
                 Msg("등록된 초기 미납금액이 없습니다.!!", MessageBoxButtons.OK, 1, "")
                 Exit Sub
             End If
+
+            saveFailed = True
 
             Dim snbR As modPaymentBatchWork.snbRecord
 
@@ -427,13 +434,18 @@ Public Class frmPaymentBatchInitial
                     Exit Sub
                 End If
 
-                snbTableAdd(snbR)
+                saveList.Add(snbR)
 
 
             Next
 
         End With
 
+
+        For Each saveR As modPaymentBatchWork.snbRecord In saveList
+            snbTableAdd(saveR)
+        Next
+        saveFailed = False
 
         If chulSaveY = True Then
             Msg("저장 되었습니다.", MessageBoxButtons.OK, 1, "")
@@ -457,8 +469,8 @@ Public Class frmPaymentBatchInitial
             snbR.careKumak = tVal(.Cells(Row, .Columns("간병비").Index).Value)
             snbR.daiperKumak = tVal(.Cells(Row, .Columns("기저귀").Index).Value)
             snbR.etcKumak = tVal(.Cells(Row, .Columns("기타금액").Index).Value)
-            snbR.Fymd = Replace(.Cells(Row, .Columns("시작일자").Index).Value, "-", "")
-            snbR.Lymd = Replace(.Cells(Row, .Columns("종료일자").Index).Value, "-", "")
+            snbR.Fymd = Replace(Replace(Replace(.Cells(Row, .Columns("시작일자").Index).Value, "-", ""), "\", "\\"), "'", "''")
+            snbR.Lymd = Replace(Replace(Replace(.Cells(Row, .Columns("종료일자").Index).Value, "-", ""), "\", "\\"), "'", "''")
 
             If Val(snbR.Check) < 1 Then snbR.Check = "0"
             If Val(snbR.careCheck) < 1 Then snbR.careCheck = "0"
@@ -482,6 +494,11 @@ Public Class frmPaymentBatchInitial
 
                 Return snbR
             End If
+
+            snbR.restKumak = snbO.restKumak + (snbR.snKumak - snbO.snKumak)
+            snbR.careRest = snbO.careRest + (snbR.careKumak - snbO.careKumak)
+            snbR.daiperRest = snbO.daiperRest + (snbR.daiperKumak - snbO.daiperKumak)
+            snbR.etcRest = snbO.etcRest + (snbR.etcKumak - snbO.etcKumak)
 
             Select Case Trim(snbR.Check)
                 Case "1"
@@ -531,13 +548,14 @@ Public Class frmPaymentBatchInitial
 
             snbR.Check = "0"
             snbR.careCheck = "0"
+
+            snbR.restKumak = snbR.snKumak
+            snbR.careRest = snbR.careKumak
+            snbR.daiperRest = snbR.daiperKumak
+            snbR.etcRest = snbR.etcKumak
         End If
 
-        snbR.restKumak = snbR.snKumak
         snbR.careTotal = snbR.careKumak + snbR.daiperKumak + snbR.etcKumak
-        snbR.careRest = snbR.careKumak
-        snbR.daiperRest = snbR.daiperKumak
-        snbR.etcRest = snbR.etcKumak
 
         Return snbR
 

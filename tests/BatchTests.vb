@@ -199,6 +199,32 @@ Public Class BatchTests
         End Try
     End Sub
 
+    ' An opening balance partly paid and then raised on 초기미납금 keeps the paid part: what is owed moves by the change.
+    <Fact>
+    Public Sub ARaisedOpeningBalanceKeepsWhatWasPaid()
+        Dim itAuto = Admit("T87B02")
+        Dim work = WorkOn("T87B02", Nov)
+        Dim frm = Opened(Of frmPaymentBatchInitial)(work, "btnInitial_Click")
+        Try
+            frm.dtpYmd.Value = New Date(2026, 11, 30)
+            Fire(frm, "sprList_CellDoubleClick", Click(RowOf(frm.sprList, "T87B02")))
+            With frm.sprInitial.Sheets(0)
+                .Cells(RowOf(frm.sprInitial, "T87B02"), .Columns("진료비").Index).Value = 250000
+            End With
+            Said(Sub() Fire(frm, "btnSave_Click"))
+            Dim p = New With {itAuto}
+            DpExecute(myCon, "UPDATE snbatch SET snb_restkumak = 100000, snb_check = '1' WHERE snb_itauto = @itAuto", p, WSREC.DBDir)
+            Fire(frm, "frmPaymentBatchInitial_Load")
+            With frm.sprInitial.Sheets(0)
+                .Cells(RowOf(frm.sprInitial, "T87B02"), .Columns("진료비").Index).Value = 300000
+            End With
+            Assert.Equal({"저장 되었습니다."}, Said(Sub() Fire(frm, "btnSave_Click")))
+            Assert.Equal("300000|150000|1", Scalar("SELECT CONCAT(snb_snkumak, '|', snb_restkumak, '|', snb_check) FROM snbatch WHERE snb_itauto = @itAuto", p))
+        Finally
+            frm.Close() : work.Close() : Forget("T87B02")
+        End Try
+    End Sub
+
     <Fact>
     Public Sub TheBatchCalculationIsRunEditedAndCancelled()
         Dim itAuto = Admit("T87T09")
