@@ -260,7 +260,7 @@ Partial Public Class frmPaymentBatchList
         ' IFNULL turns the no-row case into 0. The agreed amount minus cash, card, cash-receipt
         ' and discount through Eymd is the unpaid part. For example, 500,000 agreed with 300,000
         ' paid and 50,000 discounted adds 150,000.
-        SQL = " SELECT IFNULL(SUM(snbl_cashkumak) + SUM(snbl_cardkumak) + SUM(snbl_cashyongkumak) + SUM(snbl_dckumak), 0) FROM snbatchlist "
+        SQL = " SELECT IFNULL(SUM(snbl_cashkumak), 0) + IFNULL(SUM(snbl_cardkumak), 0) + IFNULL(SUM(snbl_cashyongkumak), 0) + IFNULL(SUM(snbl_dckumak), 0) FROM snbatchlist "
         SQL = SQL & " WHERE snbl_snbauto = " & snbAuto & " "
         SQL = SQL & " AND snbl_section = '0' "
         SQL = SQL & " AND snbl_snymd <= '" & Eymd & "' "
