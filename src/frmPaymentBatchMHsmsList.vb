@@ -530,6 +530,8 @@ Public Class frmPaymentBatchMHsmsList
 
         If modCommon.MSSQLConnection2(msCon, modCommon.WSREC.Setup220, Trim(modCommon.WSREC.Setup221), Setup220, Setup221) = False Then
             msCon = Nothing
+            If svCon.State = ConnectionState.Open Then svCon.Close()
+            svCon = Nothing
             Exit Sub
         End If
 
@@ -610,7 +612,7 @@ Public Class frmPaymentBatchMHsmsList
 
     Private Function SMSSend_Click(dR As DataRow, svCon As MySql.Data.MySqlClient.MySqlConnection) As Boolean
         'svCon - MySQL
-        On Error Resume Next
+        On Error GoTo L0
         Dim SqlStr As String
 
         SMSSend_Click = True
@@ -659,6 +661,9 @@ Public Class frmPaymentBatchMHsmsList
 
         End If
 
+        Exit Function
+L0:
+        SMSSend_Click = False
     End Function
 
     Private Function SMSSend_Center(dR As DataRow, msCon As SqlClient.SqlConnection) As Boolean
@@ -859,6 +864,12 @@ L0:
         Dim newImage2 As Object = newImage.Clone(rect, Imaging.PixelFormat.Format1bppIndexed)
 
         newImage2.Save(path & String.Format("\{0}.bmp", imgFileName), Imaging.ImageFormat.Bmp)
+
+        newGraphic.Dispose()
+        newImage2.Dispose()
+        newImage.Dispose()
+        Renwithtext.Dispose()
+        EnCodeImg.Dispose()
 
         ' The upload must come before the delete below, which removes the whole QRcodeImg folder
         ' with everything in it.
