@@ -107,8 +107,8 @@ Public Class frmPaymentBatchReset
                 Dim careChange As Boolean = False
 
                 ' Fee fields are written only for Kind "1" and only when the scheduled amount
-                ' actually changed.
-                If Trim(csnbR.Kind) = "1" And csnbR.snKumak <> .snKumak Then
+                ' or an engage or add fee actually changed.
+                If Trim(csnbR.Kind) = "1" And (csnbR.snKumak <> .snKumak Or csnbR.engageKumak <> .engageKumak Or csnbR.addKumak <> .addKumak) Then
                     ' The balance moves by the change in the scheduled amount. For example, with
                     ' an old snKumak of 100000, a new one of 80000 and an old restKumak of 50000,
                     ' the new restKumak is 30000.
