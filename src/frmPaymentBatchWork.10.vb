@@ -294,6 +294,9 @@ Partial Public Class frmPaymentBatchWork
         If chkAdvanceMinus.Checked = True Then
             If tVal(txtAdvanceKumak.Text) <= 0 Then chkAdvanceMinus.CheckValue = False
             Call restSpreadCalculate()
+        Else
+            ' Unticked, the payment takes nothing off the advance.
+            txtAdvanceMinusKumak.Text = ""
         End If
     End Sub
 

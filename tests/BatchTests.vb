@@ -130,6 +130,29 @@ Public Class BatchTests
         End Try
     End Sub
 
+    ' 선납금액차감 ticked and then unticked: nothing of the advance is taken off the receipt's cash.
+    <Fact>
+    Public Sub AnUntickedAdvanceIsNotTakenOffThePayment()
+        Dim itAuto = Admit("T87B01")
+        Dim frm = WorkOn("T87B01", Nov)
+        Try
+            frm.cmbSunapgu.Text = "7 선납금액"
+            frm.txtCashKumak.Text = "300000"
+            Said(Sub() Fire(frm, "btnSunap_Click", sender:=frm.btnSunap))
+            frm.Close()
+            frm = WorkOn("T87B01", Nov)
+            Said(Sub() Fire(frm, "btnOneGaesan_Click"))
+            frm.txtCashKumak.Text = "500000"
+            Fire(frm, "txtCashKumak_Leave", sender:=frm.txtCashKumak)
+            frm.chkAdvanceMinus.Checked = True
+            frm.chkAdvanceMinus.Checked = False
+            Said(Sub() Fire(frm, "btnSunap_Click", sender:=frm.btnSunap))
+            Assert.Equal("500000|", Scalar("SELECT CONCAT(sn_cash + sn_cashyongkumak, '|', IFNULL(sn_chamgo, '')) FROM sn2026 WHERE sn_jauto = @itAuto AND IFNULL(sn_chamgo, '') <> '선납금입금'", New With {itAuto}))
+        Finally
+            frm.Close() : Forget("T87B01")
+        End Try
+    End Sub
+
     <Fact>
     Public Sub TermsAreSavedAndDeletedOnThePatientBaseScreen()
         Dim itAuto = Admit("T87T06", terms:=False)
