@@ -226,10 +226,12 @@ Partial Public Class frmPaymentBatchWork
                     End If
                 Else
                     textBoxEnabled(True)
+                    .Dispose()
                     Exit Sub
                 End If
 
             End With
+            addForm.Dispose()
             addForm = Nothing
 
             With sprBatch0.Sheets(0)
@@ -284,10 +286,14 @@ Partial Public Class frmPaymentBatchWork
             addForm = New frmPaymentBatchCareAdd(oCare, oDaiper, oEtc)
             addForm.ShowDialog()
             ' On cancel the row is left untouched.
-            If Not addForm.Ok Then Exit Sub
+            If Not addForm.Ok Then
+                addForm.Dispose()
+                Exit Sub
+            End If
 
             Dim R As snblRecord
             R = addForm.SettlementRecord
+            addForm.Dispose()
 
             .Cells(i, 0).Value = True
             .Cells(i, .Columns("현금(간병비)").Index).Value = Format(R.careKumak, "#,###")
