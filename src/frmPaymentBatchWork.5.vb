@@ -266,8 +266,8 @@ Partial Public Class frmPaymentBatchWork
         Dim acode As String
         For Each dr As DataRow In dt.Rows
             acode = Trim(dr("bankCode") & "")
-            cmbBank.Items.Add(Trim(dr("bankCode") & "") & " | " & Trim(dr("br_myung")) &
-                              " (" & Trim(dr("br_toyak")) & " - " & Trim(dr("br_username")) & " ) ")
+            cmbBank.Items.Add(Trim(dr("bankCode") & "") & " | " & Trim(dr("br_myung") & "") &
+                              " (" & Trim(dr("br_toyak") & "") & " - " & Trim(dr("br_username") & "") & " ) ")
         Next
         dt = Nothing
     End Sub
