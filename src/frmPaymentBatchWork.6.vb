@@ -584,13 +584,13 @@ Partial Public Class frmPaymentBatchWork
 
         find1 = False
 
-        ' String fields join with +, and the numeric fields that follow join with &, which
-        ' converts them to text.
-        s1 = slbR.ysCode + slbR.Yakgu + slbR.hCode + slbR.mCode + slbR.Gasan + slbR.Gu + slbR.Wecode & slbR.Ilto & slbR.Haesu & slbR.hToyak & slbR.Danga
+        ' String fields join with +, and the numeric fields that follow join with & and a "|"
+        ' separator, which converts them to text.
+        s1 = slbR.ysCode + slbR.Yakgu + slbR.hCode + slbR.mCode + slbR.Gasan + slbR.Gu + slbR.Wecode & "|" & slbR.Ilto & "|" & slbR.Haesu & "|" & slbR.hToyak & "|" & slbR.Danga
 
         For ii = 1 To UBound(slR)
             With slR(ii)
-                s2 = .ysCode + .Yakgu + .hCode + .mCode + .Gasan + .Gu + .Wecode & .Ilto & .Haesu & .hToyak & .Danga
+                s2 = .ysCode + .Yakgu + .hCode + .mCode + .Gasan + .Gu + .Wecode & "|" & .Ilto & "|" & .Haesu & "|" & .hToyak & "|" & .Danga
 
                 If Trim(s1) = Trim(s2) Then
                     slR(ii).Chongto = slR(ii).Chongto + slbR.Chongto
