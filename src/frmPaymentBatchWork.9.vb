@@ -39,13 +39,13 @@ Partial Public Class frmPaymentBatchWork
 
         dp.myCelText_ForVB("보 험 유 형", Y + 12, Y + 14, X + 7, X + 17, "C", 0, 0, Nothing, -1, False, 0.45)
         dp.myCelText_ForVB(prtR.Yuhyung, Y + 12, Y + 14, X + 17, X + 28, "L", 0, 0, Nothing, -1, False, 0.45)
-        dp.myCelText_ForVB("종별", Y + 14, Y + 16, X + 28, X + 32, "C", 0, 0, Nothing, -1, False, 0.45)
-        dp.myCelText_ForVB(prtR.Jongbl, Y + 14, Y + 16, X + 32, X + 36, "C", 0, 0, Nothing, -1, False, 0.45)
+        dp.myCelText_ForVB("종별", Y + 12, Y + 14, X + 28, X + 32, "C", 0, 0, Nothing, -1, False, 0.45)
+        dp.myCelText_ForVB(prtR.Jongbl, Y + 12, Y + 14, X + 32, X + 36, "C", 0, 0, Nothing, -1, False, 0.45)
         dp.myDrawBox(X + 7, Y + 14, X + 36, Y + 14)
         dp.myCelText_ForVB("성         명", Y + 14, Y + 16, X + 7, X + 17, "C", 0, 0, Nothing, -1, False, 0.45)
         dp.myCelText_ForVB(prtR.Suname, Y + 14, Y + 16, X + 17, X + 25, "L", 0, 0, Nothing, -1, False, 0.45)
-        dp.myCelText_ForVB("성별", Y + 16, Y + 18, X + 28, X + 32, "C", 0, 0, Nothing, -1, False, 0.45)
-        dp.myCelText_ForVB(prtR.Sex, Y + 16, Y + 18, X + 32, X + 36, "C", 0, 0, Nothing, -1, False, 0.45)
+        dp.myCelText_ForVB("성별", Y + 14, Y + 16, X + 28, X + 32, "C", 0, 0, Nothing, -1, False, 0.45)
+        dp.myCelText_ForVB(prtR.Sex, Y + 14, Y + 16, X + 32, X + 36, "C", 0, 0, Nothing, -1, False, 0.45)
         dp.myDrawBox(X + 7, Y + 16, X + 36, Y + 16)
 
         dp.myCelText_ForVB("병         동", Y + 16, Y + 18, X + 7, X + 17, "C", 0, 0, Nothing, -1, False, 0.45)
@@ -85,8 +85,8 @@ Partial Public Class frmPaymentBatchWork
         dp.myCelText_ForVB(Format(SettlementDateInput.Value, "yyyy년 MM월 dd일"), Y + 34, Y + 35.5, X + 18, X + 36, "L", 0, 0, Nothing, -1, False, 0.45)
         dp.myCelText_ForVB("영수인·환수인이 없는 영수증은 인정되지 않습니다.", Y + 36.2, Y + 38.8, X + 7, X + 36, "C", 0, 0, Nothing, 0, False, 0.45)
         dp.myDrawBox(X + 17, Y + 8, X + 17, Y + 33.6)
-        dp.myDrawBox(X + 28, Y + 14, X + 28, Y + 18)
-        dp.myDrawBox(X + 32, Y + 14, X + 32, Y + 18)
+        dp.myDrawBox(X + 28, Y + 12, X + 28, Y + 16)
+        dp.myDrawBox(X + 32, Y + 12, X + 32, Y + 16)
 
         dp.Font("돋움", 11, FontStyle.Bold, GraphicsUnit.Point, 1, False)
         dp.myCelText_ForVB(WKSREC(1).SangHo, Y + 39, Y + 41, X + 7, X + 36, "C", 0, 0, Nothing, -1, False, 0.45)
@@ -171,7 +171,7 @@ Partial Public Class frmPaymentBatchWork
             dp.myCelText(prtR.Suname, 15 + X, 37, 32 + X, 42, "L", 0, 0, Nothing, -1, False, 0.45)
             dp.myCelText(prtR.BsCode, 15 + X, 42, 44 + X, 47, "L", 0, 0, Nothing, -1, False, 0.45)
             dp.myCelText(prtR.Kumak, 15 + X, 47, 44 + X, 52, "r", 0, 0, Nothing, -1, False, 0.45)
-            dp.myCelText(prtR.Suname, 15 + X, 52, 44 + X, 57, "L", 0, 0, Nothing, -1, False, 0.45)
+            dp.myCelText(prtR.YoungsuName, 15 + X, 52, 44 + X, 57, "L", 0, 0, Nothing, -1, False, 0.45)
             dp.myCelText(prtR.Jongbl, 37 + X, 32, 44 + X, 37, "L", 0, 0, Nothing, -1, False, 0.45)
             dp.myCelText(prtR.Sex, 37 + X, 37, 44 + X, 42, "L", 0, 0, Nothing, -1, False, 0.45)
 
