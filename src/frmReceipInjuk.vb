@@ -48,6 +48,8 @@ Public Class frmReceipInjuk
     End Structure
 
     Dim loadingForm As Boolean '폼로딩여부
+    Dim listLoading As Boolean
+    Dim listPending As Boolean
     Friend frmYongsu As frmYongsu
     Friend billR As modBill.billRecord = Nothing
 
@@ -144,6 +146,17 @@ Public Class frmReceipInjuk
 
     Private Sub listLoad()
 
+        ' The row loops call DoEvents, so a search, tick or tab change can ask for a load while one
+        ' runs. It is not nested into the running load; it is run once that load has finished.
+        If listLoading Then
+            listPending = True
+            Exit Sub
+        End If
+        listLoading = True
+        Try
+        Do
+        listPending = False
+
         Select Case tabInjuk.SelectedTabIndex
             Case 0
                 Me.chkTewon.Visible = True
@@ -172,6 +185,11 @@ Public Class frmReceipInjuk
 
 
         End Select
+
+        Loop While listPending AndAlso Not Me.IsDisposed
+        Finally
+            listLoading = False
+        End Try
 
     End Sub
 
