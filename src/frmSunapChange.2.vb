@@ -66,10 +66,12 @@ Partial Public Class frmSunapChange
         txtTerm.Text = Format(myVal(osnR.Fymd), "0000-00-00") & " ~ " & Format(myVal(osnR.Lymd), "0000-00-00")
         ' The pickers take text in their own short-date form (ko-KR yyyy-MM-dd), as Mono parses it exactly.
         SunapDatePicker.Text = Format(myVal(osnR.Ymd), "0000-00-00")
+        ' The stored type is shown (an outpatient refund stays "5"). An outpatient type that is not
+        ' listed keeps the "1" fixed by comboSet, as the combo is disabled there.
         Dim lngFind As Integer = cmbSunapgu.FindString(osnR.sunapGu)
         If lngFind >= 0 Then
             cmbSunapgu.SelectedIndex = lngFind
-        Else
+        ElseIf Trim(osnR.Weibgu) <> "2" Then
             cmbSunapgu.SelectedIndex = -1
         End If
         With cmbMagamgu

@@ -146,6 +146,33 @@ Public Class ReceiptTests
         Assert.Equal("10000", Scalar("SELECT sn_card FROM sn" & Left(YMD, 4) & " WHERE sn_chart = @Chart AND sn_sunapgu = '5'", p))
     End Sub
 
+    ' 수납 변경 of that outpatient refund, saved as it is: it stays a refund (kind 5), not an outpatient payment.
+    <Fact>
+    Public Sub ChangingAnOutpatientRefundKeepsItsKind()
+        f.Dispose()
+        Dim q = New With {.Chart = "98300001"}
+        Try
+            SeedVisit(q.Chart)
+            f = OpenReceipt(q.Chart)
+            SavedReceipt(f, said)
+            DpExecute(myCon, "UPDATE trusttreatment SET tt_dc = '1' WHERE tt_chart = @Chart AND tt_yscode = 'R81X1'", q, WSREC.DBDir)
+            f.sprList.ActiveSheet.SetActiveCell(0, 1)
+            Answering(Sub(d)
+                          If Reply(d, said) Then Exit Sub
+                          CType(d, frmAccRefund).PaymentDatePicker.Value = Format(myVal(YMD), "0000-00-00")
+                          CType(d, frmAccRefund).cmdRefund.PerformClick()
+                      End Sub, Sub() Run(f, "mnuRefund_Click", Nothing, EventArgs.Empty))
+            Dim refund As Double = myVal(Scalar("SELECT sn_auto FROM sn" & Left(YMD, 4) & " WHERE sn_chart = @Chart AND sn_sunapgu = '5'", q))
+            f.sprList.ActiveSheet.SetActiveCell(Enumerable.Range(0, f.sprList.ActiveSheet.RowCount).First(Function(r) Run(f, "GetSnR_ByRow", r).Auto = refund), 1)
+            Answering(Sub(d)
+                          If Not Reply(d, said) Then CType(d, frmSunapChange).cmdSave.PerformClick()
+                      End Sub, Sub() Run(f, "mnuAccountingExchange_Click", Nothing, EventArgs.Empty))
+            Assert.Equal("5", Scalar("SELECT sn_sunapgu FROM sn" & Left(YMD, 4) & " WHERE sn_auto = @Auto", New With {.Auto = refund}))
+        Finally
+            Clean(q.Chart)
+        End Try
+    End Sub
+
     ' 수납 삭제 from the list, and the host's clsMediCancel.snDeleteRequest: the receipt and its rows go.
     <Fact>
     Public Sub DeleteFromTheListAndFromTheHostRemovesTheReceipt()
