@@ -119,29 +119,32 @@ Partial Public Class frmTrustCodeMake
             ' them while Oymd is still blank, so fee entries win whenever this list finds a row.
             Oymd = suR.Ymd : oYakgu = "1"
 
-            nCol = nCol + 1
-            .Cells(nCol, .Columns("코드").Index).Value = Trim(suR.Code)
-            ' An eight-digit YYYYMMDD value is shown as YYYY-MM-DD. The double-click handlers
-            ' strip the dashes again to get the stored form back.
-            .Cells(nCol, .Columns("적용일자").Index).Value = Format(Val(suR.Ymd), "0000-00-00")
-            .Cells(nCol, .Columns("명칭").Index).Value = Trim(suR.korMyung)
-            ' A nonzero Jumsu is shown as is. Otherwise the price is Danga when kSetup10 is M in
-            ' either case, and lDanga for any other setting.
-            .Cells(nCol, .Columns("단가").Index).Value = If(suR.Jumsu <> 0, suR.Jumsu, If(UCase(WKSREC(Saup).kSetup10) = "M", suR.Danga, suR.lDanga))
-            .Cells(nCol, .Columns("전산코드").Index).Value = Trim(suR.Code)
-            .Cells(nCol, .Columns("영문명칭").Index).Value = Trim(suR.engMyung)
-            ' The code-type values 1, 3 and 8 written by the three lists are the same keys
-            ' codeLoad branches on.
-            .Cells(nCol, .Columns("코드구분").Index).Value = "1"
-            .Cells(nCol, .Columns("항코드").Index).Value = Trim(suR.hCode)
-            .Cells(nCol, .Columns("목코드").Index).Value = Trim(suR.mCode)
-            .Cells(nCol, .Columns("가산구분").Index).Value = Trim(suR.Gasan)
-            .Cells(nCol, .Columns("수술구분").Index).Value = Trim(suR.Susul)
-            ' This column is 0 exactly when a nonzero Jumsu was shown in 단가, and 1 when a price
-            ' was shown instead.
-            .Cells(nCol, .Columns("점수당단가적용안함").Index).Value = If(suR.Jumsu <> 0, "0", "1")
-            .Cells(nCol, .Columns("급여구분").Index).Value = Trim(suR.Gu)
-            .Cells(nCol, .Columns("중복산정여부").Index).Value = Trim(suR.Multiple)
+            For Each dR As DataRow In dT.Rows
+                suR = suReadFromDr(dR)
+                nCol = nCol + 1
+                .Cells(nCol, .Columns("코드").Index).Value = Trim(suR.Code)
+                ' An eight-digit YYYYMMDD value is shown as YYYY-MM-DD. The double-click handlers
+                ' strip the dashes again to get the stored form back.
+                .Cells(nCol, .Columns("적용일자").Index).Value = Format(Val(suR.Ymd), "0000-00-00")
+                .Cells(nCol, .Columns("명칭").Index).Value = Trim(suR.korMyung)
+                ' A nonzero Jumsu is shown as is. Otherwise the price is Danga when kSetup10 is M in
+                ' either case, and lDanga for any other setting.
+                .Cells(nCol, .Columns("단가").Index).Value = If(suR.Jumsu <> 0, suR.Jumsu, If(UCase(WKSREC(Saup).kSetup10) = "M", suR.Danga, suR.lDanga))
+                .Cells(nCol, .Columns("전산코드").Index).Value = Trim(suR.Code)
+                .Cells(nCol, .Columns("영문명칭").Index).Value = Trim(suR.engMyung)
+                ' The code-type values 1, 3 and 8 written by the three lists are the same keys
+                ' codeLoad branches on.
+                .Cells(nCol, .Columns("코드구분").Index).Value = "1"
+                .Cells(nCol, .Columns("항코드").Index).Value = Trim(suR.hCode)
+                .Cells(nCol, .Columns("목코드").Index).Value = Trim(suR.mCode)
+                .Cells(nCol, .Columns("가산구분").Index).Value = Trim(suR.Gasan)
+                .Cells(nCol, .Columns("수술구분").Index).Value = Trim(suR.Susul)
+                ' This column is 0 exactly when a nonzero Jumsu was shown in 단가, and 1 when a price
+                ' was shown instead.
+                .Cells(nCol, .Columns("점수당단가적용안함").Index).Value = If(suR.Jumsu <> 0, "0", "1")
+                .Cells(nCol, .Columns("급여구분").Index).Value = Trim(suR.Gu)
+                .Cells(nCol, .Columns("중복산정여부").Index).Value = Trim(suR.Multiple)
+            Next
         End With
 
         dT.Dispose()
