@@ -274,7 +274,7 @@ Partial Public Class frmTrustCodeMake
         strSQL += " '" & SqlText(ys.Code) & "', '" & SqlText(jk.yCode) & "', '" & SqlText(jk.korMyung) & "', '" & SqlText(Microsoft.VisualBasic.Left(ys.hmCode, 2)) & "', "
         strSQL += " '" & SqlText(Microsoft.VisualBasic.Mid(ys.hmCode, 3, 2)) & "', '" & jk.BoDanga & "', "
         strSQL += " '" & jk.Tejang & "', '" & ys.Yewe & "', '" & SqlText(jk.boGu) & "', '" & SqlText(jk.boGasan) & "', '" & SqlText(jk.Ymd) & "', '" & ys.Jungji & "', '" & ys.Bunryu & "', "
-        strSQL += " '" & SqlText(ys.Yakgu) & "', '" & ys.WeChk & "', '', '', '', '', '', '" & SqlText(jk.engName) & "' ) "
+        strSQL += " '" & SqlText(ys.Yakgu) & "', '" & ys.WeChk & "', '" & ys.Etc1 & "', '" & ys.Etc2 & "', '" & ys.Jinchal & "', '" & SqlText(ys.Etc3) & "', '" & SqlText(ys.Etc4) & "', '" & SqlText(jk.engName) & "' ) "
         My_EXECUTE(myCon, strSQL, WSREC.DBDir)
         Return True
     End Function
