@@ -201,7 +201,6 @@ Retry:
             gcCbx.ItemsAdd(New Object() {"L 결핵산정특례환자 가정간호(V231)"})
             gcCbx.ItemsAdd(New Object() {"M 투석정액, 틀니 타상병진료"})
 
-            gcCbx.ItemsAdd(New Object() {"V V로 시작되는 상병"})
             gcCbx.ItemsAdd(New Object() {"N 잠복결핵검진 타상병진료"})
             gcCbx.ItemsAdd(New Object() {"O 의료급여정액 타상병진료"})
             gcCbx.ItemsAdd(New Object() {"P 개방병원진료"})
