@@ -117,7 +117,6 @@ Partial Public Class frmTrustTreatment
         With sprDisease.Sheets(0)
             If .RowCount = 0 Then Exit Sub
             If IsBlockedSpread(sprDisease, 0) = True Then
-                Dim nCnt As Integer = 0
                 Dim arList As New List(Of Integer)()
                 For n = 0 To .RowCount - 1
                     If .IsSelected(n, .ActiveColumnIndex) = True Then
@@ -125,13 +124,12 @@ Partial Public Class frmTrustTreatment
                     End If
                 Next n
 
-                ' Indexes were all collected in ascending order before any deletion. Subtracting
-                ' the count already processed makes up for rows that RemoveRows has shifted up.
-                ' For selected rows 3 and 5, the calls go to row 3 and then row 4.
-                For n = 0 To arList.Count - 1
-                    Dim nDr = arList(n) - nCnt
+                ' Indexes were all collected in ascending order before any deletion. Processing
+                ' them from the last one keeps earlier indexes valid whether a row is removed or hidden.
+                ' For selected rows 3 and 5, the calls go to row 5 and then row 3.
+                For n = arList.Count - 1 To 0 Step -1
+                    Dim nDr = arList(n)
                     skOneDelete(nDr)
-                    nCnt += 1
                 Next
             Else
                 skOneDelete(.ActiveRowIndex)
