@@ -409,6 +409,7 @@ Partial Public Class frmTrustTreatment
             ' A right-click attaches the drug-information menu only when the client setting starts
             ' with "Y" (either case) and the row's code has a drug code.
             If e.Button = Windows.Forms.MouseButtons.Right Then
+                mnubTrust.SetContextMenuEx(sprHistory, Nothing)
                 If e.ColumnHeader = True Then Exit Sub
 
 
