@@ -42,7 +42,7 @@ Partial Public Class frmTrustTreatment
         j = -1
         With sprHistory.Sheets(0)
             Dim ColEnd = Function(colName As String) .Columns(colName).Index
-            Dim RowAdd = dt.Rows.Count + 100
+            Dim RowAdd = dt.Rows.Count * 2 + 100
             .RowCount += RowAdd
             For Each dr As DataRow In dt.Rows
 
