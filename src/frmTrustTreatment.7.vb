@@ -178,6 +178,7 @@ Partial Public Class frmTrustTreatment
             SpParam += " tm_spgubun = '" + otmR.spGubun + "', "
             SpParam += " tm_spcode = '" + otmR.spCode + "', "
             SpParam += " tm_yscode = '" + otmR.ysCode + "', "
+            SpParam += " tm_ysmyung = '" + otmR.ysMyung + "', "
             SpParam += " tm_seq = " & otmR.Seq & ", "
             SpParam += " tm_chamgo = '" + otmR.Chamgo + "', "
             SpParam += " tm_upuser = '" + nusrR.ID + "', "
