@@ -398,5 +398,6 @@ Partial Public Class frmTrustTreatment
                 If Trim(ysCode) <> "" Then hiraCodeSeek = True
             End If
         End With
+        obCode.Dispose()
     End Function
 End Class
