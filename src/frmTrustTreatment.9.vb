@@ -281,6 +281,7 @@ Partial Public Class frmTrustTreatment
                 ' shrinks.
                 .RemoveRows(Row, 1)
                 .RowCount += 1
+                RemoveCount = RemoveCount + 1
             Else
                 ' Rows with Auto above zero are marked Dc = "1" and hidden instead of removed, so
                 ' they keep their position and do not raise RemoveCount.

@@ -487,6 +487,57 @@ Public Class TrustTests
         End Try
     End Sub
 
+    ' A block of rows deleted at once on a saved day (chart T86C01: three lines, three diagnoses): only the
+    ' selected rows go, a blank line being removed and a saved row hidden, and the save deletes just those.
+    <Fact>
+    Public Sub ABlockDeleteTakesOnlyTheSelectedLinesAndDiagnoses()
+        LibFixture.Start()
+        Dim db As String = WSREC.DBDir, p = New With {.Chart = "T86C01", .Ibymd = TIbymd, .Ymd = TYmd}
+        Dim clean = Sub()
+                        For Each t As String In {"wj WHERE wj_chart", "bh WHERE bh_chart", "it WHERE it_chart", "ich WHERE ch_chart", "bsh WHERE bsh_chart", "trustlist WHERE tl_chart",
+                                                 "trusttreatment WHERE tt_chart", "trustdisease WHERE td_chart"}
+                            DpExecute(myCon, "DELETE FROM " & t & " = @Chart", p, db)
+                        Next
+                        DpExecute(myCon, "DELETE FROM dp WHERE dp_gubun = '04' AND dp_code = 'T86C'", p, db)
+                        If TableExist(myCon, "", WSREC.JinryoDir & "01", "jr202611", False) Then DpExecute(myCon, "DELETE FROM jr202611 WHERE jr_chart = @Chart", p, WSREC.JinryoDir & "01")
+                    End Sub
+        clean()
+        DpExecute(myCon, "INSERT INTO wj (wj_chart, wj_suname, wj_jumin, wj_birthday, wj_sex, wj_enctype) VALUES (@Chart, '위탁시험', '5001011234567', '19500101', '1', '')", p, db)
+        DpExecute(myCon, "INSERT INTO bh (bh_chart, bh_yuhyung, bh_chymd, bh_jongbl, bh_okymd) VALUES (@Chart, '01', '20260101', '1', '')", p, db)
+        DpExecute(myCon, "INSERT INTO it (it_chart, it_ibymd, it_teymd, it_suname, it_sex, it_birthday, it_bscode, it_jinchal, it_gubun, it_dc) VALUES (@Chart, @Ibymd, '', '위탁시험', '1', '19500101', '301', '01', '', '')", p, db)
+        DpExecute(myCon, "INSERT INTO ich (ch_chart, ch_ibymd, ch_itauto, ch_kwamok, ch_dc, ch_jabo, ch_yuhyung, ch_saup, ch_startymd, ch_endymd) SELECT it_chart, it_ibymd, it_auto, '01', '', '0', '01', '01', it_ibymd, '' FROM it WHERE it_chart = @Chart", p, db)
+        DpExecute(myCon, "INSERT INTO bsh (bsh_bscode, bsh_jinchal, bsh_chart, bsh_ibymd, bsh_ymd) VALUES ('301', '01', @Chart, @Ibymd, @Ibymd)", p, db)
+        DpExecute(myCon, "INSERT INTO dp (dp_gubun, dp_code, dp_myung, dp_yoyangkiho, dp_chamgo) VALUES ('04', 'T86C', '위탁시험의원C', '86000003', '0000000000')", p, db)
+        DpExecute(myCon, "INSERT INTO trustlist (tl_saup, tl_chart, tl_yuhyung, tl_jinchal, tl_ymd, tl_ibymd, tl_suname, tl_dpgubun, tl_dpcode, tl_dpyoyangkiho, tl_dc) VALUES ('01', @Chart, '01', '01', @Ymd, @Ibymd, '위탁시험', '04', 'T86C', '86000003', '')", p, db)
+        DpExecute(myCon, "INSERT INTO trusttreatment (tt_tlauto, tt_chart, tt_ymd, tt_dup, tt_seq, tt_yscode, tt_ysmyung, tt_dc) SELECT tl_auto, @Chart, @Ymd, n, n, CONCAT('T86CL', n), CONCAT('위탁줄', n), '' FROM trustlist, (SELECT 1 n UNION SELECT 2 UNION SELECT 3) d WHERE tl_chart = @Chart", p, db)
+        DpExecute(myCon, "INSERT INTO trustdisease (td_tlauto, td_chart, td_ymd, td_dup, td_skcode, td_skmyung, td_dc) SELECT tl_auto, @Chart, @Ymd, n, CONCAT('T86D', n), CONCAT('위탁상병', n), '' FROM trustlist, (SELECT 1 n UNION SELECT 2 UNION SELECT 3) d WHERE tl_chart = @Chart", p, db)
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("ko-KR")
+        Dim usr As New userRecord
+        modStart.SignIn("admin", usr)
+        Dim f = CType(modStart.OpenScreen(New List(Of String) From {"trust", p.Chart, TIbymd, TYmd}, usr), frmTrustTreatment)
+        f.Show() : Application.DoEvents()
+        ' The block the mouse would select: rows 1 and 2 of the 코드 column.
+        Dim block = Sub(spr As FpSpread)
+                        Dim c As Integer = spr.Sheets(0).Columns("코드").Index
+                        spr.Sheets(0).SetActiveCell(1, c)
+                        CType(GetType(SheetView).GetField("Sel", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(spr.Sheets(0)), List(Of Model.CellRange)).Add(New Model.CellRange(1, c, 2, 1))
+                    End Sub
+        Try
+            csComboSet(f.cmbDpCode, "T86C")
+            Key(f.sprTreatment, Keys.Insert, 1, "코드")
+            block(f.sprTreatment)
+            Key(f.sprTreatment, Keys.Delete)
+            block(f.sprDisease)
+            Raise(f.mnuSkDelete, "Click", f.mnuSkDelete, EventArgs.Empty)
+            f.btnSave.PerformClick()
+            Assert.Equal("T86CL1,T86CL3", LibFixture.Scalar("SELECT GROUP_CONCAT(tt_yscode ORDER BY tt_yscode) FROM trusttreatment WHERE tt_chart = @Chart AND tt_dc <> '1'", p))
+            Assert.Equal("T86D1", LibFixture.Scalar("SELECT GROUP_CONCAT(td_skcode ORDER BY td_skcode) FROM trustdisease WHERE td_chart = @Chart AND td_dc <> '1'", p))
+        Finally
+            f.Close()
+            clean()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub AReloadedDayIsUpdatedOnSaveAndItsClearedDiagnosesDeleted()
         Seed()
