@@ -201,11 +201,12 @@ Partial Public Class frmYongsu
                     ReDim Preserve tlR(i)
                     tlR(i).Initialize()
                     With tlR(i)
-                        .Startymd = temp1 : .Sang = 2
+                        .Startymd = temp6 : .Sang = 2
                         .Symd = temp1 : .Eymd = "20070630"
                         .Exception = True
                     End With
                     temp1 = "20070701"
+                    temp6 = temp1
 
                     If Trim(Symd) > "20070701" Then
                         i = i + 1
