@@ -60,7 +60,7 @@ Partial Public Class frmYongsu
             End If
             '/////////////////////////////////////////////////////////////////////
             '/////////////////////////////////////////////////////////////////////
-            .Symd = Replace(Me.dtpSymd.Value, "-", "")
+            .Symd = Format$(Me.dtpSymd.Value, "yyyyMMdd")
             .Eymd = Replace(Me.dtpEymd.Text, "-", "")
             ' These are 8-digit yyyyMMdd strings, so a text comparison orders them the same way as
             ' dates.
