@@ -133,8 +133,8 @@ Partial Public Class frmYongsu
             stSubDisplay(sprObj, "입원료2,3인실", osnR.Str.ib2R)
             stSubDisplay(sprObj, "입원료4인실이상", osnR.Str.ibR)
             stSubDisplay(sprObj, "식대", osnR.Str.dietR)
-            stSubDisplay(sprObj, "투약행위료", osnR.Str.toyak1R)
-            stSubDisplay(sprObj, "투약약품비", osnR.Str.toyak2R)
+            stSubDisplay(sprObj, "투약행위료", osnR.Str.toyak2R)
+            stSubDisplay(sprObj, "투약약품비", osnR.Str.toyak1R)
             stSubDisplay(sprObj, "시술및처치료", osnR.Str.hsisulR)
             stSubDisplay(sprObj, "검사료", osnR.Str.labR)
             stSubDisplay(sprObj, "치료재료대", osnR.Str.jaeryoR)
@@ -291,8 +291,10 @@ Loop3:      tyear = Val(tyear) + 1
         With sprList.ActiveSheet
             ' The top row is set 10 rows above the last filled row so the newest payments stay in
             ' view. With 25 rows, k is 24 and the top row is 14.
-            sprList.SetViewportTopRow(0, k - 10)
-            .SetActiveCell(k, 1)
+            If k >= 0 Then
+                sprList.SetViewportTopRow(0, Math.Max(0, k - 10))
+                .SetActiveCell(k, 1)
+            End If
         End With
     End Sub
 
