@@ -55,6 +55,7 @@ Partial Module modBill
                 liSql = liSql & " WHERE sn_auto = " & osnR.Auto & " "
                 liSql = liSql & " AND sn_chart = '" & SqlText(osnR.Chart) & "' "
                 liSql = liSql & " AND sn_ymd = '" & SqlText(osnR.Ymd) & "' "
+                liSql = liSql & " AND sn_card <> 0 "
                 My_EXECUTE(myCon, liSql, WSREC.DBDir)
             End If
 

@@ -103,6 +103,35 @@ Public Class ReceiptTests
         Assert.Equal("25100 12345678", Scalar("SELECT CONCAT(ca_amount, ' ', ca_authnum) FROM card WHERE ca_chart = @Chart AND ca_cancel = '0'", p))
     End Sub
 
+    ' A manual slip cancelled from two screens that both show it: the card moves into cash once.
+    <Fact>
+    Public Sub AManualSlipCancelledTwiceMovesTheCardToCashOnce()
+        Dim q = New With {.Chart = "98400001"}, keep As String = WSREC.Setup99, sn As String = "sn" & Left(YMD, 4)
+        SeedVisit(q.Chart)
+        Dim g = OpenReceipt(q.Chart)
+        WSREC.Setup99 = "NNY"
+        Try
+            Calculate(g, said)
+            Enter(g, "카드", 25100)
+            g.chkCardManual.Checked = True
+            Answering(Sub(d)
+                          If Reply(d, said) Then Exit Sub
+                          Find(Of TextBox)(d)(4).Text = "12345678"
+                          Find(Of Button)(d).First(Function(b) b.Text = "확인").PerformClick()
+                      End Sub, Sub() g.cmdSave.PerformClick())
+            Dim snAuto As Double = myVal(Scalar("SELECT sn_auto FROM " & sn & " WHERE sn_chart = @Chart", q))
+            Dim one, two As New pelnodexCalculateStructure.clsCalculateStructure.snRecord
+            Assert.True(modBill.sunapTableRead(snAuto, YMD, one) And modBill.sunapTableRead(snAuto, YMD, two))
+            modBill.cardManualCancel(one, sn) : modBill.cardManualCancel(two, sn)
+            Assert.Equal("0 25100", Scalar("SELECT CONCAT(sn_card, ' ', sn_cash) FROM " & sn & " WHERE sn_chart = @Chart", q))
+        Finally
+            WSREC.Setup99 = keep
+            g.Dispose()
+            Clean(q.Chart)
+            DpExecute(myCon, "DELETE FROM cardlog WHERE ca_chart = @Chart; DELETE FROM snlog" & Left(YMD, 4) & " WHERE sn_chart = @Chart", q, WSREC.DBDir)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub UnpaidDoubleClickListsTheReceiptsCarryingIt()
         SavedReceipt(f, said)
