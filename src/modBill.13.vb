@@ -17,18 +17,18 @@ Partial Module modBill
         sqlstr = ""
         sqlstr += " SELECT IFNULL(SUM(sn_cash + sn_card), 0) AS hbsunapkumak, IFNULL(SUM(sn_hbkumak), 0) AS hbkumak"
         sqlstr += " FROM " & snTbl & " "
-        sqlstr += " WHERE sn_weibgu = '" & osnR.Weibgu & "' "
+        sqlstr += " WHERE sn_weibgu = '" & SqlText(osnR.Weibgu) & "' "
         If UCase(WSREC.Setup100) <> "T" Then
-            sqlstr += " AND sn_saup = '" & osnR.Saup & "' "
+            sqlstr += " AND sn_saup = '" & SqlText(osnR.Saup) & "' "
         End If
-        sqlstr += " AND sn_chart = '" & osnR.Chart & "' "
-        sqlstr += " AND sn_yuhyung = '" & osnR.Yuhyung & "' "
+        sqlstr += " AND sn_chart = '" & SqlText(osnR.Chart) & "' "
+        sqlstr += " AND sn_yuhyung = '" & SqlText(osnR.Yuhyung) & "' "
         If (UCase(Trim(WKSREC(osnR.Saup).kSetup10)) = "M" Or UCase(Trim(WKSREC(osnR.Saup).kSetup28)) = "Y") And Trim(osnR.Weibgu) = "2" Then
-            sqlstr += " AND sn_jinchal = '" & osnR.Jinchal & "' "
+            sqlstr += " AND sn_jinchal = '" & SqlText(osnR.Jinchal) & "' "
         End If
         sqlstr += " AND sn_sunapgu = '5' "
-        sqlstr += " AND sn_fymd >= '" & osnR.Fymd & "' "
-        sqlstr += " AND ( sn_lymd BETWEEN '" & osnR.Fymd & "' AND '" & osnR.Lymd & "' ) "
+        sqlstr += " AND sn_fymd >= '" & SqlText(osnR.Fymd) & "' "
+        sqlstr += " AND ( sn_lymd BETWEEN '" & SqlText(osnR.Fymd) & "' AND '" & SqlText(osnR.Lymd) & "' ) "
         dT = My_SELECT(myCon, sqlstr, WSREC.DBDir)
         If dT.Rows.Count = 0 Then
             dT = Nothing
@@ -97,7 +97,7 @@ Partial Module modBill
 
         Dim itm() As String = Split(snLine, vbTab)
 
-        If UBound(itm) < 73 Then
+        If UBound(itm) < 79 Then
             Return False
         End If
         osnR.jobGubun = Val(itm(0))
@@ -154,7 +154,7 @@ Partial Module modBill
         osnR.sinbunNum = itm(41)
         osnR.snKumak = osnR.Cash + osnR.Card + osnR.CashYongKumak
 
-        osnR.notNapbu = CDbl(itm(42))
+        osnR.notNapbu = Val(itm(42))
 
         '통장관련
         osnR.tongYn = itm(43)
