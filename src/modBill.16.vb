@@ -18,6 +18,7 @@ Partial Module modBill
         Dim checkData As String = checkNO & "|" & cashYongGubun & "|" & spinYn
 
         wjR.Initialize()
+        Dim wjEtc5 As String = ""
         Dim dT As DataTable = Nothing
         Dim sqlQuery As String = ""
 
@@ -54,7 +55,7 @@ Partial Module modBill
             wjR.Marry = Trim(dT.Rows(0)("wj_etc2") & "")  ' wj_ect2
             wjR.motherJumin = Trim(dT.Rows(0)("wj_etc3") & "")  ' wj_ect3
             wjR.Etc4 = Trim(dT.Rows(0)("wj_etc4") & "")  ' wj_ect4
-            wjR.hpTel = Trim(dT.Rows(0)("wj_etc5") & "")  ' wj_ect5
+            wjEtc5 = Trim(dT.Rows(0)("wj_etc5") & "")  ' wj_ect5
             wjR.motherName = Trim(dT.Rows(0)("wj_etc6") & "")  ' wj_ect6
             wjR.Pregnant = Trim(dT.Rows(0)("wj_etc7") & "")  ' wj_ect7
             wjR.Etc8 = Trim(dT.Rows(0)("wj_etc8") & "")  ' wj_ect8
@@ -105,7 +106,7 @@ Partial Module modBill
         sqlQuery += " NULL, DATE_FORMAT(now(),'%Y%m%d%H%i%s'), " & wjR.Auto & ", 1, '" & MySqlHelper.EscapeString(wjR.Chart & "") & "', '" & MySqlHelper.EscapeString(wjR.Suname & "") & "', " & Encryptsql(wjR.Jumin) & ", '" & MySqlHelper.EscapeString(wjR.Tel & "") & "', '" & MySqlHelper.EscapeString(wjR.Post & "") & "', '" & MySqlHelper.EscapeString(wjR.Bunji & "") & "', '" & MySqlHelper.EscapeString(wjR.Gongje & "") & "', '" & MySqlHelper.EscapeString(wjR.Fymd & "") & "', "
         sqlQuery += " '" & MySqlHelper.EscapeString(wjR.Lymd & "") & "', '" & MySqlHelper.EscapeString(wjR.Chamgo & "") & "', '" & MySqlHelper.EscapeString(wjR.Kwamok & "") & "', '" & MySqlHelper.EscapeString(wjR.Jinchal & "") & "', '" & MySqlHelper.EscapeString(wjR.Xray & "") & "', '" & MySqlHelper.EscapeString(wjR.ibDC & "") & "', '" & MySqlHelper.EscapeString(wjR.weDC & "") & "', '" & MySqlHelper.EscapeString(wjR.Mansung & "") & "', '" & MySqlHelper.EscapeString(USERNAME & "") & "', "
         sqlQuery += " '" & MySqlHelper.EscapeString(wjR.hpTel & "") & "', '" & MySqlHelper.EscapeString(wjR.Email & "") & "', '" & MySqlHelper.EscapeString(wjR.Hanbang & "") & "', '" & MySqlHelper.EscapeString(wjR.bigupChk & "") & "', '" & MySqlHelper.EscapeString(wjR.Marry & "") & "', '" & MySqlHelper.EscapeString(wjR.motherJumin & "") & "', '" & MySqlHelper.EscapeString(wjR.Um & "") & "', '" & MySqlHelper.EscapeString(wjR.Black & "") & "', '" & MySqlHelper.EscapeString(wjR.Memo & "") & "', "
-        sqlQuery += " '" & MySqlHelper.EscapeString(wjR.Wekuk & "") & "', '" & MySqlHelper.EscapeString(wjR.birthDay & "") & "', '" & MySqlHelper.EscapeString(wjR.Etc4 & "") & "', '" & MySqlHelper.EscapeString(wjR.hpTel & "") & "', '" & MySqlHelper.EscapeString(wjR.motherName & "") & "', '" & MySqlHelper.EscapeString(wjR.Pregnant & "") & "', '" & MySqlHelper.EscapeString(wjR.Etc8 & "") & "',  "
+        sqlQuery += " '" & MySqlHelper.EscapeString(wjR.Wekuk & "") & "', '" & MySqlHelper.EscapeString(wjR.birthDay & "") & "', '" & MySqlHelper.EscapeString(wjR.Etc4 & "") & "', '" & MySqlHelper.EscapeString(wjEtc5 & "") & "', '" & MySqlHelper.EscapeString(wjR.motherName & "") & "', '" & MySqlHelper.EscapeString(wjR.Pregnant & "") & "', '" & MySqlHelper.EscapeString(wjR.Etc8 & "") & "',  "
         ' The log keeps address and bunji joined by one space in wj_juso, while wj still holds
         ' them in separate columns.
         sqlQuery += " '" & MySqlHelper.EscapeString(wjR.Juso & " " & wjR.Bunji) & "', " & wjR.ptSeq & ", '" & MySqlHelper.EscapeString(COMNAME & "") & "', '1', '" & MySqlHelper.EscapeString(checkData) & "', '" & MySqlHelper.EscapeString(WSREC.Setup237 & "") & "' ) "

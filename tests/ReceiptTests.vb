@@ -132,6 +132,20 @@ Public Class ReceiptTests
         End Try
     End Sub
 
+    ' A cash-receipt ID number kept for the patient: the log row keeps the patient's mobile number and etc5 apart.
+    <Fact>
+    Public Sub TheKeptIdNumberIsLoggedWithThePatientsMobileNumber()
+        Dim q = New With {.Chart = "98400002"}
+        DpExecute(myCon, "DELETE FROM wj WHERE wj_chart = @Chart; DELETE FROM wjlog WHERE wj_chart = @Chart;" &
+                  " INSERT INTO wj (wj_chart, wj_suname, wj_hptel, wj_etc5) VALUES (@Chart, '수납시험', '010-1234-5678', 'E5')", q, WSREC.DBDir)
+        Try
+            modBill.checkNOUpdate(q.Chart, "01012345678", "0", "1")
+            Assert.Equal("010-1234-5678 E5 01012345678|0|1", Scalar("SELECT CONCAT(wj_hptel, ' ', wj_etc5, ' ', wj_etc10) FROM wjlog WHERE wj_chart = @Chart AND wj_chk = 1", q))
+        Finally
+            DpExecute(myCon, "DELETE FROM wj WHERE wj_chart = @Chart; DELETE FROM wjlog WHERE wj_chart = @Chart", q, WSREC.DBDir)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub UnpaidDoubleClickListsTheReceiptsCarryingIt()
         SavedReceipt(f, said)
