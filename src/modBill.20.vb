@@ -202,6 +202,7 @@ Partial Module modBill
                 .ShowDialog()
             End If
         End With
+        fmSC.Dispose()
     End Sub
 
     Public Sub bankComboSet(ByRef cmbObj As Object)
