@@ -37,8 +37,8 @@ Partial Module modBill
 
                         If Left(vSMS, 1) = "2" Or Left(vSMS, 1) = "5" Then
                             Try
-                                ' An SMSGubun other than 1 or 2 sends nothing but still records
-                                ' the notice.
+                                ' An SMSGubun other than 1 or 2 sends nothing and records
+                                ' nothing.
                                 If pelnodexModCommon.modCommon.BaseListR.실손보험청구.SMSGubun = "1" Then
                                     Await pelnodexModCommon.modCommon.Ref.PelnodexEMRJupsu.MHClientSendSMS("SendSMSData", pelnodexModCommon.modCommon.WKSREC(Saup).Yoyangno, Chart, Jinchal, strTag)
 
@@ -47,9 +47,10 @@ Partial Module modBill
 
                                 End If
                                 ' Recorded only after the send returns; a send that throws is
-                                ' swallowed and leaves no record.
-                                Call MediHomeSMSSendInsert(Chart, snNum, YY)
+                                ' logged and leaves no record.
+                                If pelnodexModCommon.modCommon.BaseListR.실손보험청구.SMSGubun = "1" Or pelnodexModCommon.modCommon.BaseListR.실손보험청구.SMSGubun = "2" Then Call MediHomeSMSSendInsert(Chart, snNum, YY)
                             Catch ex As Exception
+                                pelnodexModCommon.modCommon.ErrLog2("medihomeAlim - " & ex.Message)
                             End Try
 
                         Else
@@ -69,8 +70,9 @@ Partial Module modBill
                                         Await pelnodexModCommon.modCommon.Ref.PelnodexEMRJupsu.MHClientKaKaoSend("SendKakao", pelnodexModCommon.modCommon.WKSREC(Saup).Yoyangno, Chart, Jinchal, strTag, "7")
 
                                     End If
-                                    Call MediHomeSMSSendInsert(Chart, snNum, YY)
+                                    If pelnodexModCommon.modCommon.BaseListR.실손보험청구.SMSGubun = "1" Or pelnodexModCommon.modCommon.BaseListR.실손보험청구.SMSGubun = "2" Then Call MediHomeSMSSendInsert(Chart, snNum, YY)
                                 Catch ex As Exception
+                                    pelnodexModCommon.modCommon.ErrLog2("medihomeAlim - " & ex.Message)
                                 End Try
 
                             Else
