@@ -214,7 +214,7 @@ Partial Module modBill
     Public Function hanbangIbwonSeek(ByVal Chart As String,
                                      ByVal Ibymd As String,
                                      ByVal Symd As String,
-                                     Optional ByVal itAuto As Double = 0) As Boolean
+                                     Optional ByRef itAuto As Double = 0) As Boolean
         Dim SqlStr As String
         Dim dt As DataTable
 
