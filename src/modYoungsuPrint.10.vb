@@ -249,7 +249,7 @@ Partial Module modYoungsuPrint
 
         Call _drawPrinter.myCelText("포괄 수가 진료비", SX, SY + 144, SX + 35, SY + 148, "C", 0, 0, Nothing, -1, False, 0.45F)
         Call _drawPrinter.myCelText("합              계", SX, SY + 148, SX + 35, SY + 156, "C", 0, 0, Nothing, -1, False, 0.45F)
-        Call _drawPrinter.myCelText("상한액 초과금⑥", SX, SY + 156, SX + 35, SY + 160, "C", 0, 0, Nothing, -1, False, 0.45F)
+        Call _drawPrinter.myCelText("상한액 초과금⑤", SX, SY + 156, SX + 35, SY + 160, "C", 0, 0, Nothing, -1, False, 0.45F)
 
         Call _drawPrinter.myCelText("요양기관 종류", SX, SY + 160, SX + 35, SY + 164, "C", 0, 0, Nothing, -1, False, 0.45F)
         ' Starts at SX + 38, 3 units inside the SX + 35 rule. The bracketed blanks are text boxes
