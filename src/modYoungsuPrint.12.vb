@@ -251,5 +251,6 @@ Partial Module modYoungsuPrint
 Error_Renamed: On Error GoTo 0
 
         MsgBox("영수증출력중 오류가 발생하였습니다.!!" & vbCrLf & vbCrLf & " 오류 내용 : (" & Err.Number & ") " & Err.Description, vbInformation, "샘 플 컴 퍼 니 (주)")
+        FileClose(j)
     End Sub
 End Module
