@@ -88,7 +88,7 @@ Partial Module modYoungsuPrint
         ' pt. The next call returns to 9 pt.
         dPrt.Font("돋움체", 8, FontStyle.Regular)
         dPrt.myText_ForVB("본인부담금①", Y + 20, Y + 22, X + 20, X + 32, "C")
-        dPrt.myText_ForVB("공단부담금②", Y + 20, Y + 22, X + 30, X + 45, "C")
+        dPrt.myText_ForVB("공단부담금②", Y + 20, Y + 22, X + 32, X + 45, "C")
         dPrt.Font("돋움체", 9, FontStyle.Regular)
 
         dPrt.myText_ForVB("전액본인", Y + 18, Y + 20, X + 45, X + 57, "C")
