@@ -20,7 +20,9 @@ Partial Module modYoungsuPrint
             ' The logo box (x 92..99, y 89..96) covers the right end of the business rows,
             ' including the "(인)" cell drawn later at x 94..99, y 92..94. Text drawn after it
             ' lands on top of the logo.
-            _drawPrinter.myDrawPic(New Bitmap(_printRecord.imgLogo), xPit + 92, yPit + 89, xPit + 99, yPit + 96, 0, 0, 0, 0)
+            Using logoBmp As New Bitmap(_printRecord.imgLogo)
+                _drawPrinter.myDrawPic(logoBmp, xPit + 92, yPit + 89, xPit + 99, yPit + 96, 0, 0, 0, 0)
+            End Using
         End If
 
 
