@@ -242,7 +242,9 @@ Partial Module modYoungsuPrint
             ' The logo prints only when logoExist is set; a new Bitmap is built from imgLogo each
             ' time.
             If .logoExist = True Then
-                _drawPrinter.myDrawPic(New Bitmap(.imgLogo), xPit + 92, yPit + 94, xPit + 99, yPit + 101)
+                Using logoBmp As New Bitmap(.imgLogo)
+                    _drawPrinter.myDrawPic(logoBmp, xPit + 92, yPit + 94, xPit + 99, yPit + 101)
+                End Using
             End If
         End With
     End Sub
