@@ -24,7 +24,9 @@ Partial Module modYoungsuPrint
             ' Drawn before the grid, so any lines and captions sharing the x 89..97, y 76..84 area
             ' are painted over the logo. imgLogo goes straight to the Bitmap constructor, so it
             ' must be usable whenever logoExist is True.
-            _drawPrinter.myDrawPic(New Bitmap(_printRecord.imgLogo), xPit + 89, yPit + 76, xPit + 97, yPit + 84)
+            Using logoBmp As New Bitmap(_printRecord.imgLogo)
+                _drawPrinter.myDrawPic(logoBmp, xPit + 89, yPit + 76, xPit + 97, yPit + 84)
+            End Using
         End If
 
         If _printRecord.imgBarcode IsNot Nothing Then  ' 바코드
