@@ -322,6 +322,7 @@ Partial Public Class frmPaymentBatchCalculate
                 Dim row As DataRow = dt.Rows(ir)
                 ' Lets the progress bar repaint during a long run.
                 Application.DoEvents()
+                If IsDisposed Then Exit Sub
                 Dim tmpdt As DataTable = Nothing
 
                 Dim baseinfo As modPaymentBatchWork.snBaseInfoRecord = baseInfoReadFromIt(row, nDt)
