@@ -97,11 +97,12 @@ Public Class frmPaymentBatchAdd
 
     ''' <summary>
     ''' Runs when focus leaves any of the four amount boxes. A refused amount clears the box just
-    ''' left.
+    ''' left, and the difference is worked out again without it.
     ''' </summary>
     Private Sub txtCashKumak_Leave(sender As Object, e As EventArgs) Handles txtCardKumak.Leave, txtCashKumak.Leave, txtCashYongKumak.Leave, txtDcKumak.Leave
         If Not (restKumakCalculate()) Then
             sender.Text = ""
+            restKumakCalculate()
         End If
     End Sub
 
