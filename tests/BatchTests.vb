@@ -101,6 +101,38 @@ Public Class BatchTests
     End Sub
 
     <Fact>
+    Public Sub ACareAmountRefusedInTheAddDialogLeavesTheRestWithoutIt()
+        Dim itAuto = Admit("T87A02", care:=300000)
+        Dim frm = WorkOn("T87A02", Nov)
+        Try
+            Said(Sub() Fire(frm, "btnOneGaesan_Click"))
+            frm.tabBatch.SelectedTabIndex = 1 : Application.DoEvents()
+            frm.sprBatch1.Sheets(0).SetActiveCell(0, 1)
+            ' 100,000 cash and 50,000 card, then the cash raised to 300,000 is refused and cleared: 250,000 is still owed.
+            Dim texts As New List(Of String), done = False
+            Answering(Sub(f)
+                          If done OrElse TypeOf f IsNot frmPaymentBatchCareAdd Then Exit Sub
+                          done = True
+                          Dim a = CType(f, frmPaymentBatchCareAdd)
+                          a.txtCash0.Text = "100000" : Fire(a, "txtCash0_Leave", sender:=a.txtCash0)
+                          a.txtCard0.Text = "50000" : Fire(a, "txtCash0_Leave", sender:=a.txtCard0)
+                          a.txtCash0.Text = "300000"
+                          Answering(Sub(box)
+                                        If box Is a Then Exit Sub
+                                        texts.Add(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(box) & "")
+                                        box.DialogResult = DialogResult.OK
+                                    End Sub, Sub() Fire(a, "txtCash0_Leave", sender:=a.txtCash0))
+                          Fire(a, "btnAdd_Click")
+                      End Sub, Sub() Fire(frm, "sprBatch1_CellDoubleClick", Click(0)))
+            Assert.Equal({"수납금액이 미납금액보다 더 큽니다.!!"}, texts)
+            Assert.Empty(Said(Sub() Fire(frm, "btnSunap_Click", sender:=frm.btnSunap)))
+            Assert.Equal("250000|50000", Scalar("SELECT CONCAT(snb_carerest, '|', snbl_carecardkumak) FROM snbatch JOIN snbatchlist ON snbl_snbauto = snb_auto WHERE snb_itauto = @itAuto", New With {itAuto}))
+        Finally
+            frm.Close() : Forget("T87A02")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub AnAdvanceIsTakenAndRefundedWhole()
         Dim itAuto = Admit("T87T05")
         Dim frm = WorkOn("T87T05", Nov)
@@ -150,6 +182,31 @@ Public Class BatchTests
             Assert.Equal("500000|", Scalar("SELECT CONCAT(sn_cash + sn_cashyongkumak, '|', IFNULL(sn_chamgo, '')) FROM sn2026 WHERE sn_jauto = @itAuto AND IFNULL(sn_chamgo, '') <> '선납금입금'", New With {itAuto}))
         Finally
             frm.Close() : Forget("T87B01")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ADeletedRefundGivesTheAdvanceBackWhole()
+        Dim itAuto = Admit("T87A01")
+        Dim p = New With {itAuto, .chart = "T87A01"}
+        ' A 300,000 advance refunded whole: the advance used up (check 2) and its refund row.
+        DpExecute(myCon, "INSERT INTO snbatchmoney (snbm_section, snbm_kind, snbm_itauto, snbm_chart, snbm_ymd, snbm_check, snbm_depositkumak, snbm_depositrest, snbm_dc) VALUES ('0', '1', @itAuto, @chart, '20261105', '2', 300000, 0, '0')", p, WSREC.DBDir)
+        DpExecute(myCon, "INSERT INTO snbatchmoney (snbm_section, snbm_kind, snbm_itauto, snbm_chart, snbm_snbmauto, snbm_ymd, snbm_check, snbm_depositkumak, snbm_depositrest, snbm_dc) SELECT '1', '3', @itAuto, @chart, snbm_auto, '20261110', '2', 300000, 0, '0' FROM snbatchmoney WHERE snbm_chart = @chart", p, WSREC.DBDir)
+        Dim work = WorkOn("T87A01", Nov)
+        work.sprList.Sheets(0).SetActiveCell(RowOf(work.sprList, "T87A01"), 1)
+        Fire(work, "환자내역_Click")
+        Dim hist = Application.OpenForms.OfType(Of frmPaymentBatchChart).Single()
+        Try
+            hist.sprList.ActiveSheetIndex = 1
+            Fire(hist, "btnSearch_Click")
+            ' 보증/선납금 shows the used-up advance in red.
+            Assert.Equal(Color.Red, hist.sprList.Sheets(1).Cells(0, 0).ForeColor)
+            Fire(hist, "sprList_CellClick", Click(0))
+            hist.sprYongsu.Sheets(0).SetActiveCell(0, 1)
+            Assert.Equal({"선납금 환불건을 삭제하시겠습니까?"}, Said(Sub() Fire(hist, "수납내역삭제_Click")))
+            Assert.Equal("300000|0", Scalar("SELECT CONCAT(snbm_depositrest, '|', snbm_check) FROM snbatchmoney WHERE snbm_chart = @chart AND snbm_section = '0'", p))
+        Finally
+            hist.Close() : work.Close() : Forget("T87A01")
         End Try
     End Sub
 
