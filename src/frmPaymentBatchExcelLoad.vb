@@ -259,6 +259,12 @@ Public Class frmPaymentBatchExcelLoad
             ' form date is used.
             If LIndex("등록일자") > -1 Then mRec.Ymd = spreadGetData(ii, LIndex("등록일자"), 2)
             If Trim(mRec.Ymd) = "" Then mRec.Ymd = Ymd
+            mRec.Ymd = Trim(mRec.Ymd)
+            Val1 = Format(Val(mRec.Ymd), "0000-00-00")
+            If Len(mRec.Ymd) <> 8 Or Not IsNumeric(mRec.Ymd) Or Not IsDate(Val1) Then
+                Msg((ii + 1).ToString & "줄 " & "차트번호:" & mRec.Chart & "는(은) 등록일자 입력이 잘 못 되었습니다.!!", MessageBoxButtons.OK, 1, "")
+                Exit Sub
+            End If
             ' Both values are eight-digit yyyyMMdd strings, so text order is date order. The
             ' registration date is raised to the admission date when it is earlier.
             If Trim(mRec.Ibymd) > Trim(mRec.Ymd) Then mRec.Ymd = mRec.Ibymd
