@@ -23,11 +23,11 @@ Partial Public Class frmYongsu
         ' blank Gu also counts as below "1".
         If notLimitCheck And Trim(oslR.Gu) < "1" Then Exit Sub
 
-        ' The match key is the plain concatenation of these fields with no separators. Danga, Ilto
-        ' and Haesu are appended untrimmed, so their formatting must be identical for two lines to
-        ' merge.
-        Lup = Trim(oslR.ysCode) & Trim(oslR.yCode) & Trim(oslR.hCode) & Trim(oslR.mCode) & oslR.Danga
-        Lup = Lup & Trim(oslR.Wecode) & Trim(oslR.Gu) & oslR.Ilto & oslR.Haesu
+        ' The match key is the concatenation of these fields, with a "|" around the numbers so that
+        ' different numbers cannot run together into the same text. Danga, Ilto and Haesu are
+        ' appended untrimmed, so their formatting must be identical for two lines to merge.
+        Lup = Trim(oslR.ysCode) & Trim(oslR.yCode) & Trim(oslR.hCode) & Trim(oslR.mCode) & "|" & oslR.Danga
+        Lup = Lup & "|" & Trim(oslR.Wecode) & Trim(oslR.Gu) & "|" & oslR.Ilto & "|" & oslR.Haesu
 
         Dim lu As Long
         chk = False
@@ -35,8 +35,8 @@ Partial Public Class frmYongsu
         lu = UBound(slR)
         For Index = 1 To lu
             With slR(Index)
-                chkData = Trim(.ysCode) & Trim(.yCode) & Trim(.hCode) & Trim(.mCode) & .Danga
-                chkData = chkData & Trim(.Wecode) & Trim(.Gu) & .Ilto & .Haesu
+                chkData = Trim(.ysCode) & Trim(.yCode) & Trim(.hCode) & Trim(.mCode) & "|" & .Danga
+                chkData = chkData & "|" & Trim(.Wecode) & Trim(.Gu) & "|" & .Ilto & "|" & .Haesu
                 If chkData = Lup Then
                     .Chongto = .Chongto + oslR.Chongto
                     chk = True
