@@ -189,18 +189,21 @@ Partial Public Class frmTrustCodeMake
                 Oymd = yaR.Ymd : oYakgu = "3"
             End If
 
-            nCol = nCol + 1
-            .Cells(nCol, .Columns("코드").Index).Value = Trim(yaR.Code)
-            .Cells(nCol, .Columns("적용일자").Index).Value = Format(Val(yaR.Ymd), "0000-00-00")
-            .Cells(nCol, .Columns("명칭").Index).Value = Trim(yaR.Myung)
-            .Cells(nCol, .Columns("단가").Index).Value = yaR.Danga
-            .Cells(nCol, .Columns("전산코드").Index).Value = Trim(yaR.Code)
-            .Cells(nCol, .Columns("코드구분").Index).Value = "3"
-            .Cells(nCol, .Columns("가산구분").Index).Value = "1"
-            .Cells(nCol, .Columns("퇴장방지의약품").Index).Value = yaR.Tejang
-            .Cells(nCol, .Columns("성분코드").Index).Value = yaR.Sungbun
-            .Cells(nCol, .Columns("급여구분").Index).Value = Trim(yaR.Gu)
-            .Cells(nCol, .Columns("중복산정여부").Index).Value = Trim(yaR.Multiple)
+            For Each dR As DataRow In dT.Rows
+                yaR = yaReadFromDr(dR)
+                nCol = nCol + 1
+                .Cells(nCol, .Columns("코드").Index).Value = Trim(yaR.Code)
+                .Cells(nCol, .Columns("적용일자").Index).Value = Format(Val(yaR.Ymd), "0000-00-00")
+                .Cells(nCol, .Columns("명칭").Index).Value = Trim(yaR.Myung)
+                .Cells(nCol, .Columns("단가").Index).Value = yaR.Danga
+                .Cells(nCol, .Columns("전산코드").Index).Value = Trim(yaR.Code)
+                .Cells(nCol, .Columns("코드구분").Index).Value = "3"
+                .Cells(nCol, .Columns("가산구분").Index).Value = "1"
+                .Cells(nCol, .Columns("퇴장방지의약품").Index).Value = yaR.Tejang
+                .Cells(nCol, .Columns("성분코드").Index).Value = yaR.Sungbun
+                .Cells(nCol, .Columns("급여구분").Index).Value = Trim(yaR.Gu)
+                .Cells(nCol, .Columns("중복산정여부").Index).Value = Trim(yaR.Multiple)
+            Next
         End With
 
         dT.Dispose()
@@ -244,16 +247,19 @@ Partial Public Class frmTrustCodeMake
                 Oymd = jaR.Ymd : oYakgu = "8"
             End If
 
-            nCol = nCol + 1
-            .Cells(nCol, .Columns("코드").Index).Value = Trim(jaR.Code)
-            .Cells(nCol, .Columns("적용일자").Index).Value = Format(Val(jaR.Ymd), "0000-00-00")
-            .Cells(nCol, .Columns("명칭").Index).Value = Trim(jaR.Myung)
-            .Cells(nCol, .Columns("단가").Index).Value = jaR.Danga
-            .Cells(nCol, .Columns("전산코드").Index).Value = Trim(jaR.Code)
-            .Cells(nCol, .Columns("코드구분").Index).Value = "8"
-            .Cells(nCol, .Columns("가산구분").Index).Value = "1"
-            .Cells(nCol, .Columns("급여구분").Index).Value = Trim(jaR.Gupyeo)
-            .Cells(nCol, .Columns("중복산정여부").Index).Value = Trim(jaR.Multiple)
+            For Each dR As DataRow In dT.Rows
+                jaR = jaReadFromDr(dR)
+                nCol = nCol + 1
+                .Cells(nCol, .Columns("코드").Index).Value = Trim(jaR.Code)
+                .Cells(nCol, .Columns("적용일자").Index).Value = Format(Val(jaR.Ymd), "0000-00-00")
+                .Cells(nCol, .Columns("명칭").Index).Value = Trim(jaR.Myung)
+                .Cells(nCol, .Columns("단가").Index).Value = jaR.Danga
+                .Cells(nCol, .Columns("전산코드").Index).Value = Trim(jaR.Code)
+                .Cells(nCol, .Columns("코드구분").Index).Value = "8"
+                .Cells(nCol, .Columns("가산구분").Index).Value = "1"
+                .Cells(nCol, .Columns("급여구분").Index).Value = Trim(jaR.Gupyeo)
+                .Cells(nCol, .Columns("중복산정여부").Index).Value = Trim(jaR.Multiple)
+            Next
         End With
 
         dT.Dispose()
