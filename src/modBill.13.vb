@@ -56,15 +56,15 @@ Partial Module modBill
         sqlstr += " SELECT * FROM misu, " & snTbl & " "
         sqlstr += " WHERE ms_snauto = sn_auto "
         sqlstr += "   AND LEFT(ms_snymd, 4) =  '" & Yy & "' "
-        If UCase(WSREC.Setup100) <> "T" Then sqlstr += " AND ms_saup = '" & osnR.Saup & "' "
-        sqlstr += "  AND ms_weibgu = '" & osnR.Weibgu & "' "
-        sqlstr += "  AND ms_chart = '" & osnR.Chart & "' "
-        sqlstr += "  AND ms_yuhyung = '" & osnR.Yuhyung & "' "
+        If UCase(WSREC.Setup100) <> "T" Then sqlstr += " AND ms_saup = '" & SqlText(osnR.Saup) & "' "
+        sqlstr += "  AND ms_weibgu = '" & SqlText(osnR.Weibgu) & "' "
+        sqlstr += "  AND ms_chart = '" & SqlText(osnR.Chart) & "' "
+        sqlstr += "  AND ms_yuhyung = '" & SqlText(osnR.Yuhyung) & "' "
         If (UCase(Trim(WKSREC(osnR.Saup).kSetup10)) = "M" Or UCase(Trim(WKSREC(osnR.Saup).kSetup28)) = "Y") And Trim(osnR.Weibgu) = "2" Then
-            sqlstr += " AND ms_jinchal = '" & osnR.Jinchal & "' "
+            sqlstr += " AND ms_jinchal = '" & SqlText(osnR.Jinchal) & "' "
         End If
-        sqlstr += " AND ms_fymd >= '" & osnR.Fymd & "'  "
-        sqlstr += " AND ( ms_lymd BETWEEN '" & osnR.Fymd & "' AND '" & osnR.Lymd & "' ) "
+        sqlstr += " AND ms_fymd >= '" & SqlText(osnR.Fymd) & "'  "
+        sqlstr += " AND ( ms_lymd BETWEEN '" & SqlText(osnR.Fymd) & "' AND '" & SqlText(osnR.Lymd) & "' ) "
         sqlstr += " AND ms_gubun >= '1' "
         sqlstr += " AND sn_sunapgu = '6' "
         dT = My_SELECT(myCon, sqlstr, WSREC.DBDir)
