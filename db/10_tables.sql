@@ -872,4 +872,4 @@ USE consultdb;
 CREATE TABLE IF NOT EXISTS snb_stat LIKE pvtemplate.snb_stat;
 
 -- jinryo1 / hjinryo1 (WSREC.JinryoDir/MisDir & Saup) hold only month tables: jr/cjr<yyyyMM> made by TableCreate,
--- kb<yyyyMM> only read by modBill.20 (its template is pvtemplate.kb).
+-- kb<yyyyMM> only read by modBill.SmartCheckLookups (its template is pvtemplate.kb).

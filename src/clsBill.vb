@@ -7,7 +7,7 @@ Imports pelnodexVarSetup
 ''' <summary>
 ''' The bill as text lines, for the batch-payment screens: BillBatchGaesan calculates a period
 ''' through the receipt screen's own calculation and returns it as the lines the batch parsers
-''' read; saveStart stores a receipt handed over as lines (frmPaymentBatchWork.7) through
+''' read; saveStart stores a receipt handed over as lines (frmPaymentBatchWork.ReceiptLines) through
 ''' modBill.saveTable.
 ''' </summary>
 Public Class clsBill
@@ -35,7 +35,7 @@ Public Class clsBill
     ''' <summary>
     ''' Calculates the inpatient bill of Chart over Fymd..Lymd exactly as the receipt screen's 계산
     ''' does (frmYongsu.yongsuCalculate, both departments joined into Sections(0)) and returns it
-    ''' as the three texts that frmPaymentBatchCalculate.5/.6 parse: the summary line (28 fields),
+    ''' as the three texts that frmPaymentBatchCalculate.BillSummaryParse/.ItemLinesMenus parse: the summary line (28 fields),
     ''' the category totals (a header line and the 35 categories: Bon, Chung, All100, Bigup,
     ''' selectKumak) and the item lines (a sequence number and 34 fields). bonType (a period of
     ''' excluded days) needs nothing else: the summary's bonKumak is already the patient's share.
@@ -95,7 +95,7 @@ Public Class clsBill
     End Function
 
     ''' <summary>
-    ''' Saves a receipt handed over as lines (frmPaymentBatchWork.7: receipt line, category line,
+    ''' Saves a receipt handed over as lines (frmPaymentBatchWork.ReceiptLines: receipt line, category line,
     ''' item lines) with modBill.saveTable: the cash-receipt, card, bank-transfer and unpaid records
     ''' are set from the receipt's amounts first. snAuto gets the new receipt's sn_auto. notSave
     ''' only numbers the receipt, notPrint marks it not to print.
