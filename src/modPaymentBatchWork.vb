@@ -492,9 +492,9 @@ Public Module modPaymentBatchWork
     ''' <summary>
     ''' 진료비 미납금액 of a chart; careRest gets the 케어 미납 (간병비+기저귀+기타), daiperRest and etcRest its parts.
     ''' mode 0/2: bills due before the year Ymd ("" = all bills); mode 1/3: bills due by the date Ymd (3: of the admission Ibymd).
-    ''' flag: the balance as it stood on Ymd, so payments made after Ymd are added back.
+    ''' asOf: the balance as it stood on Ymd, so payments made after Ymd are added back.
     ''' </summary>
-    Public Function restKumakSeek(Chart As String, ByRef careRest As Double, Ymd As String, mode As Integer, flag As Boolean,
+    Public Function restKumakSeek(Chart As String, ByRef careRest As Double, Ymd As String, mode As Integer, asOf As Boolean,
                                   ByRef daiperRest As Double, ByRef etcRest As Double, Optional Ibymd As String = "") As Double
         Dim sWhere As String = " WHERE snb_chart = @Chart AND snb_dc <> '1' "
         If Trim(Ibymd) <> "" Then sWhere &= " AND snb_ibymd = @Ibymd "
@@ -515,7 +515,7 @@ Public Module modPaymentBatchWork
         daiperRest = Val(r("daiper") & "")
         etcRest = Val(r("etc") & "")
 
-        If flag And Trim(Ymd) <> "" And (mode = 1 Or mode = 3) Then
+        If asOf And Trim(Ymd) <> "" And (mode = 1 Or mode = 3) Then
             sql = ""
             sql &= " SELECT IFNULL(SUM(snbl_cashkumak + snbl_cashyongkumak + snbl_cardkumak + snbl_dckumak), 0) AS rest, "
             sql &= " IFNULL(SUM(snbl_carecashkumak + snbl_carecardkumak + snbl_caredckumak), 0) AS care, "
