@@ -15,7 +15,7 @@ Namespace pelnodexModComSpread
         Private ReadOnly cols As New List(Of Integer), rows As New List(Of Integer)
         Private pageStarts As List(Of Integer)
         Private page As Integer
-        Private s As Single = 1, textScale As Single = 1
+        Private fitScale As Single = 1, textScale As Single = 1
         Private Const Px As Single = 100 / 96.0F ' a spread pixel in 1/100 inch
 
         Private Class Part
@@ -71,14 +71,14 @@ Namespace pelnodexModComSpread
         Private Sub PrintPage(sender As Object, e As PrintPageEventArgs)
             Dim g As Graphics = e.Graphics, m As Rectangle = e.MarginBounds
             Dim gridW As Single = (RowHeaderWidth + cols.Sum(Function(c) sh.Columns(c).Width)) * Px
-            s = If(gridW > m.Width, m.Width / gridW, 1)
+            fitScale = If(gridW > m.Width, m.Width / gridW, 1)
             Dim headH As Single = LinesHeight(g, pi.Header), footH As Single = LinesHeight(g, pi.Footer)
-            Dim colHeadH As Single = HeaderRows().Sum(Function(h) sh.ColumnHeader.Rows(h).Height) * Px * s
+            Dim colHeadH As Single = HeaderRows().Sum(Function(h) sh.ColumnHeader.Rows(h).Height) * Px * fitScale
             If pageStarts Is Nothing Then ' the first page splits the rows into pages, for /pc
                 pageStarts = New List(Of Integer) From {0}
                 Dim y As Single = 0, room As Single = m.Height - headH - footH - colHeadH
                 For i As Integer = 0 To rows.Count - 1
-                    Dim h As Single = sh.Rows(rows(i)).Height * Px * s
+                    Dim h As Single = sh.Rows(rows(i)).Height * Px * fitScale
                     If y + h > room AndAlso y > 0 Then pageStarts.Add(i) : y = 0
                     y += h
                 Next
@@ -87,13 +87,13 @@ Namespace pelnodexModComSpread
             DrawLines(g, pi.Header, m.Left, m.Top, m.Width)
             Dim top As Single = m.Top + headH
             For Each h As Integer In HeaderRows()
-                Dim rh As Single = sh.ColumnHeader.Rows(h).Height * Px * s
+                Dim rh As Single = sh.ColumnHeader.Rows(h).Height * Px * fitScale
                 DrawRow(g, m.Left, top, rh, "", Function(c) sh.ColumnHeader.Cells(h, c).Text, Function(c) StringAlignment.Center, True)
                 top += rh
             Next
             Dim last As Integer = If(page < pageStarts.Count, pageStarts(page), rows.Count) - 1
             For i As Integer = pageStarts(page - 1) To last
-                Dim r As Integer = rows(i), rh As Single = sh.Rows(r).Height * Px * s
+                Dim r As Integer = rows(i), rh As Single = sh.Rows(r).Height * Px * fitScale
                 DrawRow(g, m.Left, top, rh, CStr(r + 1), Function(c) CellText(r, c), Function(c) Align(r, c), False)
                 top += rh
             Next
@@ -120,11 +120,11 @@ Namespace pelnodexModComSpread
         ' One line of cells from the left margin; the row header (rowLabel) first when it is printed.
         Private Sub DrawRow(g As Graphics, left As Single, top As Single, height As Single, rowLabel As String, text As Func(Of Integer, String), align As Func(Of Integer, StringAlignment), isHeader As Boolean)
             If RowHeaderWidth > 0 Then
-                Cell(g, New RectangleF(left, top, RowHeaderWidth * Px * s, height), If(isHeader, "", rowLabel), StringAlignment.Center, True)
-                left += RowHeaderWidth * Px * s
+                Cell(g, New RectangleF(left, top, RowHeaderWidth * Px * fitScale, height), If(isHeader, "", rowLabel), StringAlignment.Center, True)
+                left += RowHeaderWidth * Px * fitScale
             End If
             For Each c As Integer In cols
-                Dim w As Single = sh.Columns(c).Width * Px * s
+                Dim w As Single = sh.Columns(c).Width * Px * fitScale
                 Cell(g, New RectangleF(left, top, w, height), text(c), align(c), isHeader)
                 left += w
             Next
@@ -135,7 +135,7 @@ Namespace pelnodexModComSpread
             If pi.ShowGrid OrElse isHeader Then g.DrawRectangle(Pens.DimGray, r.X, r.Y, r.Width, r.Height)
             Dim f As Font = If(sh.DefaultStyle.Font, Control.DefaultFont)
             r.Inflate(-2, 0)
-            Using ft As New Font(f.FontFamily, f.SizeInPoints * s, If(isHeader, FontStyle.Bold, FontStyle.Regular))
+            Using ft As New Font(f.FontFamily, f.SizeInPoints * fitScale, If(isHeader, FontStyle.Bold, FontStyle.Regular))
                 DrawText(g, text, ft, r, align, StringAlignment.Center)
             End Using
         End Sub
