@@ -64,9 +64,8 @@ Namespace pelnodexModComSpread
 
         ''' <summary>Moves the dragged rows (values, tags and cell types) to the row they were dropped on.</summary>
         Public Sub SpreadDragDrop(sheet As SheetView, e As DragDropBlockEventArgs)
-            Dim d As Object = e ' the block's Row, RowCount, Column and ToRow, read late-bound
-            Dim row As Integer = d.Row, n As Integer = d.RowCount, cc As Integer = sheet.ColumnCount
-            If row < 0 OrElse n < 1 OrElse d.ToRow = row Then Exit Sub
+            Dim row As Integer = e.Row, n As Integer = e.RowCount, cc As Integer = sheet.ColumnCount
+            If row < 0 OrElse n < 1 OrElse e.ToRow = row Then Exit Sub
             Dim keep(n - 1, cc - 1) As Object
             For r As Integer = 0 To n - 1
                 For c As Integer = 0 To cc - 1
@@ -76,7 +75,7 @@ Namespace pelnodexModComSpread
                 Next
             Next
             sheet.RemoveRows(row, n)
-            Dim toRow As Integer = Math.Min(CInt(d.ToRow), sheet.RowCount)
+            Dim toRow As Integer = Math.Min(e.ToRow, sheet.RowCount)
             sheet.AddRows(toRow, n)
             For r As Integer = 0 To n - 1
                 For c As Integer = 0 To cc - 1
@@ -86,7 +85,7 @@ Namespace pelnodexModComSpread
                     End With
                 Next
             Next
-            sheet.SetActiveCell(toRow, Math.Max(CInt(d.Column), 0), True)
+            sheet.SetActiveCell(toRow, Math.Max(e.Column, 0), True)
         End Sub
 
         ''' <summary>Draws side on the chosen edges (left, top, right, bottom) of every cell of the range.</summary>
