@@ -73,7 +73,7 @@ Public Class clsCashAuth
         sql &= " FROM " & db & ".cash WHERE ca_gubun = '0' AND ca_ymd BETWEEN @Symd AND @Eymd"
         sql &= " ORDER BY 일자, 차트"
         Dim dt As New DataTable
-        dt.Load(CType(pelnodexModCommon.modCommon.myCon, MySqlConnection).ExecuteReader(sql, New With {Symd, Eymd}))
+        dt.Load(pelnodexModCommon.modCommon.myCon.ExecuteReader(sql, New With {Symd, Eymd}))
         Return dt
     End Function
 End Class
