@@ -45,7 +45,6 @@ Public Class clsBill
                                     Ymd As String, Fymd As String, Lymd As String,
                                     ByRef snbLine As String, ByRef stbLine As String, ByRef slbLine As String,
                                     usrR As clsVarSetup.userRecord, Optional lblInfo As Object = Nothing, Optional bonType As Boolean = False, Optional appPath As String = "") As Boolean
-        Dim tab As String = vbTab
         Dim b As billRecord
         b.Initialize()
         b.Saup = Saup : b.Weibgu = Weibgu : b.Chart = Chart : b.Yuhyung = Yuhyung : b.Jinchal = Jinchal
@@ -73,21 +72,21 @@ Public Class clsBill
         Next
         snbLine = Join(New String() {s.Gonghyu, s.Kwamok, s.drgCode, s.Jongbl, s.ChongKumak, s.chungKumak, s.boninKumak, s.bigupKumak, s.JangKumak,
                                      s.jiwonKumak, s.pregKumak, s.pregBigup, s.DaebulKumak, s.sanghanKumak, s.All100, s.Chong, s.BChung, s.AChong, s.BChong,
-                                     s.drugMargin, s.Schong, s.Duty, s.Ilsu, s.bBonKumak, addKumak, s.Gongsang, s.vCode, s.notPayKumak}, tab)
+                                     s.drugMargin, s.Schong, s.Duty, s.Ilsu, s.bBonKumak, addKumak, s.Gongsang, s.vCode, s.notPayKumak}, vbTab)
 
         With s.Str
             stbLine = Join(New String() {.bonIndex, .Ilsu, .Schong, .ChongKumak, .bonKumak, .chungKumak, .bigupKumak, .JangKumak, .jiwonKumak, .allKumak,
-                                         .AllChongKumak, .AChongKumak, .BChongKumak, .bChungKumak, .pregKumak, .pregBigup, .DaebulKumak, .sangKumak, .drugMargin}, tab)
+                                         .AllChongKumak, .AChongKumak, .BChongKumak, .bChungKumak, .pregKumak, .pregBigup, .DaebulKumak, .sangKumak, .drugMargin}, vbTab)
         End With
         For i As Integer = 1 To 35
             Dim h As stSubRecord = stSubGet(s.Str, i)
-            stbLine &= vbCrLf & h.Bon & tab & h.Chung & tab & h.All100 & tab & h.Bigup & tab & h.selectKumak
+            stbLine &= vbCrLf & h.Bon & vbTab & h.Chung & vbTab & h.All100 & vbTab & h.Bigup & vbTab & h.selectKumak
         Next
 
         Dim lines As New List(Of String)
         For i As Integer = 1 To UBound(s.slR)
             Dim box As Object = s.slR(i)
-            lines.Add(i & tab & Join(slNames.Select(Function(n) CStr(GetType(slRecord).GetField(n).GetValue(box) & "")).ToArray(), tab))
+            lines.Add(i & vbTab & Join(slNames.Select(Function(n) GetType(slRecord).GetField(n).GetValue(box) & "").ToArray(), vbTab))
         Next
         slbLine = Join(lines.ToArray(), vbCrLf)
 
