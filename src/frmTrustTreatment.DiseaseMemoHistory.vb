@@ -128,8 +128,7 @@ Partial Public Class frmTrustTreatment
                 ' them from the last one keeps earlier indexes valid whether a row is removed or hidden.
                 ' For selected rows 3 and 5, the calls go to row 5 and then row 3.
                 For n = arList.Count - 1 To 0 Step -1
-                    Dim nDr = arList(n)
-                    skOneDelete(nDr)
+                    skOneDelete(arList(n))
                 Next
             Else
                 skOneDelete(.ActiveRowIndex)
