@@ -224,9 +224,8 @@ Namespace DevComponents.DotNetBar
                     Dim b As Label = Nothing
                     If Not _buttons.TryGetValue(s, b) Then
                         If Not s.Visible Then Continue For
-                        Dim settings As InputButtonSettings = s
                         b = New Label With {.BorderStyle = BorderStyle.FixedSingle, .BackColor = SystemColors.Control, .TextAlign = ContentAlignment.MiddleCenter}
-                        AddHandler b.Click, Sub() settings.Clicked?.Invoke()
+                        AddHandler b.Click, Sub() s.Clicked?.Invoke()
                         _buttons(s) = b
                     End If
                     b.Text = If(s.Text = "", "…", s.Text)
@@ -261,7 +260,7 @@ Namespace DevComponents.DotNetBar
             End Sub
 
             Protected Overrides Sub OnKeyPress(e As KeyPressEventArgs)
-                If PreventEnterBeep AndAlso e.KeyChar = ChrW(13) Then e.Handled = True
+                If PreventEnterBeep AndAlso e.KeyChar = ControlChars.Cr Then e.Handled = True
                 MyBase.OnKeyPress(e)
             End Sub
 
@@ -439,7 +438,7 @@ Namespace DevComponents.DotNetBar
             Public Property PreventEnterBeep As Boolean
 
             Protected Overrides Sub OnKeyPress(e As KeyPressEventArgs)
-                If PreventEnterBeep AndAlso e.KeyChar = ChrW(13) Then e.Handled = True
+                If PreventEnterBeep AndAlso e.KeyChar = ControlChars.Cr Then e.Handled = True
                 MyBase.OnKeyPress(e)
             End Sub
         End Class
