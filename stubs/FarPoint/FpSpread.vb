@@ -39,7 +39,6 @@ Namespace FarPoint.Win.Spread
         Private editor As Control, editRow As Integer, editCol As Integer, editStartText As String
         Private tipCell As Point = New Point(-9, -9)
         Private selAnchor As Point
-        Private Const TabH As Integer = 20
 
         Public ReadOnly Property Sheets As SheetViewCollection
         Public Property AllowDragDrop As Boolean

@@ -331,7 +331,7 @@ Namespace FarPoint.Win.Spread
         End Function
     End Class
 
-    ' How SafePrint/PrintSheet lays out a sheet (see FpSpread.Print.vb).
+    ' How SafePrint lays out a sheet (see lib/pelnodexModComSpread/SheetPrinter.vb).
     Public Class PrintInfo
         Public Property Orientation As PrintOrientation
         Public Property ShowBorder As Boolean = True
