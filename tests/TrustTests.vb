@@ -11,7 +11,7 @@ Friend Module TrustFixture
     Sub Seed()
         LibFixture.Start()
         Unseed()
-        Dim db As String = WSREC.DBDir, p = New With {.Chart = TChart, .Ibymd = TIbymd}
+        Dim db As String = WSREC.DBDir, p = New With {.Chart = TChart, .Ibymd = TIbymd, .Ymd = TYmd}
         DpExecute(myCon, "INSERT INTO wj (wj_chart, wj_suname, wj_jumin, wj_birthday, wj_sex, wj_enctype) VALUES (@Chart, '위탁시험', '5001011234567', '19500101', '1', '')", p, db)
         DpExecute(myCon, "INSERT INTO bh (bh_chart, bh_yuhyung, bh_chymd, bh_saupkiho, bh_jungno, bh_piboname, bh_jongbl, bh_okymd) VALUES (@Chart, '01', '20260101', '12345678', '1234567890', '위탁시험', '1', '')", p, db)
         DpExecute(myCon, "INSERT INTO it (it_chart, it_ibymd, it_teymd, it_suname, it_sex, it_birthday, it_bscode, it_jinchal, it_gubun, it_dc) VALUES (@Chart, @Ibymd, '', '위탁시험', '1', '19500101', '301', '01', '', '')", p, db)
@@ -24,7 +24,7 @@ Friend Module TrustFixture
         DpExecute(myCon, "INSERT INTO suga (su_code, su_ymd, su_kormyung, su_danga, su_ldanga, su_hcode, su_mcode, su_gasan, su_gu) VALUES ('T86S1', '20260101', '위탁수가', 7000, 7000, '08', '01', '1', '0')", p, db)
         DpExecute(myCon, "INSERT INTO sknames (skn_code, skn_ymd, skn_kormyung, skn_engmyung, skn_ilyun) VALUES ('T8601', '20200101', '위탁상병', 'trust disease', '1')", p, db)
         DpExecute(myCon, "INSERT INTO dp (dp_gubun, dp_code, dp_myung, dp_yoyangkiho, dp_chamgo) VALUES ('04', 'T86', '위탁시험의원', '86000001', '0000000000')", p, db)
-        DpExecute(myCon, "INSERT INTO wardns (wn_chart, wn_ibymd, wn_ymd, wn_time, wn_record, wn_nurse, wn_dc) VALUES (@Chart, @Ibymd, '20261110', '0930', '위탁진료 출발', '간호사', '')", p, db)
+        DpExecute(myCon, "INSERT INTO wardns (wn_chart, wn_ibymd, wn_ymd, wn_time, wn_record, wn_nurse, wn_dc) VALUES (@Chart, @Ibymd, @Ymd, '0930', '위탁진료 출발', '간호사', '')", p, db)
     End Sub
 
     Sub Unseed()
