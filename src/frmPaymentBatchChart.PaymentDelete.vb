@@ -312,7 +312,7 @@ Partial Public Class frmPaymentBatchChart
                          UPDATE snbatchmoney SET 
                           snbm_depositrest = snbm_depositrest + {2}
                          ,snbm_check = CASE WHEN snbm_depositkumak = snbm_depositrest THEN '0' ELSE '1' END
-                          WHERE snbm_auto = {4};", SqlText(pUsrR.ID), snbmR.Auto, snbmR.depositKumak, snbmR.depositKumak, snbmR.snbmAuto)
+                          WHERE snbm_auto = {3};", SqlText(pUsrR.ID), snbmR.Auto, snbmR.depositKumak, snbmR.snbmAuto)
                 My_EXECUTE(myCon, strSql, WSREC.DBDir)
                 Call listLoad()
             Else
