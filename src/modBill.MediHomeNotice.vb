@@ -45,10 +45,12 @@ Partial Module modBill
                                 ElseIf pelnodexModCommon.modCommon.BaseListR.실손보험청구.SMSGubun = "2" Then
                                     Await pelnodexModCommon.modCommon.Ref.PelnodexEMRJupsu.MHClientKaKaoSend("SendKakao", pelnodexModCommon.modCommon.WKSREC(Saup).Yoyangno, Chart, Jinchal, strTag, "7")
 
+                                Else
+                                    Exit Try
                                 End If
                                 ' Recorded only after the send returns; a send that throws is
                                 ' logged and leaves no record.
-                                If pelnodexModCommon.modCommon.BaseListR.실손보험청구.SMSGubun = "1" Or pelnodexModCommon.modCommon.BaseListR.실손보험청구.SMSGubun = "2" Then Call MediHomeSMSSendInsert(Chart, snNum, YY)
+                                Call MediHomeSMSSendInsert(Chart, snNum, YY)
                             Catch ex As Exception
                                 pelnodexModCommon.modCommon.ErrLog2("medihomeAlim - " & ex.Message)
                             End Try
@@ -69,8 +71,10 @@ Partial Module modBill
                                     ElseIf pelnodexModCommon.modCommon.BaseListR.실손보험청구.SMSGubun = "2" Then
                                         Await pelnodexModCommon.modCommon.Ref.PelnodexEMRJupsu.MHClientKaKaoSend("SendKakao", pelnodexModCommon.modCommon.WKSREC(Saup).Yoyangno, Chart, Jinchal, strTag, "7")
 
+                                    Else
+                                        Exit Try
                                     End If
-                                    If pelnodexModCommon.modCommon.BaseListR.실손보험청구.SMSGubun = "1" Or pelnodexModCommon.modCommon.BaseListR.실손보험청구.SMSGubun = "2" Then Call MediHomeSMSSendInsert(Chart, snNum, YY)
+                                    Call MediHomeSMSSendInsert(Chart, snNum, YY)
                                 Catch ex As Exception
                                     pelnodexModCommon.modCommon.ErrLog2("medihomeAlim - " & ex.Message)
                                 End Try
