@@ -106,7 +106,7 @@ Partial Public Class frmPaymentBatchWork
                     If sn.CashYongKumak > 0 Then sn.cashAuth = 1
                 Case "5"
                 Case Else
-                    ' A nonzero limit means the checked bills total at least 10,000. Cash is moved
+                    ' A nonzero limit means the checked bills total at least 100,000. Cash is moved
                     ' only when it exceeds the advance being deducted.
                     cashLimitKumak = cashLimitKumakSeek()
 
@@ -386,7 +386,7 @@ Partial Public Class frmPaymentBatchWork
 
         If tR = 0 Then tR = bK
 
-        If tR < 10000 Then tR = 0
+        If tR < 100000 Then tR = 0
 
         cashLimitKumakSeek = tR
 

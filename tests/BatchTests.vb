@@ -60,6 +60,24 @@ Public Class BatchTests
     End Sub
 
     <Fact>
+    Public Sub CashForBillsUnderOneHundredThousandStaysCash()
+        Dim itAuto = Admit("T87A04", engage:=50000)
+        Dim frm = WorkOn("T87A04", Nov)
+        Try
+            Said(Sub() Fire(frm, "btnOneGaesan_Click"))
+            ' The month's treatment came to 50,000; the row is clicked again to list the bill with it.
+            DpExecute(myCon, "UPDATE snbatch SET snb_chongkumak = 50000 WHERE snb_itauto = @itAuto", New With {itAuto}, WSREC.DBDir)
+            Fire(frm, "sprList_CellClick", Click(RowOf(frm.sprList, "T87A04")))
+            frm.txtCashKumak.Text = "50000"
+            Fire(frm, "txtCashKumak_Leave", sender:=frm.txtCashKumak)
+            Assert.Empty(Said(Sub() Fire(frm, "btnSunap_Click", sender:=frm.btnSunap)))
+            Assert.Equal("50000|0", Scalar("SELECT CONCAT(sn_cash, '|', sn_cashyongkumak) FROM sn2026 WHERE sn_jauto = @itAuto", New With {itAuto}))
+        Finally
+            frm.Close() : Forget("T87A04")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub MoreThanIsOwedIsRefusedAndTheBoxCleared()
         Admit("T87T03")
         Dim frm = WorkOn("T87T03", Nov)
