@@ -588,7 +588,7 @@ Public Class frmPaymentBatchMHsmsList
     Private Function Server2Con(ByRef sCon As MySqlConnection) As Boolean
         Dim _Port As String = "3108"
         Dim _UID As String = "root"
-        Dim _Pwd As String = "DB_PASSWORD"
+        Dim _Pwd As String = modCommon.clientSetupRead("메디홈", "DBPassword")
         Dim _IP As String = "203.0.113.10"
 
         Dim SvrConStr As String
@@ -751,6 +751,13 @@ L0:
         SMSSend_Center = False
     End Function
 
+    ''' <summary> The MediHome FTP account: FTPUser and FTPPassword of [메디홈] in clientsetup.ini. </summary>
+    Private ReadOnly Property FtpCredential As NetworkCredential
+        Get
+            Return New NetworkCredential(modCommon.clientSetupRead("메디홈", "FTPUser"), modCommon.clientSetupRead("메디홈", "FTPPassword"))
+        End Get
+    End Property
+
     ''' <summary>
     ''' Returns True when the clinic's image folder answers a listing or can be created with MKD.
     ''' Returns False when both fail.
@@ -764,7 +771,7 @@ L0:
 
         ftpDirReq = DirectCast(WebRequest.Create(ftpDirUri), FtpWebRequest)
 
-        ftpDirReq.Credentials = New System.Net.NetworkCredential("ftpuser", "FTP_PASSWORD")
+        ftpDirReq.Credentials = FtpCredential
         ftpDirReq.Method = "NLST"
 
         Try
@@ -780,7 +787,7 @@ L0:
 
                 ftpDelReq = DirectCast(WebRequest.Create(Fullftp), FtpWebRequest)
 
-                ftpDelReq.Credentials = New System.Net.NetworkCredential("ftpuser", "FTP_PASSWORD")
+                ftpDelReq.Credentials = FtpCredential
 
                 ftpDelReq.Method = "LIST"
                 ' A one-second timeout keeps a stalled listing from holding up the send loop.
@@ -807,7 +814,7 @@ L0:
 
                 ftpDelReq = DirectCast(WebRequest.Create(Fullftp), FtpWebRequest)
 
-                ftpDelReq.Credentials = New System.Net.NetworkCredential("ftpuser", "FTP_PASSWORD")
+                ftpDelReq.Credentials = FtpCredential
 
                 ftpDelReq.Method = "MKD"
 
@@ -889,7 +896,7 @@ L0:
 
         ftpDirReq = DirectCast(WebRequest.Create(ftpDirUri), FtpWebRequest)
 
-        ftpDirReq.Credentials = New System.Net.NetworkCredential("ftpuser", "FTP_PASSWORD")
+        ftpDirReq.Credentials = FtpCredential
         ftpDirReq.Method = "NLST"
 
         Dim uploadPath As String
@@ -911,7 +918,7 @@ L0:
         '파일업로드 시작
         uploadPath = BasePath & "\QRcodeImg\" & imgFile & ".bmp"
 
-        My.Computer.Network.UploadFile(uploadPath, ftpDirUri & String.Format("\{0}.bmp", imgFile), "ftpuser", "FTP_PASSWORD")
+        My.Computer.Network.UploadFile(uploadPath, ftpDirUri & String.Format("\{0}.bmp", imgFile), FtpCredential.UserName, FtpCredential.Password)
 
     End Sub
 
