@@ -918,7 +918,9 @@ L0:
         '파일업로드 시작
         uploadPath = BasePath & "\QRcodeImg\" & imgFile & ".bmp"
 
-        My.Computer.Network.UploadFile(uploadPath, ftpDirUri & String.Format("\{0}.bmp", imgFile), FtpCredential.UserName, FtpCredential.Password)
+        With FtpCredential
+            My.Computer.Network.UploadFile(uploadPath, ftpDirUri & String.Format("\{0}.bmp", imgFile), .UserName, .Password)
+        End With
 
     End Sub
 
